@@ -1,0 +1,5 @@
+Imports System.Security
+Imports System.Security.Cryptography
+
+Public Class AES
+End Class

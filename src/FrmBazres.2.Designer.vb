@@ -1,0 +1,56 @@
+Partial Class FrmBazres
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents RadRibbonFormBehavior2 As Telerik.WinControls.UI.RadRibbonFormBehavior
+    Friend WithEvents RadRibbonBar1 As Telerik.WinControls.UI.RadRibbonBar
+    Friend WithEvents RibbonTab1 As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup2 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement1 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RibbonTab2 As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup3 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement5 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RibbonTab3 As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup5 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement8 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup7 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement11 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup8 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement12 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonFormBehavior1 As Telerik.WinControls.UI.RadRibbonFormBehavior
+    Friend WithEvents Windows7Theme1 As Telerik.WinControls.Themes.Office2007SilverTheme
+    Friend WithEvents RadRibbonFormBehavior3 As Telerik.WinControls.UI.RadRibbonFormBehavior
+    Friend WithEvents Windows7Theme2 As Telerik.WinControls.Themes.Office2007SilverTheme
+    Friend WithEvents RadRibbonBarGroup1 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement2 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement3 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup6 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement6 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement7 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup9 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement9 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement14 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement15 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement10 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement22 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement17 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup4 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement4 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement13 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement16 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement18 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement19 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup12 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement21 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup10 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement23 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup11 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement24 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement25 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement26 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadRibbonBarGroup13 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement27 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement28 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class FrmBazres
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents RadMenuItem1 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem3 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem4 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem5 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadStatusStrip1 As Telerik.WinControls.UI.RadStatusStrip
+    Friend WithEvents RadLabelElement2 As Telerik.WinControls.UI.RadLabelElement
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Result As System.Windows.Forms.TextBox
+    Friend WithEvents CheckedListBox1 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents PicRegister As System.Windows.Forms.PictureBox
+    Friend WithEvents Txt1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents RadRibbonBarGroup14 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement20 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement29 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents RadButtonElement30 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement31 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement32 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement33 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents InfoPipe As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement34 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement35 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement36 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement37 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement39 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement38 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement40 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement41 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement42 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement43 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement44 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement45 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement46 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement47 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement48 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement49 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RibbonTab4 As Telerik.WinControls.UI.RibbonTab
+    Friend WithEvents RadRibbonBarGroup15 As Telerik.WinControls.UI.RadRibbonBarGroup
+    Friend WithEvents RadButtonElement50 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement51 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement52 As Telerik.WinControls.UI.RadButtonElement
+End Class

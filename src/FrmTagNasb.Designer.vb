@@ -1,0 +1,268 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmTagNasb
+    Inherits Telerik.WinControls.UI.RadForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmTagNasb))
+        Dim TableViewDefinition1 As Telerik.WinControls.UI.TableViewDefinition = New Telerik.WinControls.UI.TableViewDefinition()
+        Me.RadGroupBox1 = New Telerik.WinControls.UI.RadGroupBox()
+        Me.BtnShowAllPoint = New Telerik.WinControls.UI.RadButton()
+        Me.axToolbarControl1 = New ESRI.ArcGIS.Controls.AxToolbarControl()
+        Me.axMapControl1 = New ESRI.ArcGIS.Controls.AxMapControl()
+        Me.RadGroupBox2 = New Telerik.WinControls.UI.RadGroupBox()
+        Me.RadGridView2 = New Telerik.WinControls.UI.RadGridView()
+        Me.SplitPanel1 = New Telerik.WinControls.UI.SplitPanel()
+        Me.SplitPanel2 = New Telerik.WinControls.UI.SplitPanel()
+        Me.RadSplitContainer1 = New Telerik.WinControls.UI.RadSplitContainer()
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.ToolStripMenuItem01 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem02 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItemExcelExport = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItemPdfExport = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItemCSVExport = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItemHTMLExport = New System.Windows.Forms.ToolStripMenuItem()
+        CType(Me.RadGroupBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.RadGroupBox1.SuspendLayout()
+        CType(Me.BtnShowAllPoint, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.axToolbarControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.axMapControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RadGroupBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.RadGroupBox2.SuspendLayout()
+        CType(Me.RadGridView2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RadGridView2.MasterTemplate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SplitPanel1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitPanel1.SuspendLayout()
+        CType(Me.SplitPanel2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitPanel2.SuspendLayout()
+        CType(Me.RadSplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.RadSplitContainer1.SuspendLayout()
+        Me.ContextMenuStrip1.SuspendLayout()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'RadGroupBox1
+        '
+        Me.RadGroupBox1.AccessibleRole = System.Windows.Forms.AccessibleRole.Grouping
+        Me.RadGroupBox1.Controls.Add(Me.BtnShowAllPoint)
+        Me.RadGroupBox1.Controls.Add(Me.axToolbarControl1)
+        Me.RadGroupBox1.Controls.Add(Me.axMapControl1)
+        Me.RadGroupBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.RadGroupBox1.HeaderText = ""
+        Me.RadGroupBox1.Location = New System.Drawing.Point(0, 0)
+        Me.RadGroupBox1.Name = "RadGroupBox1"
+        Me.RadGroupBox1.Size = New System.Drawing.Size(621, 267)
+        Me.RadGroupBox1.TabIndex = 47
+        '
+        'BtnShowAllPoint
+        '
+        Me.BtnShowAllPoint.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnShowAllPoint.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnShowAllPoint.Image = My.Resources.Resources.Point
+        Me.BtnShowAllPoint.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
+        Me.BtnShowAllPoint.Location = New System.Drawing.Point(562, 10)
+        Me.BtnShowAllPoint.Name = "BtnShowAllPoint"
+        Me.BtnShowAllPoint.Size = New System.Drawing.Size(44, 64)
+        Me.BtnShowAllPoint.TabIndex = 45
+        '
+        'axToolbarControl1
+        '
+        Me.axToolbarControl1.Location = New System.Drawing.Point(17, 21)
+        Me.axToolbarControl1.Name = "axToolbarControl1"
+        Me.axToolbarControl1.OcxState = CType(resources.GetObject("axToolbarControl1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.axToolbarControl1.Size = New System.Drawing.Size(389, 28)
+        Me.axToolbarControl1.TabIndex = 44
+        '
+        'axMapControl1
+        '
+        Me.axMapControl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.axMapControl1.Location = New System.Drawing.Point(5, 10)
+        Me.axMapControl1.Name = "axMapControl1"
+        Me.axMapControl1.OcxState = CType(resources.GetObject("axMapControl1.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.axMapControl1.Size = New System.Drawing.Size(611, 252)
+        Me.axMapControl1.TabIndex = 43
+        '
+        'RadGroupBox2
+        '
+        Me.RadGroupBox2.AccessibleRole = System.Windows.Forms.AccessibleRole.Grouping
+        Me.RadGroupBox2.Controls.Add(Me.RadGridView2)
+        Me.RadGroupBox2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.RadGroupBox2.HeaderText = ""
+        Me.RadGroupBox2.Location = New System.Drawing.Point(0, 0)
+        Me.RadGroupBox2.Name = "RadGroupBox2"
+        Me.RadGroupBox2.Size = New System.Drawing.Size(621, 266)
+        Me.RadGroupBox2.TabIndex = 48
+        '
+        'RadGridView2
+        '
+        Me.RadGridView2.BackColor = System.Drawing.Color.FromArgb(CType(CType(191, Byte), Integer), CType(CType(219, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.RadGridView2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.RadGridView2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.RadGridView2.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.RadGridView2.ForeColor = System.Drawing.Color.Black
+        Me.RadGridView2.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.RadGridView2.Location = New System.Drawing.Point(2, 18)
+        '
+        '
+        '
+        Me.RadGridView2.MasterTemplate.AllowAddNewRow = False
+        Me.RadGridView2.MasterTemplate.AllowCellContextMenu = False
+        Me.RadGridView2.MasterTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
+        Me.RadGridView2.MasterTemplate.EnableFiltering = True
+        Me.RadGridView2.MasterTemplate.MultiSelect = True
+        Me.RadGridView2.MasterTemplate.ViewDefinition = TableViewDefinition1
+        Me.RadGridView2.Name = "RadGridView2"
+        Me.RadGridView2.ReadOnly = True
+        Me.RadGridView2.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.RadGridView2.Size = New System.Drawing.Size(617, 246)
+        Me.RadGridView2.TabIndex = 23
+        Me.RadGridView2.Text = "RadGridView2"
+        '
+        'SplitPanel1
+        '
+        Me.SplitPanel1.Controls.Add(Me.RadGroupBox2)
+        Me.SplitPanel1.Location = New System.Drawing.Point(0, 0)
+        Me.SplitPanel1.Name = "SplitPanel1"
+        Me.SplitPanel1.RootElement.MinSize = New System.Drawing.Size(0, 0)
+        Me.SplitPanel1.Size = New System.Drawing.Size(621, 266)
+        Me.SplitPanel1.TabIndex = 0
+        Me.SplitPanel1.TabStop = False
+        Me.SplitPanel1.Text = "SplitPanel1"
+        '
+        'SplitPanel2
+        '
+        Me.SplitPanel2.Controls.Add(Me.RadGroupBox1)
+        Me.SplitPanel2.Location = New System.Drawing.Point(0, 270)
+        Me.SplitPanel2.Name = "SplitPanel2"
+        Me.SplitPanel2.RootElement.MinSize = New System.Drawing.Size(0, 0)
+        Me.SplitPanel2.Size = New System.Drawing.Size(621, 267)
+        Me.SplitPanel2.TabIndex = 1
+        Me.SplitPanel2.TabStop = False
+        Me.SplitPanel2.Text = "SplitPanel2"
+        '
+        'RadSplitContainer1
+        '
+        Me.RadSplitContainer1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.RadSplitContainer1.Controls.Add(Me.SplitPanel1)
+        Me.RadSplitContainer1.Controls.Add(Me.SplitPanel2)
+        Me.RadSplitContainer1.Location = New System.Drawing.Point(9, 9)
+        Me.RadSplitContainer1.Name = "RadSplitContainer1"
+        Me.RadSplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.RadSplitContainer1.RootElement.MinSize = New System.Drawing.Size(0, 0)
+        Me.RadSplitContainer1.Size = New System.Drawing.Size(621, 537)
+        Me.RadSplitContainer1.TabIndex = 63
+        Me.RadSplitContainer1.TabStop = False
+        Me.RadSplitContainer1.Text = "RadSplitContainer1"
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem01, Me.ToolStripMenuItem02, Me.ToolStripMenuItemExcelExport, Me.ToolStripMenuItemPdfExport, Me.ToolStripMenuItemCSVExport, Me.ToolStripMenuItemHTMLExport})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(164, 136)
+        '
+        'ToolStripMenuItem01
+        '
+        Me.ToolStripMenuItem01.Name = "ToolStripMenuItem01"
+        Me.ToolStripMenuItem01.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItem01.Text = "نمایش شمناسنامه"
+        Me.ToolStripMenuItem01.Visible = False
+        '
+        'ToolStripMenuItem02
+        '
+        Me.ToolStripMenuItem02.Name = "ToolStripMenuItem02"
+        Me.ToolStripMenuItem02.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItem02.Text = "صدور دستور کار"
+        '
+        'ToolStripMenuItemExcelExport
+        '
+        Me.ToolStripMenuItemExcelExport.Name = "ToolStripMenuItemExcelExport"
+        Me.ToolStripMenuItemExcelExport.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItemExcelExport.Text = "تهیه فایل Excel"
+        '
+        'ToolStripMenuItemPdfExport
+        '
+        Me.ToolStripMenuItemPdfExport.Name = "ToolStripMenuItemPdfExport"
+        Me.ToolStripMenuItemPdfExport.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItemPdfExport.Text = "تهیه فایل Pdf"
+        '
+        'ToolStripMenuItemCSVExport
+        '
+        Me.ToolStripMenuItemCSVExport.Name = "ToolStripMenuItemCSVExport"
+        Me.ToolStripMenuItemCSVExport.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItemCSVExport.Text = "تهیه فایل CSV"
+        '
+        'ToolStripMenuItemHTMLExport
+        '
+        Me.ToolStripMenuItemHTMLExport.Name = "ToolStripMenuItemHTMLExport"
+        Me.ToolStripMenuItemHTMLExport.Size = New System.Drawing.Size(163, 22)
+        Me.ToolStripMenuItemHTMLExport.Text = "تهیه فایل HTML"
+        '
+        'FrmTagNasb
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(639, 556)
+        Me.Controls.Add(Me.RadSplitContainer1)
+        Me.Name = "FrmTagNasb"
+        Me.RootElement.ApplyShapeToControl = True
+        Me.Text = "تگ های نصب شده"
+        CType(Me.RadGroupBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.RadGroupBox1.ResumeLayout(False)
+        CType(Me.BtnShowAllPoint, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.axToolbarControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.axMapControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RadGroupBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.RadGroupBox2.ResumeLayout(False)
+        CType(Me.RadGridView2.MasterTemplate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RadGridView2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SplitPanel1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitPanel1.ResumeLayout(False)
+        CType(Me.SplitPanel2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitPanel2.ResumeLayout(False)
+        CType(Me.RadSplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.RadSplitContainer1.ResumeLayout(False)
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents RadGroupBox1 As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents BtnShowAllPoint As Telerik.WinControls.UI.RadButton
+    Private WithEvents axToolbarControl1 As ESRI.ArcGIS.Controls.AxToolbarControl
+    Private WithEvents axMapControl1 As ESRI.ArcGIS.Controls.AxMapControl
+    Friend WithEvents RadGroupBox2 As Telerik.WinControls.UI.RadGroupBox
+    Friend WithEvents SplitPanel1 As Telerik.WinControls.UI.SplitPanel
+    Friend WithEvents SplitPanel2 As Telerik.WinControls.UI.SplitPanel
+    Friend WithEvents RadSplitContainer1 As Telerik.WinControls.UI.RadSplitContainer
+    Friend WithEvents RadGridView2 As Telerik.WinControls.UI.RadGridView
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem01 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem02 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemExcelExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemPdfExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemCSVExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemHTMLExport As System.Windows.Forms.ToolStripMenuItem
+End Class
