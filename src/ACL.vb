@@ -267,6 +267,7 @@ Public Class ACL
                             IsLockedOut = True
                             log &= "User lockedout : yes!!" & vbNewLine
                         End If
+                        If IsLockedOut Or Not Is_Active_by_admin Then Return False
 
 
                         If Get_Profile(DT.Rows(i)("Personal_ID")) = False Then

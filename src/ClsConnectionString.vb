@@ -14,7 +14,7 @@ Public Class ClsConnectionString
                 ' Only login "sa", in any case, uses the saved server details; any other username
                 ' gets the fixed fallback.
                 If (dbusername.ToLower = "sa") Then
-                    Return "Data Source=" & servername & ";Network Library=DBMSSOCN;Initial Catalog=" & dbname & ";User ID=" & dbusername & ";Password=" & dbpass & ";"
+                    Return "Data Source=" & servername & ";Initial Catalog=" & dbname & ";User ID=" & dbusername & ";Password=" & dbpass & ";"
                 Else
                     Return "Data Source=192.168.0.3;Initial Catalog=edariman6;User ID=sa;Password=<password>"
                 End If

@@ -52,7 +52,7 @@ Public Class FrmAdmin_Dastur
     End Function
     Private Sub FrmShow_ALL_Dasturat_1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The Persian grid texts are set before the grid is first bound on load.
-        LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = New PersianRGLP()
+        Telerik.WinControls.Localization.LocalizationProvider(Of RadGridLocalizationProvider).CurrentProvider = New PersianRGLP()
         Today_Date = Create_Date()
         MaskedTextBox1.Text = Today_Date
         MaskedTextBox2.Text = Today_Date
@@ -229,6 +229,14 @@ Public Class FrmAdmin_Dastur
             Find_Location(txt)
         End If
 
+    End Sub
+
+    Private Sub GridDasturat_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If GridDasturat.CurrentRow Is Nothing OrElse GridDasturat.CurrentRow.Index < 0 Then Exit Sub
+        FrmShow_Selected_Archive_Info_bazres.Archive_ID = GridDasturat.CurrentRow.Cells("Archive_ID").Value.ToString
+        FrmShow_Selected_Archive_Info_bazres.PM_Code = GridDasturat.CurrentRow.Cells("PM_Code").Value.ToString
+        FrmShow_Selected_Archive_Info_bazres.ShowDialog()
+        FrmShow_Selected_Archive_Info_bazres.Dispose()
     End Sub
 
     Private Sub BtnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnShow.Click

@@ -272,13 +272,308 @@ Partial Public Class FrmBazres
         GozareshAkhrinVaziyat.Dispose()
     End Sub
 
-    Private Sub RadButtonElement53_Click(sender As Object, e As EventArgs)
+    Private Sub RadButtonElement53_Click(sender As Object, e As EventArgs) Handles RadButtonElement53.Click
         GozareshEmtiyaz.ShowDialog()
         GozareshEmtiyaz.Dispose()
     End Sub
 
-    Private Sub RadButtonElement54_Click(sender As Object, e As EventArgs)
+    Private Sub RadButtonElement54_Click(sender As Object, e As EventArgs) Handles RadButtonElement54.Click
         GozareshAmari.ShowDialog()
         GozareshAmari.Dispose()
+    End Sub
+    ''' <summary>
+    ''' The start: the activation check, then the login and the user's region and zone.
+    ''' </summary>
+    Private Sub FrmBazres_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim ClassActivation As New cActivation
+        Dim Machine_Code As String = ClassActivation.GetStuff("Win32_Processor", "ProcessorId").Trim + Strings.Left(ClassActivation.GetStuff("Win32_OperatingSystem", "InstallDate").Trim, 8)
+        Dim setting As New Settings
+        If cActivation.StringToMD5(Machine_Code) <> setting.StrActive Then
+            If frmActive.ShowDialog() <> DialogResult.OK Then End
+        Else
+            Is_software_Active = True
+        End If
+        If Fun_Login() = False Then End
+    End Sub
+
+    ''' <summary>
+    ''' Login, then the region and zone of the user (FrmSwitch when he has several profiles).
+    ''' </summary>
+    Public Function Fun_Login() As Boolean
+        If FrmLogin.ShowDialog() <> DialogResult.OK Then Return False
+        If Has_Multi_Navahi Then
+            If FrmSwitch.ShowDialog() <> DialogResult.OK Then Return False
+        Else
+            Dim t1 As DataTable = My_ACL.get_personal_Profile_info_filterby_personla_id(Current_Personal_ID)
+            t1 = My_ACL.Get_Profile_id_by_filter(Current_Personal_ID, My_ACL.Get_Current_Manategh(Current_Personal_ID).Rows(0).Item("Mantaghe_ID"), t1.Rows(0).Item("Nahiye_ID"), t1.Rows(0).Item("Sherkat_ID"))
+            Current_Manategh_ID = t1.Rows(0).Item("Mantaghe_ID").ToString()
+            Current_Manategh_title = t1.Rows(0).Item("Mantaghe_Title").ToString()
+            Current_Navahi_ID = t1.Rows(0).Item("Nahiye_ID").ToString()
+            Current_Navahi_title = t1.Rows(0).Item("Nahiye_Title").ToString()
+            Current_Sherkat_ID = t1.Rows(0).Item("Sherkat_ID").ToString()
+            Current_Sherkat_title = t1.Rows(0).Item("Sherkat_Title").ToString()
+            Current_Profile_ID = t1.Rows(0).Item("Profile_ID").ToString()
+        End If
+        Sub_Set_Session()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Access checks ask about the current profile; the status bar shows the user, region and zone.
+    ''' </summary>
+    Public Sub Sub_Set_Session()
+        My_ACL.Currnent_Personal_ID = Current_Personal_ID
+        My_ACL.Currnent_Profile_ID = Current_Profile_ID
+        My_ACL.Currnent_Mantaghe_ID = Current_Manategh_ID
+        My_ACL.Currnent_Nahiye_ID = Current_Navahi_ID
+        RadLabelElement2.Text = "کاربر : " & FrmLogin.TxtUserName.Text & "    منطقه : " & Current_Manategh_title & "    ناحیه : " & Current_Navahi_title & "    شرکت : " & Current_Sherkat_title
+    End Sub
+
+    Private Sub RadMenuItem3_Click(sender As Object, e As EventArgs) Handles RadMenuItem3.Click
+        If FrmSwitch.ShowDialog() = DialogResult.OK Then Sub_Set_Session()
+    End Sub
+
+    Private Sub RadMenuItem4_Click(sender As Object, e As EventArgs) Handles RadMenuItem4.Click
+        If Fun_Login() = False Then End
+    End Sub
+    Private Sub RadButtonElement1_Click(sender As Object, e As EventArgs) Handles RadButtonElement1.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.ساخت_فرم, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmAdminAddFeild.ShowDialog()
+        FrmAdminAddFeild.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement22_Click(sender As Object, e As EventArgs) Handles RadButtonElement22.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تعریف_فعالیت, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmAdminFaaliyat.ShowDialog()
+        FrmAdminFaaliyat.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement19_Click(sender As Object, e As EventArgs) Handles RadButtonElement19.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تعریف_کارمندان, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmPersonal.ShowDialog()
+        FrmPersonal.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement28_Click(sender As Object, e As EventArgs) Handles RadButtonElement28.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.نقش_و_دسترسی, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmAdminRole.ShowDialog()
+        FrmAdminRole.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement5_Click(sender As Object, e As EventArgs) Handles RadButtonElement5.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.کار_امروز, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmDaturKar_2.ShowDialog()
+        FrmDaturKar_2.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement14_Click(sender As Object, e As EventArgs) Handles RadButtonElement14.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.دستور_کار, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmDasturKar_Koli.ShowDialog()
+        FrmDasturKar_Koli.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement15_Click(sender As Object, e As EventArgs) Handles RadButtonElement15.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.دستور_ویژه, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmDastourKarAyandeAsGozaresh.ShowDialog()
+        FrmDastourKarAyandeAsGozaresh.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement6_Click(sender As Object, e As EventArgs) Handles RadButtonElement6.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.مشاهده_دستورات, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmAdmin_Dastur.ShowDialog()
+        FrmAdmin_Dastur.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement9_Click(sender As Object, e As EventArgs) Handles RadButtonElement9.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.بررسی_صورت_وضعیت, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmBarrsi_Sourt_Vaziyat.ShowDialog()
+        FrmBarrsi_Sourt_Vaziyat.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement10_Click(sender As Object, e As EventArgs) Handles RadButtonElement10.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.کنترل_میدانی_صورت_وضعیت, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmAdminKontrolMeydani_info.ShowDialog()
+        FrmAdminKontrolMeydani_info.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement8_Click(sender As Object, e As EventArgs) Handles RadButtonElement8.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.مجری, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmMojri.ShowDialog()
+        FrmMojri.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement2_Click(sender As Object, e As EventArgs) Handles RadButtonElement2.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تاریخچه_منهول, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmGozaresh_1.ShowDialog()
+        FrmGozaresh_1.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement3_Click(sender As Object, e As EventArgs) Handles RadButtonElement3.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.گزارش_عملیات, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmGozaresh_2.ShowDialog()
+        FrmGozaresh_2.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement7_Click(sender As Object, e As EventArgs) Handles RadButtonElement7.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.نقشه_پراکندگی, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmPrakandedi_bazres.ShowDialog()
+        FrmPrakandedi_bazres.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement23_Click(sender As Object, e As EventArgs) Handles RadButtonElement23.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.بارگزاری_فایل_اکسل, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        Excel_File_Import.ShowDialog()
+        Excel_File_Import.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement27_Click(sender As Object, e As EventArgs) Handles RadButtonElement27.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.یکسان_سازی, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmSync.ShowDialog()
+        FrmSync.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement24_Click(sender As Object, e As EventArgs) Handles RadButtonElement24.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تنظیمات_جی_پی_اس, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmGps_Config.RadPageView1.SelectedPage = FrmGps_Config.RadPageViewPage1
+        FrmGps_Config.ShowDialog()
+        FrmGps_Config.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement25_Click(sender As Object, e As EventArgs) Handles RadButtonElement25.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تنظیمات_اراف_ای_دی, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmGps_Config.RadPageView1.SelectedPage = FrmGps_Config.RadPageViewPage3
+        FrmGps_Config.ShowDialog()
+        FrmGps_Config.Dispose()
+    End Sub
+
+    Private Sub RadButtonElement26_Click(sender As Object, e As EventArgs) Handles RadButtonElement26.Click
+        If My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تنظیمات_دوربین, ACL.Enum_Command.مشاهده) = False Then
+            MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
+            Exit Sub
+        End If
+        FrmGps_Config.RadPageView1.SelectedPage = FrmGps_Config.RadPageViewPage2
+        FrmGps_Config.ShowDialog()
+        FrmGps_Config.Dispose()
+    End Sub
+
+    Private Sub RadMenuItem1_Click(sender As Object, e As EventArgs) Handles RadMenuItem1.Click
+        FrmAdminChangePass.This_Personal_ID = Current_Personal_ID
+        FrmAdminChangePass.Username = FrmLogin.TxtUserName.Text
+        FrmAdminChangePass.ShowDialog()
+        FrmAdminChangePass.Dispose()
+    End Sub
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Using rsa As New RSACryptoServiceProvider
+            Result.Text = BitConverter.ToString(rsa.Encrypt(System.Text.Encoding.UTF8.GetBytes(TextBox1.Text), False)).Replace("-", "")
+        End Using
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Crypto.EncryptionAlgorithm = Crypto.Algorithm.RSA
+        Crypto.Encoding = EncodingType.HEX
+        Crypto.Content = Result.Text
+        If Crypto.DecryptString = True Then
+            Result.Text = Crypto.Content
+        Else
+            MsgBox(Crypto.CryptoException.Message)
+        End If
+        Crypto.Clear()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Result.Text = ClsHash.HashString(TextBox1.Text)
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Dim dlg As New OpenFileDialog
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim endecrypter As New Aes256Base64Encrypter
+        File.WriteAllText(dlg.FileName & ".enc", endecrypter.Encrypt(File.ReadAllText(dlg.FileName), Txt1.Text))
+        MsgBox(dlg.FileName & ".enc")
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        Dim dlg As New OpenFileDialog
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim encryptor As New EncryptDecrypt.MyEncryptor(Txt1.Text)
+        encryptor.Encrypt(dlg.FileName, dlg.FileName & ".enc")
+        MsgBox(dlg.FileName & ".enc")
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        FrmAdminRegister.ShowDialog()
+        FrmAdminRegister.Dispose()
+    End Sub
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        Try
+            Button9_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        FrmCreateRegister.ShowDialog()
+        FrmCreateRegister.Dispose()
+    End Sub
+
+    Private Sub PicRegister_Click(sender As Object, e As EventArgs) Handles PicRegister.Click
+        FrmAdminRegister.ShowDialog()
+        FrmAdminRegister.Dispose()
     End Sub
 End Class

@@ -169,7 +169,7 @@ Public Class FrmDastourManhoolMap
                 ' be earlier than today; for example 1402/07/15 gives 14020715. Right(Left(s, 7),
                 ' 2) takes the month digits. This only works because both strings are zero-padded
                 ' yyyy/mm/dd.
-                If (Val(Left(MaskedTextBox1.Text, 4) & Right(Left(MaskedTextBox1.Text, 7), 2) & Right(MaskedTextBox1.Text, 2)) >= Val(Left(Today_Date, 4) & Right(Left(Today_Date, 7), 2) & Right(Today_Date, 2))) Then
+                If (Val(Strings.Left(MaskedTextBox1.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox1.Text, 7), 2) & Strings.Right(MaskedTextBox1.Text, 2)) >= Val(Strings.Left(Today_Date, 4) & Strings.Right(Strings.Left(Today_Date, 7), 2) & Strings.Right(Today_Date, 2))) Then
 
                     ' The time is taken once, so every order in one batch shares it. It is not
                     ' padded (9:05 becomes "9:5"), and at most "23:59" fits the NVarChar(5)

@@ -358,6 +358,15 @@ Partial Public Class FrmDasturKar_Koli
         End If
     End Sub
 
+    Private Sub GridDasturat_CellClick(sender As Object, e As GridViewCellEventArgs)
+        click_check = False
+        If e.RowIndex >= 0 And e.ColumnIndex >= 0 Then
+            click_check = True
+            PM_Code_Grid = GridDasturat.Rows(e.RowIndex).Cells(6).Value.ToString
+            tarikhhazf = GridDasturat.Rows(e.RowIndex).Cells("Tarikhe_Sodour").Value.ToString
+        End If
+    End Sub
+
     Private Sub GridDasturat_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles GridDasturat.MouseUp
         ' The menu opens only on a right-button release while click_check is True. Every other
         ' case hides it, so a stale menu never stays open.

@@ -94,8 +94,8 @@ Public Class FrmGozareshParakandegi_Zaman
         ' becomes "14020509". The WHERE clause in show_info rebuilds the same key from
         ' Tarikhe_Sodour, so a plain string comparison orders dates correctly. Both ends of the
         ' range are inclusive.
-        Date1 = Left(MaskedTextBox1.Text, 4) & Right(Left(MaskedTextBox1.Text, 7), 2) & Right(MaskedTextBox1.Text, 2)
-        Date2 = Left(MaskedTextBox2.Text, 4) & Right(Left(MaskedTextBox2.Text, 7), 2) & Right(MaskedTextBox2.Text, 2)
+        Date1 = Strings.Left(MaskedTextBox1.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox1.Text, 7), 2) & Strings.Right(MaskedTextBox1.Text, 2)
+        Date2 = Strings.Left(MaskedTextBox2.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox2.Text, 7), 2) & Strings.Right(MaskedTextBox2.Text, 2)
 
 
         show_info(Date1, Date2)
@@ -631,8 +631,8 @@ Public Class FrmGozareshParakandegi_Zaman
 
         Dim Date1, Date2 As String
         ' Reuses the current mask text without the 10-character check in BtnShow_Click.
-        Date1 = Left(MaskedTextBox1.Text, 4) & Right(Left(MaskedTextBox1.Text, 7), 2) & Right(MaskedTextBox1.Text, 2)
-        Date2 = Left(MaskedTextBox2.Text, 4) & Right(Left(MaskedTextBox2.Text, 7), 2) & Right(MaskedTextBox2.Text, 2)
+        Date1 = Strings.Left(MaskedTextBox1.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox1.Text, 7), 2) & Strings.Right(MaskedTextBox1.Text, 2)
+        Date2 = Strings.Left(MaskedTextBox2.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox2.Text, 7), 2) & Strings.Right(MaskedTextBox2.Text, 2)
         show_info(Date1, Date2)
 
         Me.Cursor = Cursors.Default
@@ -689,8 +689,8 @@ Public Class FrmGozareshParakandegi_Zaman
 
         RadGridView2.DataSource = ""
         Dim Date1, Date2 As String
-        Date1 = Left(MaskedTextBox1.Text, 4) & Right(Left(MaskedTextBox1.Text, 7), 2) & Right(MaskedTextBox1.Text, 2)
-        Date2 = Left(MaskedTextBox2.Text, 4) & Right(Left(MaskedTextBox2.Text, 7), 2) & Right(MaskedTextBox2.Text, 2)
+        Date1 = Strings.Left(MaskedTextBox1.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox1.Text, 7), 2) & Strings.Right(MaskedTextBox1.Text, 2)
+        Date2 = Strings.Left(MaskedTextBox2.Text, 4) & Strings.Right(Strings.Left(MaskedTextBox2.Text, 7), 2) & Strings.Right(MaskedTextBox2.Text, 2)
         show_info(Date1, Date2)
 
         Me.Cursor = Cursors.Default

@@ -75,7 +75,7 @@ Public Class FrmShow_Selected_Archive_Info_bazres
                 ' name, including the .JPG extension.
                 item.Name = file_NameStr
                 item.Size = New Size(200, 150)
-                item.Location = New Point(indpic, 0)
+                item.Location = New System.Drawing.Point(indpic, 0)
                 item.Image = Image.FromFile(ImagePath & "\Files\" & file_NameStr)
                 TempPicture.Image = TempPicture.Image
 

@@ -90,7 +90,7 @@ Public Class ReportDastourKar
     ''' connection is closed in Finally on every path.
     ''' </summary>
     Private Sub show_info(ByVal date1 As String, ByVal date2 As String)
-        Dim dt As New Data.DataTable
+        Dim dt As New System.Data.DataTable
         Dim mycn As New SqlClient.SqlConnection(ClsConnectionString.MyConnection())
         Dim cmd As New SqlClient.SqlCommand
 
@@ -202,7 +202,7 @@ Public Class ReportDastourKar
     ''' -&gt; "[A], [B]". With no rows or on error it returns Nothing.
     ''' </summary>
     Private Function Create_Fields(ByVal Faaliyat_id As Integer) As String
-        Dim dt As New Data.DataTable
+        Dim dt As New System.Data.DataTable
         Dim mycn As New SqlClient.SqlConnection(ClsConnectionString.MyConnection())
         Dim mycmd As New SqlClient.SqlCommand
         Dim da As New SqlClient.SqlDataAdapter

@@ -12,7 +12,7 @@ Public Class frmActive
     End Function
     Private Sub frmActive_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim ClassActivation As New cActivation
-        Me.txtFirst.Text = ClassActivation.GetStuff("Win32_Processor", "ProcessorId").Trim + ClassActivation.GetStuff("Win32_OperatingSystem", "InstallDate").Trim.Substring(0, 8)
+        Me.txtFirst.Text = ClassActivation.GetStuff("Win32_Processor", "ProcessorId").Trim + Strings.Left(ClassActivation.GetStuff("Win32_OperatingSystem", "InstallDate").Trim, 8)
 
     End Sub
     Private Sub btnActive_Click(sender As Object, e As EventArgs) Handles btnActive.Click

@@ -1,0 +1,68 @@
+''' <summary>
+''' The login rules of ACL and the access check, against the database script on the SQL Server
+''' stand-in, with users made by the program's own classes.
+''' </summary>
+Public Class LoginTests
+    Implements IClassFixture(Of Database)
+    Private ReadOnly Db As Database
+
+    Public Sub New(db As Database)
+        Me.Db = db
+    End Sub
+
+    Private Function New_User(name As String, active As Boolean) As Integer
+        Dim p As New MiveRa.ClsPersonal_Tbl With {.Fname = "ف", .Lname = "ل", .Username = name, .Password = "pw", .Vaziyat = active, .Rahnamaye_ramze_obur = ""}
+        p.Sub_Personal_Tbl_Insert()
+        Dim id As Integer = Db.Query("select Personal_ID from Personal_Tbl where Username=@p0", name).Rows(0)(0)
+        Call New MiveRa.ClsProfile().Fun_Profile_Tbl_Insert(id, 1, 1)
+        Return id
+    End Function
+
+
+    <Fact>
+    Public Sub Admin_logs_in_with_one_profile()
+        Dim acl As New MiveRa.ACL With {.Username = "admin", .Password = "admin"}
+        Assert.True(acl.Login())
+        Assert.True(acl.Currnent_Personal_ID > 0)
+        Assert.False(acl.Go_SwitchPage)
+    End Sub
+
+    <Fact>
+    Public Sub Wrong_password_is_counted_up_to_lock_out()
+        New_User("lock1", True)
+        For i = 1 To 3
+            Assert.False(New MiveRa.ACL With {.Username = "lock1", .Password = "bad"}.Login())
+        Next
+        Assert.True(CBool(Db.Query("select IsLockedOut from Personal_Tbl where Username='lock1'").Rows(0)(0)))
+        Dim acl As New MiveRa.ACL With {.Username = "lock1", .Password = "pw"}
+        Assert.False(acl.Login())
+        Assert.Contains("مسدود", acl.Message)
+    End Sub
+
+    <Fact>
+    Public Sub Inactive_user_is_refused()
+        New_User("off1", False)
+        Dim acl As New MiveRa.ACL With {.Username = "off1", .Password = "pw"}
+        Assert.False(acl.Login())
+        Assert.Contains("فعال نشده", acl.Message)
+    End Sub
+
+    <Fact>
+    Public Sub Several_profiles_go_to_the_switch()
+        Dim id = New_User("multi1", True)
+        Call New MiveRa.ClsProfile().Fun_Profile_Tbl_Insert(id, 1, 1)
+        Dim acl As New MiveRa.ACL With {.Username = "multi1", .Password = "pw"}
+        Assert.True(acl.Login())
+        Assert.True(acl.Go_SwitchPage)
+    End Sub
+
+    <Fact>
+    Public Sub Access_check_allows_the_admin_and_denies_a_profile_without_rights()
+        Dim admin As New MiveRa.ACL With {.Currnent_Profile_ID = 1}
+        Assert.True(admin.Allow_Me_to_do(MiveRa.ACL.Enum_FormsName.مناطق, MiveRa.ACL.Enum_Command.مشاهده))
+        New_User("norights1", True)
+        Dim profile As Integer = Db.Query("select max(Profile_ID) from Profile_Tbl").Rows(0)(0)
+        Dim user As New MiveRa.ACL With {.Currnent_Profile_ID = profile}
+        Assert.False(user.Allow_Me_to_do(MiveRa.ACL.Enum_FormsName.مناطق, MiveRa.ACL.Enum_Command.مشاهده))
+    End Sub
+End Class
