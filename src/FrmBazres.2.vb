@@ -300,6 +300,8 @@ Partial Public Class FrmBazres
     ''' Login, then the region and zone of the user (FrmSwitch when he has several profiles).
     ''' </summary>
     Public Function Fun_Login() As Boolean
+        ' A login window shown again (lock screen) starts without the answer of its last showing.
+        FrmLogin.DialogResult = DialogResult.None
         If FrmLogin.ShowDialog() <> DialogResult.OK Then Return False
         If Has_Multi_Navahi Then
             If FrmSwitch.ShowDialog() <> DialogResult.OK Then Return False
@@ -330,6 +332,7 @@ Partial Public Class FrmBazres
     End Sub
 
     Private Sub RadMenuItem3_Click(sender As Object, e As EventArgs) Handles RadMenuItem3.Click
+        FrmSwitch.DialogResult = DialogResult.None
         If FrmSwitch.ShowDialog() = DialogResult.OK Then Sub_Set_Session()
     End Sub
 

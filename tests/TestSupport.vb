@@ -58,6 +58,7 @@ Public Module Ui
     Public Sub Reset()
         Messages.Clear()
         Handlers.Clear()
+        Seen.Clear()
         Answer = DialogResult.OK
     End Sub
 
@@ -67,6 +68,7 @@ Public Module Ui
     End Sub
 
     Private Sub Watch_Tick(sender As Object, e As EventArgs) Handles Watch.Tick
+        Seen.RemoveWhere(Function(x) x.IsDisposed OrElse Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible OrElse Seen.Contains(f) Then Continue For
             Dim tf = f.GetType()
@@ -80,7 +82,9 @@ Public Module Ui
                 If h.Key = tf.FullName Then
                     Seen.Add(f)
                     Handlers.Remove(h)
-                    h.Value.Invoke(f)
+                    ' Run after this tick, so the timer keeps ticking for the windows the handler opens.
+                    Dim run = h.Value
+                    f.BeginInvoke(New MethodInvoker(Sub() run(f)))
                     Exit For
                 End If
             Next

@@ -22,7 +22,12 @@ Module Program
             If IO.Directory.Exists(scripts) Then db.LoadScripts(scripts) Else Console.Error.WriteLine("scripts folder not found: " & scripts)
         End If
         Dim listener As New TcpListener(IPAddress.Loopback, port)
-        listener.Start()
+        Try
+            listener.Start()
+        Catch ex As SocketException
+            Console.Error.WriteLine("cannot listen on 127.0.0.1:" & port & ": " & ex.Message)
+            Return 1
+        End Try
         Dim quit = Sub(ctx As PosixSignalContext)
                        ctx.Cancel = True
                        listener.Stop()
@@ -43,6 +48,7 @@ Module Program
         Catch ex As SocketException
         Catch ex As ObjectDisposedException
         End Try
+        GC.KeepAlive(onTerm) : GC.KeepAlive(onInt)
         Return 0
     End Function
 End Module

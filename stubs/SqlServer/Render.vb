@@ -1,5 +1,5 @@
 ' SQL Server stand-in: turns a parsed T-SQL fragment (ScriptDom) into SQLite SQL text.
-' Tokens are copied with small changes (dbo. dropped, [x] -> "x", N'..' -> '..'); the nodes SQLite lacks
+' Tokens are copied with small changes (dbo. dropped, [x] -> `x`, N'..' -> '..'); the nodes SQLite lacks
 ' (+ on strings, LEFT/RIGHT/LEN/ISNULL/CAST/CONVERT/GETDATE/NEWID, TOP, PIVOT, nested joins, @@ vars) are rewritten.
 Imports System.Text
 Imports Microsoft.SqlServer.TransactSql.ScriptDom

@@ -55,7 +55,14 @@ Public Class Session
     ' ---------- requests ----------
 
     Private Sub SendError(ex As Exception)
-        Dim num = 50000, msg = ex.Message
+        Dim num = 50000
+        Dim msg = ErrorText(ex, num)
+        W.Message(True, num, 16, msg, "", If(TypeOf ex Is SqlError, Math.Max(1, CType(ex, SqlError).Line), 1))
+    End Sub
+
+    ''' <summary>The SQL Server wording of an error (SQLite messages reworded where SQL Server has its own).</summary>
+    Public Shared Function ErrorText(ex As Exception, ByRef num As Integer) As String
+        Dim msg = ex.Message
         If TypeOf ex Is SqlError Then num = CType(ex, SqlError).Number
         If TypeOf ex Is SqliteException Then
             msg = CType(ex, SqliteException).Message
@@ -70,8 +77,8 @@ Public Class Session
                 msg = "Cannot insert the value NULL into column '" & tc.Last() & "', table 'dbo." & tc(0) & "'; column does not allow nulls. INSERT fails." : num = 515
             End If
         End If
-        W.Message(True, num, 16, msg, "", If(TypeOf ex Is SqlError, Math.Max(1, CType(ex, SqlError).Line), 1))
-    End Sub
+        Return msg
+    End Function
 
     Private Sub EndRequest()
         While TranDepth > 0
@@ -169,7 +176,7 @@ Public Class Session
                 Try
                     ExecStmt(st)
                 Catch ex As Exception
-                    Console.Error.WriteLine("script " & file & " line " & (firstLine + st.StartLine - 1) & " (" & st.GetType().Name & "): " & ex.Message)
+                    Console.Error.WriteLine("script " & file & " line " & (firstLine + st.StartLine - 1) & " (" & st.GetType().Name & "): " & ErrorText(ex, 0))
                 End Try
                 W.Buf.SetLength(0)
                 Returned = False
@@ -648,7 +655,7 @@ Public Class Session
                     String.Join(", ", u.Columns.Select(Function(x) Renderer.Q(x.Column.MultiPartIdentifier.Identifiers.Last().Value))) & ")")
             End If
         Next
-        Db.Exec("CREATE TABLE " & Renderer.Q(name) & " (" & String.Join(", ", parts) & ")")
+        Db.Exec("CREATE " & If(name.StartsWith("#"), "TEMP ", "") & "TABLE " & Renderer.Q(name) & " (" & String.Join(", ", parts) & ")")
         If identCol IsNot Nothing Then Db.AddIdentity(name, identCol, seed)
     End Sub
 End Class

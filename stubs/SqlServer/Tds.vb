@@ -282,12 +282,17 @@ Public Class TdsConnection
         Catch ex As Exception
             Console.Error.WriteLine("connection closed after an error: " & ex.Message)
         Finally
+            Try
+                EndTran(False)
+            Catch
+            End Try
             Client.Close()
         End Try
     End Sub
 
     Private Sub Handle(type As Integer, d As Byte(), reset As Boolean)
         If reset AndAlso type <> 6 Then
+            EndTran(False)
             Sess = New Session(Db, W)
             W.EnvChange(18, New Byte() {}, New Byte() {}, False)
         End If
@@ -354,17 +359,46 @@ Public Class TdsConnection
         W.Done(&HFD, 0, 0, 0)
     End Sub
 
+    Private TranOpen As Boolean
+
+    ' SqlTransaction: a savepoint on the SQLite file; the connection keeps the database to itself until
+    ' commit or rollback, as SQL Server's locks would keep other writers waiting.
     Private Sub TransactionRequest(d As Byte())
-        ' SqlTransaction: acknowledged; statements run in autocommit on the shared SQLite file.
         Dim r As New TdsReader(d, BitConverter.ToInt32(d, 0))
         Dim req = r.U16()
         Dim desc = BitConverter.GetBytes(1L)
-        Select Case req
-            Case 5 : W.EnvChange(8, desc, New Byte() {}, False)
-            Case 7 : W.EnvChange(9, New Byte() {}, desc, False)
-            Case 8 : W.EnvChange(10, New Byte() {}, desc, False)
-        End Select
-        W.Done(&HFD, 0, 0, 0)
+        Try
+            Select Case req
+                Case 5
+                    If Not TranOpen Then
+                        Threading.Monitor.Enter(Db.Lock)
+                        TranOpen = True
+                        Db.Exec("SAVEPOINT client")
+                    End If
+                    W.EnvChange(8, desc, New Byte() {}, False)
+                Case 7
+                    EndTran(True)
+                    W.EnvChange(9, New Byte() {}, desc, False)
+                Case 8
+                    EndTran(False)
+                    W.EnvChange(10, New Byte() {}, desc, False)
+            End Select
+            W.Done(&HFD, 0, 0, 0)
+        Catch ex As Exception
+            W.Message(True, 3902, 16, ex.Message, "", 1)
+            W.Done(&HFD, 2, 0, 0)
+        End Try
+    End Sub
+
+    Private Sub EndTran(commit As Boolean)
+        If Not TranOpen Then Return
+        Try
+            If Not commit Then Db.Exec("ROLLBACK TO client")
+            Db.Exec("RELEASE client")
+        Finally
+            TranOpen = False
+            Threading.Monitor.Exit(Db.Lock)
+        End Try
     End Sub
 
     Private Sub Rpc(d As Byte())

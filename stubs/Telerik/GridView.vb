@@ -467,6 +467,28 @@ Namespace Telerik.WinControls.UI
             If _columnsDirty Then RebuildColumns()
             _rowFormats.Clear()
             _display = _template.DisplayRows()
+            Dim viewRows = _template.ViewRows()
+            If _currentRow Is Nothing OrElse Not viewRows.Contains(_currentRow) Then
+                ClearSelectionFlags()
+                _currentRow = If(viewRows.Count > 0, viewRows(0), Nothing)
+                If _currentRow IsNot Nothing Then _currentRow._selected = True
+            End If
+            ' Many changes in a row (Rows.Add in a loop) lay the table out once, when the messages are next handled.
+            If IsHandleCreated Then
+                If Not _pending Then
+                    _pending = True
+                    BeginInvoke(New MethodInvoker(AddressOf UpdateTable))
+                End If
+            Else
+                UpdateTable()
+            End If
+        End Sub
+
+        Private _pending As Boolean
+
+        ''' <summary>Shows the view's rows in the table: row count, heights, current row and selection.</summary>
+        Private Sub UpdateTable()
+            _pending = False
             _offset = If(_template.FilterRowShown AndAlso Table.Columns.Count > 0, 1, 0)
             _syncing = True
             Try
@@ -484,12 +506,6 @@ Namespace Telerik.WinControls.UI
             Finally
                 _syncing = False
             End Try
-            Dim viewRows = _template.ViewRows()
-            If _currentRow Is Nothing OrElse Not viewRows.Contains(_currentRow) Then
-                ClearSelectionFlags()
-                _currentRow = If(viewRows.Count > 0, viewRows(0), Nothing)
-                If _currentRow IsNot Nothing Then _currentRow._selected = True
-            End If
             PushCurrentAndSelection()
             UpdateGroupPanel()
             Table.Invalidate()
@@ -503,7 +519,7 @@ Namespace Telerik.WinControls.UI
 
         ''' <summary>Shows CurrentRow and the rows' IsSelected flags in the table.</summary>
         Private Sub PushCurrentAndSelection()
-            If Table.Columns.Count = 0 Then Return
+            If Table.Columns.Count = 0 OrElse _pending Then Return
             _syncing = True
             Try
                 Dim firstCol = FirstDisplayedColumn()

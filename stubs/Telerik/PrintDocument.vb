@@ -446,7 +446,7 @@ Namespace Telerik.WinControls.UI
             bar.Items.Add(_label)
             bar.Items.Add(">", Nothing, Sub() ShowPage(_index + 1))
             bar.Items.Add(New ToolStripSeparator())
-            bar.Items.Add("-", Nothing, Sub() SetZoom(_zoom / 1.25F))
+            bar.Items.Add(ChrW(&H2212), Nothing, Sub() SetZoom(_zoom / 1.25F))
             bar.Items.Add("+", Nothing, Sub() SetZoom(_zoom * 1.25F))
             bar.Items.Add(New ToolStripSeparator())
             bar.Items.Add("Close", Nothing, Sub() Close())
@@ -491,6 +491,7 @@ Namespace Telerik.WinControls.UI
 
         Protected Overrides Sub OnLoad(e As EventArgs)
             MyBase.OnLoad(e)
+            If Pages.Count > 0 Then _zoom = Math.Max(0.2F, (_panel.ClientSize.Width - 40.0F) / Pages(0).Width)
             ShowPage(0)
         End Sub
 
