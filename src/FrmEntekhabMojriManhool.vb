@@ -103,7 +103,7 @@ Public Class FrmEntekhabMojriManhool
         ' four separators.
         FrmDastourManhoolMap.MojriManhool_Name = DrpManategh.Text & "/" & DrpNavahi.Text & "/" & DrpSherkat.Text & "/" & DrpPersonal.Text & "/" & DrpGajet.Text
         FrmDastourManhoolMap.ProfileManhool_ID = DrpPersonal.SelectedValue
-        FrmDastourManhoolMap.GajetManhool_ID = Gajet_ID
+        FrmDastourManhoolMap.GajetManhool_ID = DrpGajet.SelectedValue
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

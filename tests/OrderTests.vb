@@ -1,0 +1,252 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Issuing work orders from the ribbon: today's orders, future orders, orders for manholes picked
+''' on the map or typed, pipe operations, the general list, open orders and an executor's list.
+''' </summary>
+Public Class OrderTests
+    Implements IClassFixture(Of Database)
+    Private ReadOnly Db As Database
+    Private Shared Executor As Long, Tablet2 As Long, Faaliyat As Long
+
+    Public Sub New(db As Database)
+        Me.Db = db
+        If db.Query("select * from Gajet_Tbl where Gajet_Title=N'تبلت 2'").Rows.Count = 0 Then
+            db.Query("insert into Personal_Tbl (Fname, Lname, Username, Password, Vaziyat, Image_darad, Rahnamaye_ramze_obur, IsLockedOut, FailedPasswordAttemptCount) values (N'مجری', N'یک', N'mojri1', N'pw', 1, 0, N'', 0, 0)")
+            db.Query("insert into Profile_Tbl (Personal_ID, Nahiye_ID, Sherkat_ID) select Personal_ID, 1, 1 from Personal_Tbl where Username=N'mojri1'")
+            db.Query("insert into Gajet_Tbl (Gajet_Title) values (N'تبلت 2')")
+            db.Query("insert into Faaliyat_Tbl (Faaliyate_Title, Code_Hamahangsazi, Tedade_Akse_Morede_niyaz) values (N'شستشو', N'10', 1)")
+            db.Query("insert into AmaliyatLoole_Tbl (AmaliyatLoole_Title, Code_Hamahangsazi) values (N'ویدئو متری', N'20')")
+            For i = 1 To 12
+                db.Query("insert into Vista_Tag_Tbl (Vista_Tag, PM_Code, Manategh_ID, Navahi_ID) values (@p0, @p1, 120, 1)", "TAG" & (1000 + i), "PM" & (1000 + i))
+            Next
+            For Each p In {"2001,PM1001,PM1002", "2002,PM1002,PM1003", "2003,PM1003,PM1004", "2004,PM1004,PM1005"}
+                Dim v = p.Split(","c)
+                db.Query("insert into JoinPipe_Manhool (OBJECTID, PMcode_Ebteda, PMCode_Enteha) values (@p0, @p1, @p2)", CLng(v(0)), v(1), v(2))
+            Next
+        End If
+        Executor = db.Query("select Profile_ID from Profile_Tbl p join Personal_Tbl s on p.Personal_ID=s.Personal_ID where s.Username=N'mojri1'").Rows(0)(0)
+        Tablet2 = db.Query("select Gajet_ID from Gajet_Tbl where Gajet_Title=N'تبلت 2'").Rows(0)(0)
+        Faaliyat = db.Query("select Faaliyat_ID from Faaliyat_Tbl where Faaliyate_Title=N'شستشو'").Rows(0)(0)
+        SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs", "ESRI", "sample"))
+    End Sub
+
+    ''' <summary>Persian date as the forms write it (yyyy/MM/dd), days from today.</summary>
+    Private Shared Function PersianDate(Optional days As Integer = 0) As String
+        Dim pc As New Globalization.PersianCalendar, d = Now.Date.AddDays(days)
+        Return pc.GetYear(d) & "/" & pc.GetMonth(d).ToString("00") & "/" & pc.GetDayOfMonth(d).ToString("00")
+    End Function
+
+    Private Shared Function Main() As MiveRa.FrmBazres
+        Dim m = MiveRa.My.MyProject.Forms.FrmBazres
+        If m.Current_Profile_ID = 0 Then
+            Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(f)
+                                                f.TxtUserName.Text = "admin"
+                                                f.TxtPassword.Text = "admin"
+                                                f.BtnLogin.PerformClick()
+                                            End Sub)
+            Assert.True(m.Fun_Login())
+        End If
+        Return m
+    End Function
+
+    Private Shared Failure As Exception
+
+    ''' <summary>Ui.OnDialog whose failure closes the open windows and is thrown by Check.</summary>
+    Private Shared Sub Handle(Of T As Form)(handler As Action(Of T))
+        Ui.OnDialog(Of T)(Sub(f)
+                              Try
+                                  handler(f)
+                              Catch ex As Exception
+                                  If Failure Is Nothing Then Failure = New Exception(GetType(T).Name & ": " & ex.Message & " | " & String.Join(" | ", Ui.Messages), ex)
+                                  For Each o In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                                      If TypeOf o IsNot MiveRa.FrmBazres Then o.Close()
+                                  Next
+                              End Try
+                          End Sub)
+    End Sub
+
+    Private Shared Sub Check()
+        Dim f = Failure
+        Failure = Nothing
+        If f IsNot Nothing Then Throw f
+    End Sub
+
+    Private Shared Sub Pick(p As Telerik.WinControls.UI.RadDropDownList, value As Long)
+        p.SelectedValue = value
+        Assert.Equal(value, CLng(p.SelectedValue))
+    End Sub
+
+    ''' <summary>Picks the executor and the second tablet in one of the executor pickers and confirms.</summary>
+    Private Shared Sub Pick_Executor(personal As Telerik.WinControls.UI.RadDropDownList, gajet As Telerik.WinControls.UI.RadDropDownList, ok As Telerik.WinControls.UI.RadButton)
+        Pick(personal, Executor)
+        Pick(gajet, Tablet2)
+        ok.PerformClick()
+    End Sub
+
+    ''' <summary>A user's right click on a grid cell (mouse down and up on it), as the grid gets it.</summary>
+    Private Shared Sub Right_Click(grid As Telerik.WinControls.UI.RadGridView, row As Integer, col As Integer)
+        Dim table = CType(grid.GetType().GetField("Table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), DataGridView)
+        Dim r = table.GetCellDisplayRectangle(col, row, False)
+        Dim args As New MouseEventArgs(MouseButtons.Right, 1, r.X + 3, r.Y + 3, 0)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {args})
+        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {args})
+    End Sub
+
+    ''' <summary>Selects on the map with a circle round a map point, through the form's own polygon selection.</summary>
+    Private Shared Sub Select_On_Map(f As Form, x As Double, y As Double, r As Double)
+        Dim map = CType(f.GetType().GetProperty("axMapControl1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ESRI.ArcGIS.Controls.AxMapControl)
+        Dim c As New ESRI.ArcGIS.Geometry.Point
+        c.PutCoords(x, y)
+        f.GetType().GetMethod("SelectFeaturesPolygon", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {map.Map, c.Buffer(r)})
+    End Sub
+
+    Private Function Orders(pm As String) As DataTable
+        Return Db.Query("select * from Dastour_Tbl where PM_Code=@p0 order by ID_Sort", pm)
+    End Function
+
+    <Fact>
+    Public Sub Map_order_for_two_map_manholes_and_one_typed_reaches_the_executors_list()
+        Dim listed As New List(Of String)
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDastourManhoolMap)(
+                       Sub(f)
+                           Handle(Of MiveRa.FrmEntekhabMojriManhool)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
+                           f.BtnEntekhabeKarmand.PerformClick()
+                           Handle(Of MiveRa.FrmEntekhabManhoolAsMap)(
+                               Sub(p)
+                                   Select_On_Map(p, 535050, 3950000, 70)
+                                   p.TxtPMCode.Text = "PM1010"
+                                   p.BtnAmaliyateManhool_TblInsert.PerformClick()
+                                   p.BtnAmaliyateManhoolSabt.PerformClick()
+                               End Sub)
+                           f.BtnAmaliyateManhool_TblInsert.PerformClick()
+                           Assert.Equal(3, f.GridViewAmaliyateManhool_Tbl.Rows.Count)
+                           f.BtnAmaliyateLooleSabt.PerformClick()
+                           Handle(Of MiveRa.FrmNamayeshDastouratPersonel)(
+                               Sub(n)
+                                   For Each r In n.GridDasturat.Rows
+                                       listed.Add(r.Cells("column6").Value.ToString & "/" & r.Cells("column4").Value.ToString & "/" & r.Cells("column5").Value.ToString & "/" & r.Cells("Tarikhe_Sodour").Value.ToString)
+                                   Next
+                                   n.Close()
+                               End Sub)
+                           f.RadButton1.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement40.PerformClick()
+               End Sub)
+        Check()
+        Assert.Contains(Ui.Messages, Function(s) s.StartsWith("3 "))
+        Assert.Equal({"PM1001", "PM1002", "PM1010"}.Select(Function(pm) pm & "/مجری یک/تبلت 2/" & PersianDate()), listed.OrderBy(Function(s) s))
+        For Each pm In {"PM1001", "PM1002", "PM1010"}
+            Dim o = Orders(pm).Rows(0)
+            Assert.Equal(Executor, CLng(o("Profile_ID")))
+            Assert.Equal(Tablet2, CLng(o("Gajet_ID")))
+            Assert.Equal(PersianDate(), o("Tarikhe_Sodour"))
+            Assert.Equal("TAG" & pm.Substring(2), o("Vista_Tag"))
+            Assert.Equal(1, CInt(o("Vaziyat")))
+        Next
+        Assert.Equal(1, Db.Query("select * from Molahezat_Tbl where Profile_ID=@p0 and Gajet_ID=@p1 and Tarikhe_Sodour=@p2", Executor, Tablet2, PersianDate()).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Todays_order_from_a_typed_code_with_its_day_settings()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDaturKar_2)(
+                       Sub(f)
+                           Handle(Of MiveRa.FrmEntekhabeMojri)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
+                           f.BtnEntekhabeKarmand.PerformClick()
+                           Pick(f.DrpFaaliyat, Faaliyat)
+                           f.TxtPMcode.Text = "PM1003"
+                           Dim before = f.GridDasturat.Rows.Count
+                           f.BtnAdd_DastureAmal.PerformClick()
+                           Assert.Equal(before + 1, f.GridDasturat.Rows.Count)
+                           f.Chk_BetartibAnjamShavad.Checked = True
+                           f.BtnUpdateMolahezat.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement5.PerformClick()
+               End Sub)
+        Check()
+        Dim o = Orders("PM1003").Rows(0)
+        Assert.Equal(Executor, CLng(o("Profile_ID")))
+        Assert.Equal(Tablet2, CLng(o("Gajet_ID")))
+        Assert.Equal(Faaliyat, CLng(o("Faaliyat_ID")))
+        Assert.Equal(PersianDate(), o("Tarikhe_Sodour"))
+        Assert.Equal("TAG1003", o("Vista_Tag"))
+        Dim mol = Db.Query("select * from Molahezat_Tbl where Profile_ID=@p0 and Gajet_ID=@p1 and Tarikhe_Sodour=@p2", Executor, Tablet2, PersianDate())
+        Assert.True(CBool(mol.Rows(0)("Bayad_Poshte_Sareham_Ejrashavad")))
+    End Sub
+
+    <Fact>
+    Public Sub Future_order_is_issued_for_the_chosen_day_and_a_past_day_is_refused()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDastourKarModatdar)(
+                       Sub(f)
+                           Handle(Of MiveRa.FrmEntekhabeMojri)(
+                               Sub(p)
+                                   p.MaskedTextBox1.Text = PersianDate(-1)
+                                   p.RadButton1.PerformClick()
+                                   p.MaskedTextBox1.Text = PersianDate(3)
+                                   Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1)
+                               End Sub)
+                           f.BtnEntekhabeKarmand.PerformClick()
+                           Pick(f.DrpFaaliyat, Faaliyat)
+                           f.TxtPMcode.Text = "PM1006"
+                           f.BtnAdd_DastureAmal.PerformClick()
+                           Assert.Equal(1, f.GridDasturat.Rows.Count)
+                           f.Chk_EjazeyeSodourDarad.Checked = True
+                           f.BtnUpdateMolahezat.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement38.PerformClick()
+               End Sub)
+        Check()
+        Assert.Contains(Ui.Messages, Function(s) s.StartsWith("تاریخ قبل از تاریخ روز"))
+        Dim o = Orders("PM1006").Rows(0)
+        Assert.Equal(PersianDate(3), o("Tarikhe_Sodour"))
+        Assert.Equal(Tablet2, CLng(o("Gajet_ID")))
+        Dim mol = Db.Query("select * from Molahezat_Tbl where Profile_ID=@p0 and Tarikhe_Sodour=@p1", Executor, PersianDate(3))
+        Assert.True(CBool(mol.Rows(0)("Ejaze_Ejafekardan_darad")))
+    End Sub
+
+    <Fact>
+    Public Sub Pipe_operation_for_pipes_picked_on_the_map_and_typed()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmAmaliyateLooleSabt)(
+                       Sub(f)
+                           Handle(Of MiveRa.FrmEntekhabMojriloole)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
+                           f.BtnEntekhabeKarmand.PerformClick()
+                           Handle(Of MiveRa.FrmEntekhabeLoole)(
+                               Sub(p)
+                                   Select_On_Map(p, 535050, 3950000, 20)
+                                   p.TxtPMCodeEbteda.Text = "PM1004"
+                                   p.TxtPMCodeEnteha.Text = "PM1003"
+                                   p.BtnAmaliyateLoole_TblInsert.PerformClick()
+                                   p.BtnAmaliyateLooleSabt.PerformClick()
+                               End Sub)
+                           f.BtnAmaliyateLoole_TblInsert.PerformClick()
+                           f.TxtAmaliyateLoole_Tozih.Text = "آزمون"
+                           f.BtnAmaliyateLooleSabt.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement33.PerformClick()
+               End Sub)
+        Check()
+        Dim rows = Db.Query("select * from AmaliyatLooleSabt_Tbl order by PM_Ebteda")
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Equal("PM1001", rows.Rows(0)("PM_Ebteda"))
+        Assert.Equal("PM1003", rows.Rows(1)("PM_Ebteda"))
+        Assert.Equal(PersianDate(), rows.Rows(0)("Tarikh"))
+        Assert.Equal(Executor, CLng(rows.Rows(0)("Sader_Konande_Personal_ID")))
+    End Sub
+End Class
