@@ -415,7 +415,7 @@ Partial Class FrmDasturKar_Koli
         Me.ToolStripMenuItem02.Name = "ToolStripMenuItem02"
         Me.ToolStripMenuItem02.Size = New System.Drawing.Size(156, 22)
         Me.ToolStripMenuItem02.Text = "صدور دستور کار"
-        Me.ToolStripMenuItem02.Visible = False
+        Me.ToolStripMenuItem02.Visible = True
         '
         'ToolStripMenuItemExcelExport
         '

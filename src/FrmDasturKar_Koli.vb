@@ -442,7 +442,7 @@ Partial Public Class FrmDasturKar_Koli
                 ' A selected row without a tag is reported and skipped. The dialog still opens,
                 ' even when no rows were added to it.
                 If Not Vista_Tag_id = "" Then
-                    words = New String(1) {Vista_Tag_id, GridDasturat.Rows(i).Cells(6).Value.ToString}
+                    words = New String(2) {Vista_Tag_id, GridDasturat.Rows(i).Cells(6).Value.ToString, ""}
 
                     FrmDastourManhoolMap.GridViewAmaliyateManhool_Tbl.Rows.Add(words)
                 Else

@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' on the map or typed, pipe operations, the general list, open orders and an executor's list.
 ''' </summary>
 Public Class OrderTests
-    Implements IClassFixture(Of Database)
+    Implements IClassFixture(Of Database), IDisposable
     Private ReadOnly Db As Database
     Private Shared Executor As Long, Tablet2 As Long, Faaliyat As Long
 
@@ -38,9 +38,20 @@ Public Class OrderTests
         Return pc.GetYear(d) & "/" & pc.GetMonth(d).ToString("00") & "/" & pc.GetDayOfMonth(d).ToString("00")
     End Function
 
-    Private Shared Function Main() As MiveRa.FrmBazres
+    Private Shared LoggedIn As Database
+
+    ''' <summary>The main window (and its ACL's connection) is not left to the next class's database.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub() MiveRa.My.MyProject.Forms.FrmBazres = Nothing)
+        LoggedIn = Nothing
+    End Sub
+
+    ''' <summary>The main window, logged in as admin on this class's database.</summary>
+    Private Function Main() As MiveRa.FrmBazres
+        If LoggedIn IsNot Db Then MiveRa.My.MyProject.Forms.FrmBazres = Nothing
         Dim m = MiveRa.My.MyProject.Forms.FrmBazres
-        If m.Current_Profile_ID = 0 Then
+        If LoggedIn IsNot Db Then
+            LoggedIn = Db
             Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(f)
                                                 f.TxtUserName.Text = "admin"
                                                 f.TxtPassword.Text = "admin"
@@ -88,7 +99,10 @@ Public Class OrderTests
     ''' <summary>A user's right click on a grid cell (mouse down and up on it), as the grid gets it.</summary>
     Private Shared Sub Right_Click(grid As Telerik.WinControls.UI.RadGridView, row As Integer, col As Integer)
         Dim table = CType(grid.GetType().GetField("Table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), DataGridView)
-        Dim r = table.GetCellDisplayRectangle(col, row, False)
+        Application.DoEvents()
+        ' the rows the grid adds on top (the count summary) come before the data rows
+        Dim r = table.GetCellDisplayRectangle(col, row + table.RowCount - grid.Rows.Count, False)
+        Assert.False(r.IsEmpty)
         Dim args As New MouseEventArgs(MouseButtons.Right, 1, r.X + 3, r.Y + 3, 0)
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {args})
         GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {args})
@@ -248,5 +262,101 @@ Public Class OrderTests
         Assert.Equal("PM1003", rows.Rows(1)("PM_Ebteda"))
         Assert.Equal(PersianDate(), rows.Rows(0)("Tarikh"))
         Assert.Equal(Executor, CLng(rows.Rows(0)("Sader_Konande_Personal_ID")))
+    End Sub
+    ''' <summary>An order as a form issued it, for the list windows to show.</summary>
+    Private Function Seed_Order(pm As String, day As String, vaziyat As Integer) As Guid
+        Dim id = Guid.NewGuid()
+        Db.Query("insert into Dastour_Tbl (Dastour_ID, Faaliyat_ID, Sader_Konande_Personal_ID, Profile_ID, Tarikhe_Sodour, Saate_Sodour, Gajet_ID, Noe_Dastour, PM_Code, Vista_Tag, Vaziyat) values (@p0, @p1, 1, @p2, @p3, '9:5', @p4, 1, @p5, @p6, @p7)",
+                 id, Faaliyat, Executor, day, Tablet2, pm, "TAG" & pm.Substring(2), vaziyat)
+        Return id
+    End Function
+
+    Private Shared Function Row_Of(grid As Telerik.WinControls.UI.RadGridView, pm As String) As Integer
+        For i = 0 To grid.Rows.Count - 1
+            If grid.Rows(i).Cells(6).Value.ToString = pm Then Return i
+        Next
+        Throw New Exception(pm & " is not listed")
+    End Function
+
+    <Fact>
+    Public Sub General_list_deletes_through_its_row_menu_and_re_issues_an_order()
+        Dim kept = Seed_Order("PM1007", PersianDate(10), 1)
+        Seed_Order("PM1008", PersianDate(11), 1)
+        Seed_Order("PM1009", PersianDate(11), 2)
+        Dim shown As Integer
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDasturKar_Koli)(
+                       Sub(f)
+                           f.MaskedTextBox1.Text = PersianDate(10)
+                           f.MaskedTextBox2.Text = PersianDate(11)
+                           f.BtnShow.PerformClick()
+                           shown = f.GridDasturat.Rows.Count
+                           Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1007"), 6)
+                           f.DeleteDastourToolStripMenuItem.PerformClick()
+                           Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1008"), 6)
+                           f.DeleteDastourToolStripMenuItem.PerformClick()
+                           Handle(Of MiveRa.FrmDastourManhoolMap)(
+                               Sub(d)
+                                   Handle(Of MiveRa.FrmEntekhabMojriManhool)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
+                                   d.BtnEntekhabeKarmand.PerformClick()
+                                   Assert.Equal(1, d.GridViewAmaliyateManhool_Tbl.Rows.Count)
+                                   d.BtnAmaliyateLooleSabt.PerformClick()
+                                   d.Close()
+                               End Sub)
+                           Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1008"), 6)
+                           f.ToolStripMenuItem02.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement14.PerformClick()
+               End Sub)
+        Check()
+        Assert.Equal(3, shown)
+        Assert.Equal(0, Orders("PM1007").Rows.Count)
+        Assert.Contains("این دستور امکان حذف ندارد", Ui.Messages)
+        Dim again = Orders("PM1008")
+        Assert.Equal(2, again.Rows.Count)
+        Assert.Equal(PersianDate(), again.Rows(1)("Tarikhe_Sodour"))
+        Assert.Equal(1, CInt(again.Rows(0)("Vaziyat")))
+        Assert.Contains(Ui.Messages, Function(s) s.StartsWith("1 "))
+    End Sub
+
+    <Fact>
+    Public Sub Open_orders_are_re_issued_and_the_old_order_is_closed()
+        Dim old = Seed_Order("PM1011", PersianDate(12), 1)
+        Dim archive = Guid.NewGuid()
+        Db.Query("insert into Tbl_Join_Dastour (Archive_ID, Dastour_ID) values (@p0, @p1)", archive, old)
+        Seed_Order("PM1012", PersianDate(12), 2)
+        Dim shown As Integer
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDastooratAnjamNashode)(
+                       Sub(f)
+                           f.MaskedTextBox1.Text = PersianDate(12)
+                           f.MaskedTextBox2.Text = PersianDate(12)
+                           f.BtnShow.PerformClick()
+                           shown = f.GridDasturat.Rows.Count
+                           Handle(Of MiveRa.FrmDastourManhoolMap)(
+                               Sub(d)
+                                   Handle(Of MiveRa.FrmEntekhabMojriManhool)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
+                                   d.BtnEntekhabeKarmand.PerformClick()
+                                   d.BtnAmaliyateLooleSabt.PerformClick()
+                                   d.Close()
+                               End Sub)
+                           Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1011"), 6)
+                           f.ToolStripMenuItem02.PerformClick()
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement37.PerformClick()
+               End Sub)
+        Check()
+        Assert.Equal(1, shown)
+        Dim rows = Orders("PM1011")
+        Assert.Equal(3, CInt(rows.Rows(0)("Vaziyat")))
+        Assert.Equal(1, CInt(rows.Rows(1)("Vaziyat")))
+        Assert.Equal(Tablet2, CLng(rows.Rows(1)("Gajet_ID")))
+        Assert.Equal(rows.Rows(1)("Dastour_ID"), Db.Query("select Dastour_ID from Tbl_Join_Dastour where Archive_ID=@p0", archive).Rows(0)(0))
     End Sub
 End Class

@@ -311,6 +311,12 @@ Public Class Renderer
         Dim r As New List(Of String())
         For Each e In qs.SelectElements
             Dim se = TryCast(e, SelectScalarExpression)
+            Dim st = TryCast(e, SelectStarExpression)
+            If st IsNot Nothing AndAlso st.Qualifier IsNot Nothing Then
+                ' T.* gives T's own column names (SQLite may say "Vaziyat:1" after a nested join)
+                Dim cols = Sess.Db.Columns(st.Qualifier.Identifiers.Last().Value)
+                If cols.Count > 0 Then r.AddRange(cols.Select(Function(c) New String() {c, Nothing})) : Continue For
+            End If
             If se Is Nothing Then r.Add(Nothing) : Continue For
             Dim name As String = Nothing, type As String = Nothing
             Dim x = se.Expression
@@ -321,6 +327,9 @@ Public Class Renderer
                 name = se.ColumnName.Value
             ElseIf Not TypeOf x Is ColumnReferenceExpression Then
                 name = ""
+            ElseIf CType(x, ColumnReferenceExpression).ColumnType = ColumnType.Regular AndAlso CType(x, ColumnReferenceExpression).MultiPartIdentifier IsNot Nothing Then
+                ' SQL Server names an unaliased column by the column itself (SQLite may say "Vaziyat:1" after a nested join)
+                name = CType(x, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value
             End If
             If TypeOf x Is CastCall Then type = TypeText(CType(x, CastCall).DataType)
             If TypeOf x Is ConvertCall Then type = TypeText(CType(x, ConvertCall).DataType)
