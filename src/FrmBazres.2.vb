@@ -398,8 +398,31 @@ Partial Public Class FrmBazres
             MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
             Exit Sub
         End If
-        FrmDastourKarAyandeAsGozaresh.ShowDialog()
+        ' The special order window picks the executor, tablet, day (today or later) and activity of
+        ' an order; the future-order window then issues it for that choice.
+        Dim Today_Date As String = FrmDastourKarAyandeAsGozaresh.Create_Date()
+        FrmDastourKarAyandeAsGozaresh.Dastor_type = FrmDastourKarAyandeAsGozaresh.Enum_dastor_type.کلی
+        FrmDastourKarAyandeAsGozaresh.Tarikh_Dastoor_Mojri = Val(Strings.Left(Today_Date, 4) & Strings.Right(Strings.Left(Today_Date, 7), 2) & Strings.Right(Today_Date, 2))
+        FrmDastourKarAyandeAsGozaresh.MaskedTextBox1.Text = Today_Date
+        If FrmDastourKarAyandeAsGozaresh.ShowDialog() = DialogResult.OK Then
+            AddHandler FrmDastourKarModatdar.Load, AddressOf Dastour_Vizhe_Load
+            FrmDastourKarModatdar.ShowDialog()
+            FrmDastourKarModatdar.Dispose()
+        End If
         FrmDastourKarAyandeAsGozaresh.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Runs after the future-order window's own Load: it takes the executor and activity of the
+    ''' special order as its executor picker would.
+    ''' </summary>
+    Private Sub Dastour_Vizhe_Load(sender As Object, e As EventArgs)
+        FrmDastourKarModatdar.RadTextBox1.Text = FrmDastourKarModatdar.Mojri_Name
+        FrmDastourKarModatdar.BtnAdd_DastureAmal.Enabled = True
+        FrmDastourKarModatdar.TxtPMcode.Enabled = True
+        FrmDastourKarModatdar.DrpFaaliyat.Enabled = True
+        FrmDastourKarModatdar.DrpFaaliyat.SelectedValue = FrmDastourKarAyandeAsGozaresh.DrpFaaliyat.SelectedValue
+        FrmDastourKarModatdar.Select_My_Work()
     End Sub
 
     Private Sub RadButtonElement6_Click(sender As Object, e As EventArgs) Handles RadButtonElement6.Click

@@ -359,4 +359,35 @@ Public Class OrderTests
         Assert.Equal(Tablet2, CLng(rows.Rows(1)("Gajet_ID")))
         Assert.Equal(rows.Rows(1)("Dastour_ID"), Db.Query("select Dastour_ID from Tbl_Join_Dastour where Archive_ID=@p0", archive).Rows(0)(0))
     End Sub
+    <Fact>
+    Public Sub Special_order_picks_executor_day_and_activity_then_issues_it()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim m = Main()
+                   Handle(Of MiveRa.FrmDastourKarAyandeAsGozaresh)(
+                       Sub(p)
+                           p.MaskedTextBox1.Text = PersianDate(-2)
+                           p.RadButton1.PerformClick()
+                           p.MaskedTextBox1.Text = PersianDate(5)
+                           Pick(p.DrpFaaliyat, Faaliyat)
+                           Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1)
+                       End Sub)
+                   Handle(Of MiveRa.FrmDastourKarModatdar)(
+                       Sub(f)
+                           Assert.Contains("مجری یک", f.RadTextBox1.Text)
+                           f.TxtPMcode.Text = "PM1004"
+                           f.BtnAdd_DastureAmal.PerformClick()
+                           Assert.Equal(1, f.GridDasturat.Rows.Count)
+                           f.Close()
+                       End Sub)
+                   m.RadButtonElement15.PerformClick()
+               End Sub)
+        Check()
+        Assert.Contains(Ui.Messages, Function(s) s.StartsWith("تاریخ قبل از تاریخ روز"))
+        Dim o = Orders("PM1004").Rows(0)
+        Assert.Equal(PersianDate(5), o("Tarikhe_Sodour"))
+        Assert.Equal(Executor, CLng(o("Profile_ID")))
+        Assert.Equal(Tablet2, CLng(o("Gajet_ID")))
+        Assert.Equal(Faaliyat, CLng(o("Faaliyat_ID")))
+    End Sub
 End Class
