@@ -221,7 +221,7 @@ Public Class FrmAdminExportDastour
             File.Move(Application.StartupPath & "\temp_export_import\Tablet\vista.Export", Application.StartupPath & "\temp_export_import\Tablet\vista.Export")
 
             Try
-                Dim mypassword As String = "ENCRYPTION_PASSWORD_PLACEHOLDER"
+                Dim mypassword As String = "YOUR_ENCRYPTION_PASSWORD"
                 Dim en As EncryptDecrypt.MyEncryptor = New EncryptDecrypt.MyEncryptor(mypassword)
                 ' The output name carries today's Persian date, e.g.
                 ' vistaDastourEblagh1396_01_05.Export. An error here is shown, then the work

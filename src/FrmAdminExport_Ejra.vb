@@ -312,7 +312,7 @@ Public Class FrmAdminExport_Ejra
             Dim strFormathhmm2 As String
             strFormathhmm2 = "HH:mm"
             Try
-                Dim Crypt_key As String = "YOUR_ENCRYPTION_KEY"
+                Dim Crypt_key As String = "YOUR_ENCRYPTION_PASSWORD"
                 Dim Enc As New EncryptDecrypt.MyEncryptor(Crypt_key)
                 ' The output name is the Persian date and the local time with separators removed,
                 ' then a space, the archive ID and "vista.ExServer". For 1396/05/03 at 14:07 it
@@ -351,7 +351,7 @@ Public Class FrmAdminExport_Ejra
             Dim strFormathhmm2 As String
             strFormathhmm2 = "HH:mm"
             Try
-                Dim Crypt_key As String = "YOUR_ENCRYPTION_KEY"
+                Dim Crypt_key As String = "YOUR_ENCRYPTION_PASSWORD"
                 Dim Enc As New EncryptDecrypt.MyEncryptor(Crypt_key)
                 Enc.Encrypt(Application.StartupPath + "\File_Send_Server\vista" + MyGuid.ToString + ".Export", Application.StartupPath + "\File_Send_Server\" + Strings.Left(Create_Date(), 4) + Strings.Right(Strings.Left(Create_Date(), 7), 2) + Strings.Right(Create_Date(), 2) + Strings.Right("00" + Strings.Left(CurrTimeHHmm2.ToString(strFormathhmm2), 2), 2) + Strings.Right("00" + CurrTimeHHmm2.ToString(strFormathhmm2), 2) + " " + Archive_ID.ToString + "vista" + ".ExServer")
             Catch ex2 As Exception

@@ -893,7 +893,7 @@ Public Class FrmSampashi_Shostesho
             Try
                 ''''''''''''''''''
                 Dim sSecretKey As String
-                sSecretKey = "<SECRET_KEY>"
+                sSecretKey = "YOUR_ENCRYPTION_PASSWORD"
                 Dim EncptObject As EncryptDecrypt.MyEncryptor = New EncryptDecrypt.MyEncryptor(sSecretKey)
                 ' The output name starts with the Persian date and time, then the archive GUID.
                 ' For example, date "1394/02/02" and time "14:23" give "139402021423
