@@ -278,7 +278,7 @@ Public Class FrmAdminExport_Ejra
                     Debugger.Break()
                 End If
                 Dim PathFile As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
-                My.Computer.FileSystem.CopyFile(Application.StartupPath + "\Files\" + Arr_Image_Index(i).ToString + ".jpg", Application.StartupPath + "\File_Send_Server\export\File\" + Filename + ".jpg", True)
+                My.Computer.FileSystem.CopyFile(PathFile + "\Files\" + Arr_Image_Index(i).ToString + ".jpg", Application.StartupPath + "\File_Send_Server\export\File\" + Filename + ".jpg", True)
                 id = New Guid(Filename)
                 ' Photo IDs are numbered from 1 in list order.
                 Min_Index = i + 1
