@@ -138,6 +138,34 @@ Public Class ExchangeTests
     End Sub
 
     <Fact>
+    Public Sub Tablet_order_package_is_unpacked_on_the_tablet_up_to_its_Jet_step()
+        ' The package FrmAdminExportDastour writes: exportvista.mdb at the root of the zip.
+        Dim folder = Path.Combine(Work, "Export_tablet")
+        Directory.CreateDirectory(folder)
+        Dim mdb(511) As Byte
+        Call New Random(5).NextBytes(mdb)
+        File.WriteAllBytes(Path.Combine(folder, "exportvista.mdb"), mdb)
+        ZipFile.CreateFromDirectory(folder, Path.Combine(Work, "vista.zip"))
+        Dim package = Path.Combine(Work, "vistaDastourEblagh1404_01_01.Export")
+        Call New EncryptDecrypt.MyEncryptor("YOUR_ENCRYPTION_PASSWORD").Encrypt(Path.Combine(Work, "vista.zip"), package)
+        Ui.Run(Sub()
+                   Login()
+                   Dim f = MiveRa.My.MyProject.Forms.FrmExport
+                   f.Show()
+                   Try
+                       f.OpenFileDialog1.FileName = package
+                       AnswerFileDialog()
+                       f.RadButton1.PerformClick()
+                   Finally
+                       f.Close()
+                   End Try
+               End Sub)
+        Assert.Equal({"بروز مشکل هنگام بارگیری اطلاعات"}, Ui.Messages)
+        Assert.Equal(mdb, File.ReadAllBytes(Path.Combine(Start, "temp_export_import", "import", "tablet", "exportvista.mdb")))
+        Assert.False(File.Exists(Path.Combine(Start, "temp_export_import", "import", "tablet", "im.vista")))
+    End Sub
+
+    <Fact>
     Public Sub Tablet_order_windows_run_to_their_Jet_step()
         File.WriteAllBytes(Path.Combine(Start, "exportvista.mdb"), {7, 7, 7})
         Dim ejra As String = Nothing
