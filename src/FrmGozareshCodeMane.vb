@@ -543,4 +543,16 @@ Public Class FrmGozareshCodeMane
         End If
     End Sub
 
+    Private Sub ToolStripMenuItemHTMLExport_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItemHTMLExport.Click
+        Dim dlg As New SaveFileDialog()
+        dlg.Filter = "HTML (*.Html)|*.html"
+
+        If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            Dim exporter As New Telerik.WinControls.UI.Export.ExportToHTML(RadGridView2)
+            exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.ExportAll
+            exporter.RunExport(dlg.FileName)
+            MsgBox("گزارش با موفقیت تهیه شد")
+        End If
+    End Sub
+
 End Class

@@ -615,8 +615,9 @@ Public Class FrmGozareshParakandegi_Zaman
                 Cmd_grid.CommandType = CommandType.Text
                 Cmd_grid.Connection = Cnn_grid
 
-                Cmd_grid.CommandText = "UPDATE Archive_Tbl SET Nazer=N'تایید ناظر',TozihNazer = N'' WHERE Archive_ID=@Archive_ID"
+                Cmd_grid.CommandText = "UPDATE Archive_Tbl SET Nazer=N'تایید ناظر',TozihNazer = N'',PersonalIDNazer=@PersonalIDNazer WHERE Archive_ID=@Archive_ID"
                 Cmd_grid.Parameters.Add("@Archive_ID", SqlDbType.UniqueIdentifier).Value = Archive_id
+                Cmd_grid.Parameters.Add("@PersonalIDNazer", SqlDbType.BigInt).Value = FrmBazres.Current_Personal_ID
 
                 Cmd_grid.ExecuteNonQuery()
 
@@ -672,8 +673,9 @@ Public Class FrmGozareshParakandegi_Zaman
                     Cmd_grid.CommandType = CommandType.Text
                     Cmd_grid.Connection = Cnn_grid
 
-                    Cmd_grid.CommandText = "UPDATE Archive_Tbl SET Nazer=N'عدم تایید ناظر',TozihNazer=@TozihNazer WHERE Archive_ID=@Archive_ID"
+                    Cmd_grid.CommandText = "UPDATE Archive_Tbl SET Nazer=N'عدم تایید ناظر',TozihNazer=@TozihNazer,PersonalIDNazer=@PersonalIDNazer WHERE Archive_ID=@Archive_ID"
                     Cmd_grid.Parameters.Add("@Archive_ID", SqlDbType.UniqueIdentifier).Value = Archive_id
+                    Cmd_grid.Parameters.Add("@PersonalIDNazer", SqlDbType.BigInt).Value = FrmBazres.Current_Personal_ID
                     ' The parameter size is 255, so a longer reason is cut to 255 characters when
                     ' sent.
                     Cmd_grid.Parameters.Add("@TozihNazer", SqlDbType.NVarChar, 255).Value = Tozih
