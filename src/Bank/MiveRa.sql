@@ -455,7 +455,8 @@ INNER JOIN Faaliyat_Tbl ON Dastour_Tbl.Faaliyat_ID = Faaliyat_Tbl.Faaliyat_ID
 WHERE Archive_Tbl.Type = 0
 GO
 
--- State of the monitored manholes: one row per executed field with its score (Nomre).
+-- State of the monitored manholes: the latest executed record of each manhole in the monitoring
+-- activity (38, which its reports pivot on), one row per field with its score (Nomre).
 CREATE VIEW View_AkharinVaziyatPeymayesh AS
 SELECT Field_Value_Tbl.Value, Archive_Tbl.Archive_ID, Faaliyat_Fields_Tbl.Field, Code_Mane_Tbl.Mane_Title, Dastour_Tbl.PM_Code,
        Dastour_Tbl.Tarikhe_Sodour, Dastour_Tbl.Faaliyat_ID, Archive_Tbl.Saate_Ejra_Start, Archive_Tbl.Tarikhe_Ejra_Start, Dastour_Tbl.ID_Sort,
@@ -474,7 +475,10 @@ LEFT OUTER JOIN Nahiye_Tbl ON Vista_Tag_Tbl.Navahi_ID = Nahiye_Tbl.Nahiye_ID
 LEFT OUTER JOIN Profile_Tbl ON Dastour_Tbl.Profile_ID = Profile_Tbl.Profile_ID
 LEFT OUTER JOIN Personal_Tbl AS Mojri_Tbl ON Profile_Tbl.Personal_ID = Mojri_Tbl.Personal_ID
 LEFT OUTER JOIN Personal_Tbl AS Nazer_Tbl ON Archive_Tbl.PersonalIDNazer = Nazer_Tbl.Personal_ID
-WHERE Archive_Tbl.Type = 0
+WHERE Archive_Tbl.Type = 0 AND Dastour_Tbl.Faaliyat_ID = 38
+  AND Dastour_Tbl.ID_Sort = (SELECT MAX(Last_Tbl.ID_Sort) FROM Dastour_Tbl AS Last_Tbl
+                             INNER JOIN Archive_Tbl AS Last_Archive ON Last_Archive.Dastour_ID = Last_Tbl.Dastour_ID
+                             WHERE Last_Archive.Type = 0 AND Last_Tbl.Faaliyat_ID = 38 AND Last_Tbl.PM_Code = Dastour_Tbl.PM_Code)
 GO
 
 -- Manhole scores: one row per executed record, Emtiyaz = sum of the scores of the fields answered '1'.
