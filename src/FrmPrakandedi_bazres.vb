@@ -61,14 +61,15 @@ Public Class FrmPrakandedi_bazres
             Cmd1.CommandType = CommandType.Text
             Cmd1.Connection = Cnn1
             FieldName = Create_Fields(Faaliyat_id)
-            ' Only the exact text "ALL Area" drops the Navahi_ID filter; any other value limits
-            ' rows to the current district.
+            ' Only the exact text "ALL Area" drops the Navahi_ID filter for the region's (every
+            ' region's for 120); any other value limits rows to the current district.
             If FrmBazres.Current_Navahi_title = "ALL Area" Then
                 ' The PIVOT column list cannot be passed as a parameter, so FieldName is spliced
                 ' in as text; Create_Fields brackets each name and doubles "]" for that reason. If
                 ' FieldName is empty the statement fails and the catch below shows the error.
-                Cmd1.CommandText = "SELECT Archive_id as 'کد آرشیو' ,Faaliyate_Title as 'عنوان فعالیت' ,PM_Code as 'کد pm' ,Mantaghe_Title as 'منطقه',Nahiye_Title as 'ناحیه',Tarikhe_Sodour as 'تاریخ' ,  Saate_Ejra_Start as 'ساعت شروع'  ," & FieldName & " FROM (SELECT *          FROM View_ValueGrid  WHERE Faaliyat_ID=@Faaliyat_ID   ) as sq      PIVOT (        MIN(Value)        FOR Field IN (" & FieldName & ")           ) as p   order by ID_Sort"
+                Cmd1.CommandText = "SELECT Archive_id as 'کد آرشیو' ,Faaliyate_Title as 'عنوان فعالیت' ,PM_Code as 'کد pm' ,Mantaghe_Title as 'منطقه',Nahiye_Title as 'ناحیه',Tarikhe_Sodour as 'تاریخ' ,  Saate_Ejra_Start as 'ساعت شروع'  ," & FieldName & " FROM (SELECT *          FROM View_ValueGrid  WHERE Faaliyat_ID=@Faaliyat_ID and (@Mantaghe_ID = 120 or Manategh_ID=@Mantaghe_ID)  ) as sq      PIVOT (        MIN(Value)        FOR Field IN (" & FieldName & ")           ) as p   order by ID_Sort"
                 Cmd1.Parameters.Add("@Faaliyat_ID", SqlDbType.BigInt).Value = Faaliyat_id
+                Cmd1.Parameters.Add("@Mantaghe_ID", SqlDbType.BigInt).Value = FrmBazres.Current_Manategh_ID
             Else
                 ' Column order matters: Archive_id must stay at index 0 and PM_Code at index 2,
                 ' because multiselection and the double-click handler read cells by position.

@@ -106,16 +106,17 @@ Public Class ReportDastourKar
             ' comparing.
             cmd.CommandTimeout = 300
 
-            ' "ALL Area" skips the region filter. Any other value limits rows to
+            ' "ALL Area" limits rows to the region (none for region 120). Any other value limits rows to
             ' FrmBazres.Current_Navahi_ID.
             If My.Forms.FrmBazres.Current_Navahi_title = "ALL Area" Then
 
                 ' The Persian column aliases become the grid headers and the printed headers.
-                cmd.CommandText = "SELECT Faaliyat_Tbl.Faaliyate_Title as 'شرح دستور', dbo.Personal_Tbl.Fname + ' ' + dbo.Personal_Tbl.Lname AS 'نام مجری', Dastour_Tbl.PM_Code AS 'کد PM', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ شروع', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ پایان', dbo.Sherkat_Tbl.Sherkat_Title  as 'عنوان شرکت', dbo.Mantaghe_Tbl.Mantaghe_Title as 'منطقه', dbo.Nahiye_Tbl.Nahiye_Title as 'ناحیه' FROM            dbo.Nahiye_Tbl INNER JOIN  dbo.Vista_Tag_Tbl INNER JOIN  dbo.Profile_Tbl INNER JOIN   dbo.Personal_Tbl ON dbo.Profile_Tbl.Personal_ID = dbo.Personal_Tbl.Personal_ID INNER JOIN  dbo.Gajet_Tbl INNER JOIN  dbo.Dastour_Tbl ON dbo.Gajet_Tbl.Gajet_ID = dbo.Dastour_Tbl.Gajet_ID INNER JOIN   dbo.Faaliyat_Tbl ON dbo.Dastour_Tbl.Faaliyat_ID = dbo.Faaliyat_Tbl.Faaliyat_ID ON dbo.Profile_Tbl.Profile_ID = dbo.Dastour_Tbl.Profile_ID INNER JOIN dbo.Sherkat_Tbl ON dbo.Profile_Tbl.Sherkat_ID = dbo.Sherkat_Tbl.Sherkat_ID ON dbo.Vista_Tag_Tbl.PM_Code = dbo.Dastour_Tbl.PM_Code INNER JOIN  dbo.Mantaghe_Tbl ON dbo.Vista_Tag_Tbl.Manategh_ID = dbo.Mantaghe_Tbl.Mantaghe_ID ON dbo.Nahiye_Tbl.Nahiye_ID = dbo.Vista_Tag_Tbl.Navahi_ID WHERE        (left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) >= @Tarikhe_Sodour1 and left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) <= @Tarikhe_Sodour2 and  Dastour_Tbl.Faaliyat_ID=@Faaliyat_ID) order by Dastour_Tbl.ID_Sort"
+                cmd.CommandText = "SELECT Faaliyat_Tbl.Faaliyate_Title as 'شرح دستور', dbo.Personal_Tbl.Fname + ' ' + dbo.Personal_Tbl.Lname AS 'نام مجری', Dastour_Tbl.PM_Code AS 'کد PM', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ شروع', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ پایان', dbo.Sherkat_Tbl.Sherkat_Title  as 'عنوان شرکت', dbo.Mantaghe_Tbl.Mantaghe_Title as 'منطقه', dbo.Nahiye_Tbl.Nahiye_Title as 'ناحیه' FROM            dbo.Nahiye_Tbl INNER JOIN  dbo.Vista_Tag_Tbl INNER JOIN  dbo.Profile_Tbl INNER JOIN   dbo.Personal_Tbl ON dbo.Profile_Tbl.Personal_ID = dbo.Personal_Tbl.Personal_ID INNER JOIN  dbo.Gajet_Tbl INNER JOIN  dbo.Dastour_Tbl ON dbo.Gajet_Tbl.Gajet_ID = dbo.Dastour_Tbl.Gajet_ID INNER JOIN   dbo.Faaliyat_Tbl ON dbo.Dastour_Tbl.Faaliyat_ID = dbo.Faaliyat_Tbl.Faaliyat_ID ON dbo.Profile_Tbl.Profile_ID = dbo.Dastour_Tbl.Profile_ID INNER JOIN dbo.Sherkat_Tbl ON dbo.Profile_Tbl.Sherkat_ID = dbo.Sherkat_Tbl.Sherkat_ID ON dbo.Vista_Tag_Tbl.PM_Code = dbo.Dastour_Tbl.PM_Code INNER JOIN  dbo.Mantaghe_Tbl ON dbo.Vista_Tag_Tbl.Manategh_ID = dbo.Mantaghe_Tbl.Mantaghe_ID ON dbo.Nahiye_Tbl.Nahiye_ID = dbo.Vista_Tag_Tbl.Navahi_ID WHERE        (left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) >= @Tarikhe_Sodour1 and left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) <= @Tarikhe_Sodour2 and  Dastour_Tbl.Faaliyat_ID=@Faaliyat_ID and (@Mantaghe_ID = 120 or Vista_Tag_Tbl.Manategh_ID = @Mantaghe_ID)) order by Dastour_Tbl.ID_Sort"
 
                 cmd.Parameters.Add("@Tarikhe_Sodour1", SqlDbType.NVarChar).Value = date1
                 cmd.Parameters.Add("@Tarikhe_Sodour2", SqlDbType.NVarChar).Value = date2
                 cmd.Parameters.Add("@Faaliyat_ID", SqlDbType.BigInt).Value = Faaliyat_id
+                cmd.Parameters.Add("@Mantaghe_ID", SqlDbType.BigInt).Value = My.Forms.FrmBazres.Current_Manategh_ID
 
             Else
                 cmd.CommandText = "SELECT Faaliyat_Tbl.Faaliyate_Title as 'شرح دستور', dbo.Personal_Tbl.Fname + ' ' + dbo.Personal_Tbl.Lname AS 'نام مجری', Dastour_Tbl.PM_Code AS 'کد PM', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ شروع', Dastour_Tbl.Tarikhe_Sodour AS 'تاریخ پایان', dbo.Sherkat_Tbl.Sherkat_Title  as 'عنوان شرکت', dbo.Mantaghe_Tbl.Mantaghe_Title as 'منطقه', dbo.Nahiye_Tbl.Nahiye_Title as 'ناحیه' FROM         dbo.Nahiye_Tbl INNER JOIN  dbo.Vista_Tag_Tbl INNER JOIN  dbo.Profile_Tbl INNER JOIN   dbo.Personal_Tbl ON dbo.Profile_Tbl.Personal_ID = dbo.Personal_Tbl.Personal_ID INNER JOIN  dbo.Gajet_Tbl INNER JOIN  dbo.Dastour_Tbl ON dbo.Gajet_Tbl.Gajet_ID = dbo.Dastour_Tbl.Gajet_ID INNER JOIN   dbo.Faaliyat_Tbl ON dbo.Dastour_Tbl.Faaliyat_ID = dbo.Faaliyat_Tbl.Faaliyat_ID ON dbo.Profile_Tbl.Profile_ID = dbo.Dastour_Tbl.Profile_ID INNER JOIN dbo.Sherkat_Tbl ON dbo.Profile_Tbl.Sherkat_ID = dbo.Sherkat_Tbl.Sherkat_ID ON dbo.Vista_Tag_Tbl.PM_Code = dbo.Dastour_Tbl.PM_Code INNER JOIN  dbo.Mantaghe_Tbl ON dbo.Vista_Tag_Tbl.Manategh_ID = dbo.Mantaghe_Tbl.Mantaghe_ID ON dbo.Nahiye_Tbl.Nahiye_ID = dbo.Vista_Tag_Tbl.Navahi_ID WHERE        Navahi_ID = @Navahi_ID and (left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) >= @Tarikhe_Sodour1 and left(Dastour_Tbl.Tarikhe_Sodour,4)+right(left(Dastour_Tbl.Tarikhe_Sodour,7),2)+right(Dastour_Tbl.Tarikhe_Sodour,2) <= @Tarikhe_Sodour2 and  Dastour_Tbl.Faaliyat_ID=@Faaliyat_ID) order by Dastour_Tbl.ID_Sort"
@@ -280,9 +281,11 @@ Public Class ReportDastourKar
         PrintDoc1.AssociatedObject = RadGridView2
         ' FromFile throws if 01.jpg is not in the startup folder, and the file stays open while
         ' the image lives.
-        PrintDoc1.Logo = Drawing.Image.FromFile(Application.StartupPath & "\01.jpg")
+        PrintDoc1.Logo = Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "01.jpg"))
         ' The [Logo] token prints the image set in Logo in this header slot.
         PrintDoc1.RightHeader = "[Logo]"
+        ' MyPrintDocument draws every slot with its font; the left upper slot has no text here.
+        PrintDoc1.LeftUpperFont = New Font("B Mitra", 12)
 
         ' Label5 is hidden and AutoSize, so it serves as a text ruler. Give it exactly the font
         ' and text that will be printed, then read its Width into the matching Tool... property.

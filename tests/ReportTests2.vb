@@ -86,6 +86,15 @@ Public Class ReportTests2
         Return Enumerable.Range(0, grid.Rows.Count).Select(Function(i) CStr(grid.Rows(i).Cells(name).Value.ToString())).ToList()
     End Function
 
+    ''' <summary>A control of a form the test project can't name (private, or of a library it doesn't reference).</summary>
+    Private Shared Function Member(f As Object, name As String) As Object
+        Return f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f)
+    End Function
+
+    Private Shared Function Ys(series As Object) As IEnumerable(Of Double)
+        Return Enumerable.Cast(Of Object)(CType(series.Points, IEnumerable)).Select(Function(p) CDbl(p.YValues(0))).ToList()
+    End Function
+
     Private Shared Function Headers(grid As RadGridView) As List(Of String)
         Return Enumerable.Range(0, grid.Columns.Count).Select(Function(i) grid.Columns(i).HeaderText).ToList()
     End Function
@@ -196,6 +205,194 @@ Public Class ReportTests2
                    Scope(1, 3, "ALL Area")
                    FromRibbon(Of MiveRa.GozareshAkhrinVaziyat)(main.RadButtonElement52,
                        Sub(f) Assert.Equal({"PM1001"}, Column(f.RadGridView2, "کد pm")))
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub Statistics_sum_fields_per_zone_and_chart_a_clicked_column()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Scope(120, 1, "ALL Area")
+                   FromRibbon(Of MiveRa.GozareshAmari)(main.RadButtonElement54,
+                       Sub(f)
+                           Dim g = f.RadGridView2
+                           Assert.Equal(2, g.Rows.Count)
+                           Assert.Equal({"تعداد بازدید", "ترک", "رسوب"}, Headers(g).Skip(2))
+                           Dim r = Column(g, "ناحیه").IndexOf("ناحیه دو")
+                           Assert.Equal("1", g.Rows(r).Cells("تعداد بازدید").Value.ToString())
+                           Assert.Equal("1", g.Rows(r).Cells("ترک").Value.ToString())
+                           Assert.Equal("0", g.Rows(r).Cells("رسوب").Value.ToString())
+                           f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(0), g.Columns(3))})
+                           Assert.Equal({100.0, 100.0}, Ys(Member(f, "Chart1").Series(0)))
+                           Assert.Equal(2, Member(f, "Chart2").Series.Count)
+                           Assert.Equal({50.0, 50.0}, Ys(Member(f, "Chart3").Series(0)))
+                           Snap(f, "GozareshAmari")
+                       End Sub)
+                   Scope(1, 2, "ناحیه یک")
+                   FromRibbon(Of MiveRa.GozareshAmari)(main.RadButtonElement54,
+                       Sub(f) Assert.Equal({"ناحیه یک"}, Column(f.RadGridView2, "ناحیه")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Evaluation_ranks_reviewed_records_and_lists_their_defects()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Scope(120, 1, "ALL Area")
+                   FromRibbon(Of MiveRa.GozareshEmtiyaz)(main.RadButtonElement53,
+                       Sub(f)
+                           Dim g = f.RadGridView2
+                           Assert.Equal(4, g.Rows.Count)
+                           Assert.Equal("PM1001", g.Rows(0).Cells("کد PM").Value.ToString())
+                           Assert.Equal("8", g.Rows(0).Cells("امتیاز").Value.ToString())
+                           Dim r = Column(g, "عنوان کد مانع").IndexOf("درب قفل")
+                           g.CurrentRow = g.Rows(r)
+                           f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(r), g.Columns(0))})
+                           Dim d = f.RadGridView1
+                           Assert.Equal({"ترک", "درب قفل"}, Enumerable.Range(0, d.Rows.Count).Select(Function(i) d.Rows(i).Cells(0).Value.ToString()).OrderBy(Function(x) x))
+                       End Sub)
+                   Scope(2, 4, "ناحیه دو")
+                   FromRibbon(Of MiveRa.GozareshEmtiyaz)(main.RadButtonElement53,
+                       Sub(f) Assert.Equal({"PM1003", "PM1003"}, Column(f.RadGridView2, "کد PM")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Work_orders_list_per_activity_and_scope_and_print_with_header()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Scope(120, 1, "ALL Area")
+                   FromRibbon(Of MiveRa.ReportDastourKar)(main.RadButtonElement51,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 39
+                           f.BtnShow.PerformClick()
+                           Dim g = f.RadGridView2
+                           Assert.Equal({"PM1002", "PM1003"}, Column(g, "کد PM"))
+                           Assert.Equal(Today, g.Rows(0).Cells("تاریخ شروع").Value.ToString())
+                           f.RadTextBox3.Text = "55"
+                           Dim page As Bitmap = Nothing
+                           Ui.OnDialog(Of RadPrintPreviewDialog)(Sub(d)
+                                                                     page = PreviewPage(d)
+                                                                     d.Close()
+                                                                 End Sub)
+                           f.RadButton1.PerformClick()
+                           Assert.NotNull(page)
+                           page.Save(Path.Combine(Path.GetTempPath(), "mivera-shots", "ReportDastourKar-print.png"))
+                           Assert.True(Inked(page, 0.02, 0.15), "no header")
+                           Assert.True(Inked(page, 0.2, 0.4), "no rows")
+                       End Sub)
+                   Scope(1, 2, "ناحیه یک")
+                   FromRibbon(Of MiveRa.ReportDastourKar)(main.RadButtonElement51,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 38
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1001"}, Column(f.RadGridView2, "کد PM"))
+                       End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Work_reports_pivot_the_activity_fields_and_print()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Scope(120, 1, "ALL Area")
+                   FromRibbon(Of MiveRa.ReportGozareshTarikh)(main.RadButtonElement50,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 39
+                           f.BtnShow.PerformClick()
+                           Dim g = f.RadGridView2
+                           Assert.Equal({"PM1002", "PM1003"}, Column(g, "کد pm"))
+                           Assert.Equal({"حجم", "شستشو"}, Headers(g).Skip(12))
+                           Assert.Equal("4", g.Rows(1).Cells("حجم").Value.ToString())
+                           Snap(f, "ReportGozareshTarikh")
+                           Dim page As Bitmap = Nothing
+                           Ui.OnDialog(Of RadPrintPreviewDialog)(Sub(d)
+                                                                     page = PreviewPage(d)
+                                                                     d.Close()
+                                                                 End Sub)
+                           f.RadButton1.PerformClick()
+                           page.Save(Path.Combine(Path.GetTempPath(), "mivera-shots", "ReportGozareshTarikh-print.png"))
+                           Assert.True(Inked(page, 0.02, 0.15), "no header")
+                           Assert.True(Inked(page, 0.2, 0.4), "no rows")
+                       End Sub)
+                   Scope(2, 4, "ناحیه دو")
+                   FromRibbon(Of MiveRa.ReportGozareshTarikh)(main.RadButtonElement50,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 38
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1003"}, Column(f.RadGridView2, "کد pm"))
+                           Assert.Equal("90", f.RadGridView2.Rows(0).Cells("عمق").Value.ToString())
+                       End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Distribution_map_lists_an_activity_and_selects_its_manholes()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   ' Its button asks the access rights of the user logged in.
+                   Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(l)
+                                                       l.TxtUserName.Text = "admin"
+                                                       l.TxtPassword.Text = "admin"
+                                                       l.BtnLogin.PerformClick()
+                                                   End Sub)
+                   Assert.True(main.Fun_Login())
+                   Scope(120, 1, "ALL Area")
+                   FromRibbon(Of MiveRa.FrmPrakandedi_bazres)(main.RadButtonElement7,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 38
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1001", "PM1003"}, Column(f.RadGridView2, "کد pm"))
+                           Assert.Contains("ترک", Headers(f.RadGridView2))
+                           Assert.Equal("2", f.CountSelection.Text)
+                           Assert.Equal(2, Member(f, "axMapControl1").Map.SelectionCount)
+                       End Sub)
+                   Scope(1, 3, "ALL Area")
+                   FromRibbon(Of MiveRa.FrmPrakandedi_bazres)(main.RadButtonElement7,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 39
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1002"}, Column(f.RadGridView2, "کد pm"))
+                       End Sub)
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Flow_meters_list_and_locate_on_the_map()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   FromRibbon(Of MiveRa.FrmFlowMeter)(main.RadButtonElement42,
+                       Sub(f)
+                           Assert.Equal({"FM-A", "FM-B"}, Column(f.GridDasturat, "FlowMeter_Name"))
+                           For i = 0 To f.GridDasturat.Rows.Count - 1
+                               f.GridDasturat.Rows(i).IsSelected = True
+                           Next
+                           f.BtnShowAllPoint.PerformClick()
+                           Assert.Equal(2, Member(f, "axMapControl1").Map.SelectionCount)
+                       End Sub)
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Installed_tags_list_their_manholes()
+        ' Showing them on the map goes through SelectFeture.mdb (OleDb), which Mono lacks.
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   FromRibbon(Of MiveRa.FrmTagNasb)(main.RadButtonElement45,
+                       Sub(f)
+                           Assert.Equal({"PM1004", "PM1008"}, Column(f.RadGridView2, "کد pm"))
+                           Assert.Equal(2, f.RadGridView2.SelectedRows.Count)
+                           Assert.Equal(2, Member(f, "axMapControl1").Map.LayerCount)
+                       End Sub)
+                   Assert.Empty(Ui.Messages)
                End Sub)
     End Sub
 End Class
