@@ -9,7 +9,7 @@ Imports Telerik.WinControls.UI
 ''' installed tags. Data: two regions, three zones, two activities with fields, orders and executions.
 ''' </summary>
 Public Class ReportTests2
-    Implements IClassFixture(Of Database)
+    Implements IClassFixture(Of Database), IDisposable
 
     Private ReadOnly db As Database
     Private Shared Seeded As Database
@@ -22,6 +22,12 @@ Public Class ReportTests2
             Seeded = db
         End If
         SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs/ESRI/sample"))
+    End Sub
+
+    ''' <summary>The main window's access rights keep a connection to this fixture's server: the next test
+    ''' class gets a main window of its own (left, not disposed).</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub() MiveRa.My.MyProject.Forms.m_FrmBazres = Nothing)
     End Sub
 
     Private Shared Function PersianToday() As String
