@@ -203,7 +203,7 @@ Public Class GozareshAkhrinVaziyat
             Dim mv As New Telerik.WinControls.UI.GridViewSummaryRowItem
             Me.RadGridView1.MasterTemplate.SummaryRowsTop.Clear()
 
-            mv.Insert(0, New GridViewSummaryItem("کد آرشیو", "تعداد : {0} ", GridAggregateFunction.Count))
+            mv.Insert(0, New GridViewSummaryItem("عنوان فعالیت", "تعداد : {0} ", GridAggregateFunction.Count))
 
             Me.RadGridView1.MasterTemplate.SummaryRowsTop.Insert(0, mv)
 

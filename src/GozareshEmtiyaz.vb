@@ -102,7 +102,6 @@ Public Class GozareshEmtiyaz
             RadGridView2.MasterTemplate.SummaryRowsTop.Clear()
 
             summaryRowTop.Insert(0, New GridViewSummaryItem("کد آرشیو", "تعداد : {0} ", GridAggregateFunction.Count))
-            summaryRowTop.Insert(1, New GridViewSummaryItem("مدت زمان اجرا", "متوسط زمان : {0} ", GridAggregateFunction.Avg))
             RadGridView2.MasterTemplate.SummaryRowsTop.Insert(0, summaryRowTop)
 
         Catch ex As Exception

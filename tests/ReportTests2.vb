@@ -101,6 +101,15 @@ Public Class ReportTests2
         Return Enumerable.Cast(Of Object)(CType(series.Points, IEnumerable)).Select(Function(p) CDbl(p.YValues(0))).ToList()
     End Function
 
+    ''' <summary>Every summary of the grid sits on one of its columns.</summary>
+    Private Shared Sub SummariesOnColumns(grid As RadGridView)
+        For Each row In grid.MasterTemplate.SummaryRowsTop
+            For Each item In row
+                Assert.True(grid.Columns(item.Name) IsNot Nothing, "no column " & item.Name)
+            Next
+        Next
+    End Sub
+
     Private Shared Function Headers(grid As RadGridView) As List(Of String)
         Return Enumerable.Range(0, grid.Columns.Count).Select(Function(i) grid.Columns(i).HeaderText).ToList()
     End Function
@@ -193,6 +202,9 @@ Public Class ReportTests2
                            f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(r), g.Columns(0))})
                            Assert.Equal(1, f.RadGridView1.Rows.Count)
                            Assert.Equal("بازدید منهول", f.RadGridView1.Rows(0).Cells(0).Value.ToString())
+                           Snap(f, "GozareshAkhrinVaziyat-orders")
+                           SummariesOnColumns(g)
+                           SummariesOnColumns(f.RadGridView1)
                            ' CSV export of the shown rows
                            Dim csv = Path.Combine(Path.GetTempPath(), "akhrin-" & Guid.NewGuid().ToString("N") & ".csv")
                            SaveAs(csv)
@@ -257,6 +269,8 @@ Public Class ReportTests2
                            f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(r), g.Columns(0))})
                            Dim d = f.RadGridView1
                            Assert.Equal({"ترک", "درب قفل"}, Enumerable.Range(0, d.Rows.Count).Select(Function(i) d.Rows(i).Cells(0).Value.ToString()).OrderBy(Function(x) x))
+                           Snap(f, "GozareshEmtiyaz")
+                           SummariesOnColumns(g)
                        End Sub)
                    Scope(2, 4, "ناحیه دو")
                    FromRibbon(Of MiveRa.GozareshEmtiyaz)(main.RadButtonElement53,
