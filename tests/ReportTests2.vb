@@ -271,6 +271,20 @@ Public Class ReportTests2
                            Assert.Equal({"ترک", "درب قفل"}, Enumerable.Range(0, d.Rows.Count).Select(Function(i) d.Rows(i).Cells(0).Value.ToString()).OrderBy(Function(x) x))
                            Snap(f, "GozareshEmtiyaz")
                            SummariesOnColumns(g)
+                           ' Excel (XML spreadsheet) and HTML exports of the shown rows
+                           Dim xls = Path.Combine(Path.GetTempPath(), "emtiyaz-" & Guid.NewGuid().ToString("N") & ".xls")
+                           SaveAs(xls)
+                           Try
+                               f.ToolStripMenuItemExcelExport.PerformClick()
+                           Catch ex As ComponentModel.Win32Exception
+                               ' Process.Start: no program here opens .xls files
+                           End Try
+                           Dim sheet = XDocument.Load(xls)
+                           Assert.Equal(4, sheet.Descendants().Where(Function(x) x.Name.LocalName = "Cell" AndAlso x.Value.StartsWith("PM100")).Count())
+                           Dim html = Path.Combine(Path.GetTempPath(), "emtiyaz-" & Guid.NewGuid().ToString("N") & ".html")
+                           SaveAs(html)
+                           f.ToolStripMenuItemHTMLExport.PerformClick()
+                           Assert.Contains("درب قفل", Net.WebUtility.HtmlDecode(File.ReadAllText(html)))
                        End Sub)
                    Scope(2, 4, "ناحیه دو")
                    FromRibbon(Of MiveRa.GozareshEmtiyaz)(main.RadButtonElement53,
