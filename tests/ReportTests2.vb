@@ -384,6 +384,7 @@ Public Class ReportTests2
                            Assert.Contains("ترک", Headers(f.RadGridView2))
                            Assert.Equal("2", f.CountSelection.Text)
                            Assert.Equal(2, Member(f, "axMapControl1").Map.SelectionCount)
+                           Snap(f, "FrmPrakandedi_bazres")
                        End Sub)
                    Scope(1, 3, "ALL Area")
                    FromRibbon(Of MiveRa.FrmPrakandedi_bazres)(main.RadButtonElement7,
