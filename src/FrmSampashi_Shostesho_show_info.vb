@@ -460,8 +460,8 @@ Public Class FrmSampashi_Shostesho_show_info
 
     End Sub
     ''' <summary>
-    ''' The photo is read from Pic_Take.BackgroundImage, so the camera dialog must have set it
-    ''' before returning OK.
+    ''' The photo is read from FrmAdminKontrolMeydani_info.Pic_Take.BackgroundImage, where the camera
+    ''' dialog puts it for its inspector (بازرس) page before returning OK.
     ''' </summary>
     Private Sub BtnShowCamera_Click(sender As Object, e As EventArgs) Handles BtnShowCamera.Click
         Dim Account As String
@@ -480,7 +480,7 @@ Public Class FrmSampashi_Shostesho_show_info
             If FrmCamera.ShowDialog() = DialogResult.OK Then
                 myFont = New System.Drawing.Font("tahoma", 14, FontStyle.Bold)
                 Dim Stri As String
-                Dim my_Image As Image = Me.Pic_Take.BackgroundImage
+                Dim my_Image As Image = FrmAdminKontrolMeydani_info.Pic_Take.BackgroundImage
 
                 ' Rotate180FlipX amounts to a vertical flip, done in place on Pic_Take's image.
                 my_Image.RotateFlip(RotateFlipType.Rotate180FlipX)
@@ -512,7 +512,7 @@ Public Class FrmSampashi_Shostesho_show_info
                 ' The file name is a 36-character GUID plus ".jpg", which is 40 characters.
                 ' Right(..., 40) and Substring(0, 36) elsewhere rely on this exact length to get
                 ' the name and the GUID back.
-                final_Image.Save(Application.StartupPath & "\Temp\" & f_guid.ToString & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                final_Image.Save(IO.Path.Combine(Application.StartupPath, "Temp", f_guid.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                 FrmCamera.Dispose()
                 ' The strip is cleared and rebuilt from every file in Temp, so it shows all photos
                 ' in that folder, not only the one just taken.

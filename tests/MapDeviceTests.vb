@@ -15,6 +15,20 @@ Public Class MapDeviceTests
     Public Sub New(db As Database)
         Me.Db = db
         SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs", "ESRI", "sample"))
+        Environment.SetEnvironmentVariable("MIVERA_RFID_TAG_FILE", TagFile)
+    End Sub
+
+    Private Shared ReadOnly TagFile As String = Path.Combine(Path.GetTempPath(), "mivera-tag-" & Guid.NewGuid().ToString("N") & ".txt")
+
+    ''' <summary>Lays a tag on the readers (the stand-in's tag file).</summary>
+    Private Shared Sub PutTag(hf As String, uhf As String)
+        File.WriteAllLines(TagFile, {"UID=" & hf, "UHF=" & uhf})
+    End Sub
+
+    Private Shared Sub Reader(hfModel As Integer, uhfModel As Integer)
+        SaveSetting("Vista_proj_1", "MySettings", "RFID_portname", "3")
+        SaveSetting("Vista_proj_1", "MySettings", "ModelReader", hfModel.ToString())
+        SaveSetting("Vista_proj_1", "MySettings", "UHFModelReader", uhfModel.ToString())
     End Sub
 
     ' ---- helpers ----
@@ -48,17 +62,28 @@ Public Class MapDeviceTests
     End Sub
 
     ''' <summary>Saves a picture of the window when MIVERA_SHOTS names a folder (to look at by eye).</summary>
-    Private Shared Sub Snap(f As Form, name As String)
+    Private Shared Sub Snap(f As Form, name As String, Optional wholeScreen As Boolean = False)
         Dim dir = Environment.GetEnvironmentVariable("MIVERA_SHOTS")
         If String.IsNullOrEmpty(dir) Then Return
         f.Refresh()
         Application.DoEvents()
-        Using b As New Bitmap(f.Width, f.Height)
+        Dim r = If(wholeScreen, Screen.PrimaryScreen.Bounds, f.Bounds)
+        Using b As New Bitmap(r.Width, r.Height)
             Using g = Graphics.FromImage(b)
-                g.CopyFromScreen(f.Location, Drawing.Point.Empty, f.Size)
+                g.CopyFromScreen(r.Location, Drawing.Point.Empty, r.Size)
             End Using
             b.Save(Path.Combine(dir, name & ".png"), Imaging.ImageFormat.Png)
         End Using
+    End Sub
+
+    ''' <summary>Logs in as the administrator, as the start does after the activation check.</summary>
+    Private Shared Sub Login()
+        Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(f)
+                                            f.TxtUserName.Text = "admin"
+                                            f.TxtPassword.Text = "admin"
+                                            f.BtnLogin.PerformClick()
+                                        End Sub)
+        Assert.True(MiveRa.My.MyProject.Forms.FrmBazres.Fun_Login())
     End Sub
 
     Private Sub JoinPipes()
@@ -154,6 +179,162 @@ Public Class MapDeviceTests
                    Dim ids = rec.GridViewAmaliyateLoole_Tbl.Rows.Select(Function(r) r.Cells(3).Value.ToString()).OrderBy(Function(s) s).ToArray()
                    Assert.Equal({"2003", "2004"}, ids)
                    rec.Close()
+               End Sub)
+    End Sub
+
+    ' ---- device jobs ----
+
+    <Fact>
+    Public Sub Settings_window_saves_and_reloads_gps_rfid_and_camera()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Login()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Dim page As String = Nothing
+                   Ui.OnDialog(Of MiveRa.FrmGps_Config)(Sub(f)
+                                                            page = f.RadPageView1.SelectedPage.Name
+                                                            f.TxtGpsPortName.Text = "4"
+                                                            f.TxtFaseleBarayeSabteMogheyat.Text = "25"
+                                                            f.TxtRfidPort.Text = "7"
+                                                            f.TxtRfidModel.Text = "2"
+                                                            f.txtUHFrfidPort.Text = "8"
+                                                            f.txtUHFRfidModel.Text = "3"
+                                                            f.TxtResolation.Text = "800*600"
+                                                            f.BtnSave.PerformClick()
+                                                        End Sub)
+                   main.RadButtonElement25.PerformClick()
+                   Assert.Equal("RadPageViewPage3", page)
+                   Dim f2 = MiveRa.My.MyProject.Forms.FrmGps_Config
+                   f2.Show()
+                   Assert.Equal({"4", "25", "7", "2", "8", "3", "800*600", "MiveRa stand-in camera"},
+                                {f2.TxtGpsPortName.Text, f2.TxtFaseleBarayeSabteMogheyat.Text, f2.TxtRfidPort.Text, f2.TxtRfidModel.Text, f2.txtUHFrfidPort.Text, f2.txtUHFRfidModel.Text, f2.TxtResolation.Text, f2.TxtCamera.Text})
+                   Assert.Equal("0", GetSetting("Vista_proj_1", "MySettings", "Device_id", ""))
+                   Assert.Contains("800x600", f2.DrpResolation.Items.Select(Function(i) i.Text))
+                   f2.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Scanned_tag_reaches_the_report_and_the_executor_with_each_reader()
+        Db.Query("DELETE FROM Vista_Tag_Tbl")
+        Db.Query("INSERT INTO Vista_Tag_Tbl (Vista_Tag, PM_Code) VALUES ('04A1B2C3', 'PM1002')")
+        Db.Query("INSERT INTO Vista_Tag_Tbl (Vista_Tag, PM_Code) VALUES ('E2003412B8020116', 'PM1006')")
+        PutTag("04A1B2C3", "E2003412B8020116")
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   For Each m In {New Object() {1, "PM1002"}, New Object() {2, "PM1002"}, New Object() {3, "PM1006"}}
+                       Reader(CInt(m(0)), 1)
+                       Dim rep = MiveRa.My.MyProject.Forms.FrmGozaresh_1
+                       rep.Show()
+                       rep.RadDropDownList1.SelectedIndex = 1
+                       Assert.Equal(m(1), rep.TxtPMcode.Text)
+                       rep.Close()
+                       rep.Dispose()
+                       MiveRa.My.MyProject.Forms.FrmScan_Tag.Dispose()
+                   Next
+                   Reader(1, 1)
+                   Dim scan = MiveRa.My.MyProject.Forms.FrmScan_Tag
+                   scan.Active_User = MiveRa.FrmScan_Tag.enum_User.مجری
+                   Assert.Equal(DialogResult.OK, scan.ShowDialog())
+                   Assert.Equal("04A1B2C3", MiveRa.My.MyProject.Forms.FrmMojri.Scaned_Tag_id)
+                   Assert.Equal("tag_finded", MiveRa.My.MyProject.Forms.FrmMojri.State)
+                   scan.Dispose()
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Hf_read_window_polls_the_tag_and_writes_the_pm_code()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   For Each model In {1, 2, 3}
+                       PutTag("0A0B0C0D", "E20000000000000" & model)
+                       Reader(model, 1)
+                       Dim rd = MiveRa.My.MyProject.Forms.FrmAdminTagHFRead
+                       rd.PMcodeWrite = "12AB"
+                       Assert.Equal(DialogResult.OK, rd.ShowDialog())
+                       rd.Dispose()
+                       Assert.Equal("tag_finded", MiveRa.My.MyProject.Forms.FrmAdminTagDef.State)
+                       Assert.Equal(If(model = 3, "E20000000000000" & model, "0A0B0C0D"), MiveRa.My.MyProject.Forms.FrmAdminTagDef.Scaned_Tag_id)
+                       ' Model 1 (MasterRD) writes the code into block 1 of the tag.
+                       If model = 1 Then Assert.Contains("BLOCK1=12AB0000000000000000000000000000", File.ReadAllLines(TagFile))
+                   Next
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Tag_definition_reads_both_tags_and_links_them_to_the_pm_code()
+        Db.Query("DELETE FROM Vista_Tag_Tbl")
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Login()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   main.Current_Navahi_title = "Nahiye 2"
+                   main.Current_Navahi_ID = 2
+                   main.Current_Manategh_ID = 120
+                   For Each uhfModel In {1, 3}
+                       PutTag("11223344", "E2003412B802011" & uhfModel)
+                       Reader(1, uhfModel)
+                       Dim def = MiveRa.My.MyProject.Forms.FrmAdminTagDef
+                       def.Show()
+                       def.PMCode.Text = "PM1007"
+                       def.BtnReadUHF.PerformClick()
+                       def.BtnReadHF.PerformClick()
+                       Assert.Equal("11223344", def.txtHFrfid.Text)
+                       Ui.Answer = DialogResult.Yes
+                       def.BtnTag_TblInsert.PerformClick()
+                       def.Close()
+                       def.Dispose()
+                       Dim rows = Db.Query("SELECT Vista_Tag, Vista_Tag_UHF, Navahi_ID FROM Vista_Tag_Tbl WHERE PM_Code = 'PM1007'")
+                       Assert.Equal(1, rows.Rows.Count)
+                       Assert.Equal({"11223344", "E2003412B802011" & uhfModel, "2"}, rows.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+                   Next
+                   ' A code that is not on the map stops the read with a message.
+                   Ui.Messages.Clear()
+                   Reader(1, 1)
+                   Dim d2 = MiveRa.My.MyProject.Forms.FrmAdminTagDef
+                   d2.Show()
+                   d2.PMCode.Text = "PM9999"
+                   d2.BtnReadUHF.PerformClick()
+                   Assert.Equal("", d2.TxtUHFRfid.Text)
+                   Assert.Single(Ui.Messages)
+                   d2.Close()
+                   d2.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Camera_photo_reaches_the_form_that_opened_it()
+        Dim temp = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Temp")
+        Directory.CreateDirectory(temp)
+        For Each f In Directory.GetFiles(temp)
+            File.Delete(f)
+        Next
+        SaveSetting("Vista_proj_1", "MySettings", "Device_id", "0")
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c)
+                                                        Snap(c, "camera", True)
+                                                        c.BtnSaveImage.PerformClick()
+                                                    End Sub)
+                   Dim pay = MiveRa.My.MyProject.Forms.FrmPayesh
+                   pay.Show()
+                   pay.BtnShowCamera.PerformClick()
+                   Assert.Equal(New Size(640, 480), pay.Pic_Take.BackgroundImage.Size)
+                   pay.Close()
+                   MiveRa.My.MyProject.Forms.FrmSampashi_Shostesho_show_info.UserType = MiveRa.FrmSampashi_Shostesho_show_info.Enum_user.بازرس
+                   For Each caller As Form In {CType(MiveRa.My.MyProject.Forms.FrmAdminKontrolMeydani_info, Form), MiveRa.My.MyProject.Forms.FrmSampashi_Shostesho_show_info}
+                       Dim before = Directory.GetFiles(temp).Length
+                       Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c) c.BtnSaveImage.PerformClick())
+                       caller.Show()
+                       CType(caller.Controls.Find("BtnShowCamera", True)(0), Telerik.WinControls.UI.RadButton).PerformClick()
+                       Assert.Equal(before + 1, Directory.GetFiles(temp).Length)
+                       caller.Close()
+                   Next
+                   Using img = Image.FromFile(Directory.GetFiles(temp)(0))
+                       Assert.Equal(New Size(640, 530), img.Size)
+                   End Using
                End Sub)
     End Sub
 End Class

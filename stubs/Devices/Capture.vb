@@ -33,7 +33,9 @@ Public Class Capture
         If FrameSize.IsEmpty Then Throw New InvalidOperationException("No camera opened.")
         If Preview Is Nothing Then
             Preview = New Form With {.Text = StandInCamera.Name & " " & FrameSize.Width & "x" & FrameSize.Height, .FormBorderStyle = FormBorderStyle.FixedToolWindow,
-                                     .StartPosition = FormStartPosition.CenterScreen, .ShowInTaskbar = False, .ControlBox = False}
+                                     .StartPosition = FormStartPosition.Manual, .ShowInTaskbar = False, .ControlBox = False}
+            ' At the screen's top left, as DirectShow's video window opens, so it leaves the centred camera dialog's buttons free.
+            Preview.Location = Screen.PrimaryScreen.WorkingArea.Location
             Dim scale As Double = Math.Min(1.0, 640.0 / FrameSize.Width)
             Preview.ClientSize = New Size(CInt(FrameSize.Width * scale), CInt(FrameSize.Height * scale))
             Viewer = New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.StretchImage}
