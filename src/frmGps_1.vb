@@ -155,8 +155,8 @@ Public Class FrmGps_1
 #End Region
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim lat As String = TxtLat1.Text
-        Dim lon As String = TxtLon.Text
+        Dim lat As String = TxtLon.Text
+        Dim lon As String = TxtLat1.Text
 
         Dim latCoord As New GPS.Coordinate(lat, GPS.CoordinateType.Latitude)
         Dim lngCoord As New GPS.Coordinate(lon, GPS.CoordinateType.Longitude)

@@ -182,6 +182,30 @@ Public Class MapDeviceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Gps_position_is_converted_to_utm()
+        Dim nmea = Path.Combine(Path.GetTempPath(), "mivera-gps-" & Guid.NewGuid().ToString("N") & ".nmea")
+        File.WriteAllText(nmea, "$GPGGA,120000.00,3541.35200,N,05123.34000,E,1,08,0.9,1200.0,M,0.0,M,,*68" & vbLf)
+        Environment.SetEnvironmentVariable("MIVERA_GPS_PORT", nmea)
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim g = MiveRa.My.MyProject.Forms.FrmGps_1
+                   g.Show()
+                   g.Button1.PerformClick()
+                   g.Button2.PerformClick()
+                   Ui.WaitFor(Function() g.g_pFeedManager.RealTimeFeed.CurrentPosition.latitude <> 0)
+                   g.Button3.PerformClick()
+                   g.Button5.PerformClick()
+                   ' 35.6892 N, 51.389 E is 535196.8 E, 3949546.8 N in zone 39 N.
+                   Dim v = g.TxtResult.Text.Split({vbCrLf}, StringSplitOptions.None)
+                   Assert.Equal(3949546.8, CDbl(v(0).Split(":"c)(1)), 0)
+                   Assert.Equal(535196.8, CDbl(v(1).Split(":"c)(1)), 0)
+                   Assert.Equal({"utm Z : 39", "N"}, {v(2), v(3)})
+                   g.Close()
+               End Sub)
+        Environment.SetEnvironmentVariable("MIVERA_GPS_PORT", Nothing)
+    End Sub
+
     ' ---- device jobs ----
 
     <Fact>
