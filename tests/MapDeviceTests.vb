@@ -61,6 +61,19 @@ Public Class MapDeviceTests
         ClickMap(map, xy(0), xy(1))
     End Sub
 
+    ''' <summary>The values of a field over the features selected on the map, as the program walks a selection.</summary>
+    Private Shared Function Selected(map As AxMapControl, field As String) As String()
+        Dim e = DirectCast(map.Map.FeatureSelection, ESRI.ArcGIS.Geodatabase.IEnumFeature)
+        Dim r As New List(Of String)
+        For i = 1 To map.Map.SelectionCount
+            Dim f = e.Next()
+            Dim k = f.Fields.FindField(field)
+            If k >= 0 Then r.Add(f.Value(k).ToString())
+        Next
+        r.Sort()
+        Return r.ToArray()
+    End Function
+
     ''' <summary>Saves a picture of the window when MIVERA_SHOTS names a folder (to look at by eye).</summary>
     Private Shared Sub Snap(f As Form, name As String, Optional wholeScreen As Boolean = False)
         Dim dir = Environment.GetEnvironmentVariable("MIVERA_SHOTS")
@@ -107,6 +120,9 @@ Public Class MapDeviceTests
                    rep.Show()
                    rep.RadDropDownList1.SelectedIndex = 2
                    Assert.Equal("PM1005", rep.TxtPMcode.Text)
+                   ' The report finds the manhole on its own map and zooms to it.
+                   Assert.Equal({"PM1005"}, Selected(MapOf(rep), "PM_Code"))
+                   Assert.True(MapOf(rep).Extent.Width < MapOf(rep).FullExtent.Width / 5)
                    Snap(rep, "report-found-PM1005")
                    rep.Close()
                    Assert.Empty(Ui.Messages)
@@ -133,6 +149,30 @@ Public Class MapDeviceTests
                    Assert.Equal(1, rep.GridViewGozareshAmaliyateLoole_Tbl.Rows.Count)
                    Assert.Equal("washed", rep.GridViewGozareshAmaliyateLoole_Tbl.Rows(0).Cells("Tozihat").Value.ToString())
                    rep.Close()
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pipes_chosen_in_a_list_are_highlighted_on_the_map()
+        Dim pc As New Globalization.PersianCalendar
+        Dim today = String.Format("{0}/{1:00}/{2:00}", pc.GetYear(Now), pc.GetMonth(Now), pc.GetDayOfMonth(Now))
+        Db.Query("DELETE FROM AmaliyatLooleSabt_Tbl")
+        For Each id In {"2003", "2008", "2010"}
+            Db.Query("INSERT INTO AmaliyatLooleSabt_Tbl (SAbtLoole_ID, L_ID, Tarikh) VALUES (@p0, @p1, @p2)", Guid.NewGuid(), id, today)
+        Next
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   MiveRa.My.MyProject.Forms.FrmBazres.Current_Manategh_ID = 120
+                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshVaziyateLoole
+                   f.Show()
+                   For Each row In f.RadGridView2.Rows
+                       row.IsSelected = row.Cells(1).Value.ToString() <> "2008"
+                   Next
+                   f.BtnShowAllPoint.PerformClick()
+                   Snap(f, "list-pipes-on-map")
+                   Assert.Equal({"2003", "2010"}, Selected(MapOf(f), "L_ID"))
+                   f.Close()
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub
