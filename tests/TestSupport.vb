@@ -41,7 +41,7 @@ Public Module Ui
                              done.Set()
                          End Try
                      End Sub)
-            If Not done.Wait(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("the UI thread did not finish")
+            If Not done.Wait(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("the UI thread did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name)) & "; messages: " & String.Join(" | ", Messages))
         End Using
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
