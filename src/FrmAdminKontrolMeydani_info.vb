@@ -431,7 +431,7 @@ Public Class FrmAdminKontrolMeydani_info
                 g.DrawString(Text, font, Brushes.White, New RectangleF(0, img.Height, img.Width, 30))
                 ' The file is named after a fresh GUID. Save_Images turns the same string back
                 ' into the GUID used as the image row's key.
-                b.Save(Application.StartupPath & "\Temp\" & filename.ToString & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                b.Save(System.IO.Path.Combine(Application.StartupPath, "Temp", filename.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                 Add_Image_into_Array(filename.ToString)
                 ' After Dispose, the next use of the default FrmCamera instance gets a new form.
                 FrmCamera.Dispose()
@@ -570,7 +570,7 @@ Public Class FrmAdminKontrolMeydani_info
                 p.Name = imgeName
                 p.Size = New System.Drawing.Size(200, 150)
                 p.Location = New Point(indpic, 0)
-                p.Image = Image.FromFile(Path + "\Files\" + imgeName)
+                p.Image = Image.FromStream(New FileStream(Path + "\Files\" + imgeName, FileMode.Open, FileAccess.Read))
                 picNasab.Image = picNasab.Image
                 p.SizeMode = PictureBoxSizeMode.StretchImage
                 p.BorderStyle = BorderStyle.FixedSingle

@@ -233,6 +233,20 @@ Public Class FrmAdmin_Dastur
 
     Private Sub GridDasturat_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         If GridDasturat.CurrentRow Is Nothing OrElse GridDasturat.CurrentRow.Index < 0 Then Exit Sub
+        ' The inspector checks the executed order in the field: the row hands the field-check
+        ' window its order, the executor's record and activity. The manager sees its documents.
+        If User = Enum_user.بازرس Then
+            Delete_Image_in_Temp()
+            FrmAdminKontrolMeydani_info.Dastour_ID = GridDasturat.CurrentRow.Cells("Dastour_ID").Value
+            FrmAdminKontrolMeydani_info.mojri_Archive_ID = GridDasturat.CurrentRow.Cells("Archive_ID").Value
+            FrmAdminKontrolMeydani_info.This_Faaliyat_ID = GridDasturat.CurrentRow.Cells("Faaliyat_ID").Value
+            FrmAdminKontrolMeydani_info.Tedade_Akse_Morede_niyaz = GridDasturat.CurrentRow.Cells("Tedade_Akse_Morede_niyaz").Value
+            FrmAdminKontrolMeydani_info.Form_Title = GridDasturat.CurrentRow.Cells("Faaliyate_Title").Value.ToString
+            FrmAdminKontrolMeydani_info.PM_Code = GridDasturat.CurrentRow.Cells("PM_Code").Value.ToString
+            FrmAdminKontrolMeydani_info.ShowDialog()
+            FrmAdminKontrolMeydani_info.Dispose()
+            Exit Sub
+        End If
         FrmShow_Selected_Archive_Info_bazres.Archive_ID = GridDasturat.CurrentRow.Cells("Archive_ID").Value.ToString
         FrmShow_Selected_Archive_Info_bazres.PM_Code = GridDasturat.CurrentRow.Cells("PM_Code").Value.ToString
         FrmShow_Selected_Archive_Info_bazres.ShowDialog()

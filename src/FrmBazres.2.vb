@@ -425,8 +425,11 @@ Partial Public Class FrmBazres
             MsgBox("شما اجازه دسترسی به این بخش را ندارید", MsgBoxStyle.Exclamation, "سطح دسترسی")
             Exit Sub
         End If
-        FrmAdminKontrolMeydani_info.ShowDialog()
-        FrmAdminKontrolMeydani_info.Dispose()
+        ' The field check starts from the executed orders: FrmAdmin_Dastur in inspector mode hands
+        ' the chosen row's order to FrmAdminKontrolMeydani_info.
+        FrmAdmin_Dastur.User = FrmAdmin_Dastur.Enum_user.بازرس
+        FrmAdmin_Dastur.ShowDialog()
+        FrmAdmin_Dastur.Dispose()
     End Sub
 
     Private Sub RadButtonElement8_Click(sender As Object, e As EventArgs) Handles RadButtonElement8.Click

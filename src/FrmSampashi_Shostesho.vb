@@ -89,14 +89,14 @@ Public Class FrmSampashi_Shostesho
         Dim Dt_Accounts As New DataTable()
         Dim Mycon As OleDbConnection
 
-        Mycon = New OleDbConnection()
-        Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
 
 
         Dim mySqlCommand As New OleDbCommand()
         Dim mySqlDataAdapter As New OleDbDataAdapter()
 
         Try
+            Mycon = New OleDbConnection()
+            Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
             Mycon.Open()
             mySqlCommand.CommandType = CommandType.Text
             mySqlCommand.Connection = Mycon
@@ -132,7 +132,7 @@ Public Class FrmSampashi_Shostesho
             MsgBox(ex.Message)
             Exit Sub
         Finally
-            If Mycon.State = ConnectionState.Open Then
+            If Mycon IsNot Nothing AndAlso Mycon.State = ConnectionState.Open Then
                 Mycon.Close()
             End If
         End Try
@@ -147,22 +147,32 @@ Public Class FrmSampashi_Shostesho
         Dim mySqlDataAdapterSql As New SqlDataAdapter()
 
         Dim SqlCommand As Boolean = False
-        Dim Mycon As OleDbConnection = New OleDbConnection()
-        Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
+        Dim Mycon As OleDbConnection = Nothing
         Dim mySqlCommand As New OleDbCommand()
         Dim mySqlDataAdapter As New OleDbDataAdapter()
         mySqlCommand.CommandType = CommandType.Text
 
         Try
             MyconSql.Open()
-            Mycon.Open()
             mySqlCommandSql.CommandType = CommandType.Text
             mySqlCommandSql.Connection = MyconSql
             If Mane_Darad = 0 Then
                 mySqlCommandSql.CommandText = "update Dastour_Tbl set Vaziyat=2 where Dastour_ID=@Dastour_ID"
                 mySqlCommandSql.Parameters.Add("@Dastour_ID", SqlDbType.UniqueIdentifier).Value = Dastour_ID
                 mySqlCommandSql.ExecuteNonQuery()
+            Else
+                mySqlCommandSql.CommandText = "update Dastour_Tbl set Vaziyat=2,Mane_Darad=1,Code_Mane_ID=@Code_Mane_ID where Dastour_ID=@Dastour_ID"
+                mySqlCommandSql.Parameters.Add("@Dastour_ID", SqlDbType.UniqueIdentifier).Value = Dastour_ID
+                mySqlCommandSql.Parameters.Add("@Code_Mane_ID", SqlDbType.BigInt).Value = Code_Mane_ID
+                mySqlCommandSql.ExecuteNonQuery()
+            End If
 
+            ' The tablet copy (Jet) is written after the central update, so a missing Jet provider
+            ' leaves the central update done.
+            Mycon = New OleDbConnection()
+            Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
+            Mycon.Open()
+            If Mane_Darad = 0 Then
                 mySqlCommand.Connection = Mycon
                 ' The export database is a fresh copy from MakeExportFolder, so the order row is
                 ' written here with an insert, while the central table is updated.
@@ -170,11 +180,6 @@ Public Class FrmSampashi_Shostesho
                 mySqlCommand.Parameters.Add("@Dastour_ID", OleDbType.VarChar).Value = Dastour_ID.ToString
                 mySqlCommand.ExecuteNonQuery()
             Else
-                mySqlCommandSql.CommandText = "update Dastour_Tbl set Vaziyat=2,Mane_Darad=1,Code_Mane_ID=@Code_Mane_ID where Dastour_ID=@Dastour_ID"
-                mySqlCommandSql.Parameters.Add("@Dastour_ID", SqlDbType.UniqueIdentifier).Value = Dastour_ID
-                mySqlCommandSql.Parameters.Add("@Code_Mane_ID", SqlDbType.BigInt).Value = Code_Mane_ID
-                mySqlCommandSql.ExecuteNonQuery()
-
                 mySqlCommand.Connection = Mycon
                 mySqlCommand.CommandText = "insert into Dastour_Tbl (Dastour_ID,Vaziyat,Mane_Darad,Code_Mane_ID) values (@Dastour_ID,2,1,@Code_Mane_ID)"
                 mySqlCommand.Parameters.Add("@Dastour_ID", OleDbType.VarChar).Value = Dastour_ID.ToString
@@ -189,7 +194,7 @@ Public Class FrmSampashi_Shostesho
             If MyconSql.State = ConnectionState.Open Then
                 MyconSql.Close()
             End If
-            If Mycon.State = ConnectionState.Open Then
+            If Mycon IsNot Nothing AndAlso Mycon.State = ConnectionState.Open Then
                 Mycon.Close()
                 mySqlCommand.Dispose()
                 Mycon.Dispose()
@@ -468,7 +473,7 @@ Public Class FrmSampashi_Shostesho
 
                 Dim Time_Pic As String = "PM : " & PM_Code & "   تاریخ : " & Today_Date & "   ساعت : " & Now.Hour & ":" & Now.Minute & "   فعایت : " & Form_Title
                 GR5.DrawString(Time_Pic, font, Brushes.White, New RectangleF(0, imgfuture.Height, imgfuture.Width, 30))
-                bmp.Save(Application.StartupPath & "\Temp\" & ImageName.ToString & ".jpg", ImageFormat.Jpeg)
+                bmp.Save(Path.Combine(Application.StartupPath, "Temp", ImageName.ToString & ".jpg"), ImageFormat.Jpeg)
                 Add_Image_into_Array(ImageName.ToString())
                 FrmCamera.Dispose()
                 Delete_PicturBox()
@@ -664,8 +669,7 @@ Public Class FrmSampashi_Shostesho
 
     Sub Value_Insert_Update(ByVal Faaliyat_Fields_ID As String, ByVal Values As String, ByVal Mode As Enum_Mode)
         '''''''''''''''''
-        Dim MyconAccess As OleDbConnection = New OleDbConnection()
-        MyconAccess.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
+        Dim MyconAccess As OleDbConnection = Nothing
         Dim mySqlCommandAccess As New OleDbCommand()
         Dim mySqlDataAdapterAccess As New OleDbDataAdapter()
         mySqlCommandAccess.CommandType = CommandType.Text
@@ -679,29 +683,14 @@ Public Class FrmSampashi_Shostesho
             mySqlCommand.CommandType = CommandType.Text
             mySqlCommand.Connection = Mycon
 
-            MyconAccess.Open()
-            mySqlCommandAccess.CommandType = CommandType.Text
-            mySqlCommandAccess.Connection = MyconAccess
-
 
             If Mode = Enum_Mode.insert Then
                 mySqlCommand.CommandText = "insert into Field_Value_Tbl (Faaliyat_Fields_ID,Archive_ID,Value) values (@Faaliyat_Fields_ID,@Archive_ID,@Value)"
                 ' The Value column is written in brackets for the Jet engine.
                 mySqlCommandAccess.CommandText = "insert into Field_Value_Tbl (Faaliyat_Fields_ID,Archive_ID,[Value]) values (@Faaliyat_Fields_ID,@Archive_ID,@Value)"
-                ' This runs once per field and opens and closes both connections on every call.
-                mySqlCommandAccess.Parameters.Add("@Faaliyat_Fields_ID", OleDbType.Integer).Value = Faaliyat_Fields_ID
-                mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString
-                mySqlCommandAccess.Parameters.Add("@Value", OleDbType.VarWChar).Value = Values
             Else
                 mySqlCommand.CommandText = "Update Field_Value_Tbl set Value=@Value where Faaliyat_Fields_ID=@Faaliyat_Fields_ID and Archive_ID=@Archive_ID"
-                ' OleDb parameters bind by position, not by name, so in update mode they are added
-                ' as Value, field ID, archive ID, which is the order the placeholders appear in
-                ' the SQL text. The SqlClient parameters below bind by name, so their order does
-                ' not matter.
                 mySqlCommandAccess.CommandText = "Update Field_Value_Tbl set [Value]=@Value where Faaliyat_Fields_ID=@Faaliyat_Fields_ID and Archive_ID=@Archive_ID"
-                mySqlCommandAccess.Parameters.Add("@Value", OleDbType.VarWChar).Value = Values
-                mySqlCommandAccess.Parameters.Add("@Faaliyat_Fields_ID", OleDbType.Integer).Value = Faaliyat_Fields_ID
-                mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString
             End If
 
             mySqlCommand.Parameters.Add("@Faaliyat_Fields_ID", SqlDbType.BigInt).Value = Faaliyat_Fields_ID
@@ -711,6 +700,27 @@ Public Class FrmSampashi_Shostesho
             mySqlCommand.Parameters.Add("@Value", SqlDbType.NVarChar, 100).Value = Values
             mySqlCommand.ExecuteNonQuery()
 
+            ' The tablet copy (Jet) is written after the central database, so a missing Jet
+            ' provider leaves the central value saved.
+            MyconAccess = New OleDbConnection()
+            MyconAccess.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
+            MyconAccess.Open()
+            mySqlCommandAccess.CommandType = CommandType.Text
+            mySqlCommandAccess.Connection = MyconAccess
+            If Mode = Enum_Mode.insert Then
+                ' This runs once per field and opens and closes both connections on every call.
+                mySqlCommandAccess.Parameters.Add("@Faaliyat_Fields_ID", OleDbType.Integer).Value = Faaliyat_Fields_ID
+                mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString
+                mySqlCommandAccess.Parameters.Add("@Value", OleDbType.VarWChar).Value = Values
+            Else
+                ' OleDb parameters bind by position, not by name, so in update mode they are added
+                ' as Value, field ID, archive ID, which is the order the placeholders appear in
+                ' the SQL text. The SqlClient parameters above bind by name, so their order does
+                ' not matter.
+                mySqlCommandAccess.Parameters.Add("@Value", OleDbType.VarWChar).Value = Values
+                mySqlCommandAccess.Parameters.Add("@Faaliyat_Fields_ID", OleDbType.Integer).Value = Faaliyat_Fields_ID
+                mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString
+            End If
             mySqlCommandAccess.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -720,7 +730,7 @@ Public Class FrmSampashi_Shostesho
             If Mycon.State = ConnectionState.Open Then
                 Mycon.Close()
             End If
-            If MyconAccess.State = ConnectionState.Open Then
+            If MyconAccess IsNot Nothing AndAlso MyconAccess.State = ConnectionState.Open Then
                 MyconAccess.Close()
             End If
         End Try
@@ -732,8 +742,6 @@ Public Class FrmSampashi_Shostesho
         Dim Dt_Accounts As New DataTable()
         Dim Mycon As OleDbConnection
 
-        Mycon = New OleDbConnection()
-        Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
 
 
         Dim mySqlCommand As New OleDbCommand()
@@ -741,6 +749,8 @@ Public Class FrmSampashi_Shostesho
         Dim dt As Date = Date.Now()
         Dim format As String = "HH:mm"
         Try
+            Mycon = New OleDbConnection()
+            Mycon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
             Mycon.Open()
             mySqlCommand.CommandType = CommandType.Text
             mySqlCommand.Connection = Mycon
@@ -758,7 +768,7 @@ Public Class FrmSampashi_Shostesho
             MsgBox(ex.Message)
             Exit Sub
         Finally
-            If Mycon.State = ConnectionState.Open Then
+            If Mycon IsNot Nothing AndAlso Mycon.State = ConnectionState.Open Then
                 Mycon.Close()
             End If
         End Try
@@ -803,8 +813,6 @@ Public Class FrmSampashi_Shostesho
         Dim mySqlDataAdapterAccess As New OleDbDataAdapter()
         mySqlCommandAccess.CommandType = CommandType.Text
         Dim sett As New Settings()
-        MyconAccess = New OleDbConnection()
-        MyconAccess.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
         DT = New DataTable
         Mycon = New SqlConnection(ClsConnectionString.MyConnection())
 
@@ -818,11 +826,6 @@ Public Class FrmSampashi_Shostesho
 
             mySqlCommand.CommandType = CommandType.Text
             mySqlCommand.Connection = Mycon
-
-
-            MyconAccess.Open()
-            mySqlCommandAccess.CommandType = CommandType.Text
-            mySqlCommandAccess.Connection = MyconAccess
 
 
             Dim IN_INDEX As String
@@ -849,26 +852,43 @@ Public Class FrmSampashi_Shostesho
                 ' ID numbers the images from 1 within this archive, following the array order.
                 Car_Num = CInt(X + 1)
                 mySqlCommand.CommandText = "insert into  File_Sampashi_Shostesho_TBL (File_Sampashi_Shostesho_ID,Archive_ID,ID) values (@File_Sampashi_Shostesho_ID,@Archive_ID,@ID) "
-                mySqlCommandAccess.CommandText = "insert into  File_Sampashi_Shostesho_TBL (File_Sampashi_Shostesho_ID,Archive_ID,Exten,ID) values (@File_Sampashi_Shostesho_ID,@Archive_ID,'.jpg',@ID) "
-                ' One Access command is reused for every image, so its parameters are cleared on
-                ' each pass. The SQL command is created fresh instead.
-                mySqlCommandAccess.Parameters.Clear()
-                mySqlCommandAccess.Parameters.Add("@File_Sampashi_Shostesho_ID", OleDbType.VarChar).Value = g1.ToString()
-                mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString()
-                mySqlCommandAccess.Parameters.Add("@ID", OleDbType.Integer).Value = Car_Num
                 mySqlCommand.Parameters.Add("@File_Sampashi_Shostesho_ID", SqlDbType.UniqueIdentifier).Value = g1
 
                 mySqlCommand.Parameters.Add("@Archive_ID", SqlDbType.UniqueIdentifier).Value = Archive_ID
                 mySqlCommand.Parameters.Add("@ID", SqlDbType.BigInt).Value = X + 1
                 mySqlCommand.ExecuteNonQuery()
 
-                mySqlCommandAccess.ExecuteNonQuery()
-
             Next
+
+            ' The tablet copy (Jet) is written after the central database. A missing Jet provider
+            ' is reported here; the photos stay saved centrally and the package is still made.
+            Try
+                MyconAccess = New OleDbConnection()
+                MyconAccess.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\File_Send_Server\export\Bank\exportvista.mdb;Persist Security Info=True"
+                MyconAccess.Open()
+                mySqlCommandAccess.CommandType = CommandType.Text
+                mySqlCommandAccess.Connection = MyconAccess
+                For X As Integer = 0 To Arr_Image_Index.Count - 1
+                    If Arr_Image_Index(X) = "" Then
+                        Exit For
+                    End If
+                    Car_Num = CInt(X + 1)
+                    mySqlCommandAccess.CommandText = "insert into  File_Sampashi_Shostesho_TBL (File_Sampashi_Shostesho_ID,Archive_ID,Exten,ID) values (@File_Sampashi_Shostesho_ID,@Archive_ID,'.jpg',@ID) "
+                    ' One Access command is reused for every image, so its parameters are cleared on
+                    ' each pass. The SQL command is created fresh instead.
+                    mySqlCommandAccess.Parameters.Clear()
+                    mySqlCommandAccess.Parameters.Add("@File_Sampashi_Shostesho_ID", OleDbType.VarChar).Value = New Guid(Arr_Image_Index(X)).ToString()
+                    mySqlCommandAccess.Parameters.Add("@Archive_ID", OleDbType.VarChar).Value = Archive_ID.ToString()
+                    mySqlCommandAccess.Parameters.Add("@ID", OleDbType.Integer).Value = Car_Num
+                    mySqlCommandAccess.ExecuteNonQuery()
+                Next
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
 
             ''''''''''''''''''''''''' Export file
 
-            If MyconAccess.State = ConnectionState.Open Then
+            If MyconAccess IsNot Nothing AndAlso MyconAccess.State = ConnectionState.Open Then
                 ' The Access file is closed before zipping, so the copied database inside the
                 ' package is complete and the file is not held open.
                 MyconAccess.Close()

@@ -411,7 +411,7 @@ Public Class FrmSampashi_Shostesho_show_info
                 PB2.Size = New System.Drawing.Size(200, 150)
                 PB2.Location = New System.Drawing.Point(indpic, 0)
 
-                PB2.Image = Image.FromFile(path & "\Files\" & namef)
+                PB2.Image = Image.FromStream(New System.IO.FileStream(path & "\Files\" & namef, System.IO.FileMode.Open, System.IO.FileAccess.Read))
                 PB.Image = PB.Image
 
                 PB2.SizeMode = PictureBoxSizeMode.StretchImage
@@ -512,7 +512,7 @@ Public Class FrmSampashi_Shostesho_show_info
                 ' The file name is a 36-character GUID plus ".jpg", which is 40 characters.
                 ' Right(..., 40) and Substring(0, 36) elsewhere rely on this exact length to get
                 ' the name and the GUID back.
-                final_Image.Save(Application.StartupPath & "\Temp\" & f_guid.ToString & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                final_Image.Save(System.IO.Path.Combine(Application.StartupPath, "Temp", f_guid.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                 FrmCamera.Dispose()
                 ' The strip is cleared and rebuilt from every file in Temp, so it shows all photos
                 ' in that folder, not only the one just taken.

@@ -6,7 +6,7 @@ Public Class FrmShow_SelectedImage
     Private Sub FrmShow_SelectedImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim savefilePath_Settings As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
 
-        Dim FS As New System.IO.FileStream(savefilePath_Settings + "\temp\" + fileName + ".jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+        Dim FS As New System.IO.FileStream(Application.StartupPath + "\Temp\" + fileName + ".jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
         PictureBox1.BackgroundImage = Image.FromStream(FS)
         FS.Close()
     End Sub

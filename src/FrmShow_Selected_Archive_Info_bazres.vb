@@ -76,7 +76,7 @@ Public Class FrmShow_Selected_Archive_Info_bazres
                 item.Name = file_NameStr
                 item.Size = New Size(200, 150)
                 item.Location = New System.Drawing.Point(indpic, 0)
-                item.Image = Image.FromFile(ImagePath & "\Files\" & file_NameStr)
+                item.Image = Image.FromStream(New System.IO.FileStream(ImagePath & "\Files\" & file_NameStr, System.IO.FileMode.Open, System.IO.FileAccess.Read))
                 TempPicture.Image = TempPicture.Image
 
                 item.SizeMode = PictureBoxSizeMode.StretchImage

@@ -1,0 +1,203 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Work orders, execute and review: the executor's day screen FrmMojri (tag scan or missing tag),
+''' the checklist FrmSampashi_Shostesho with its photos, and the review windows over what it saved.
+''' </summary>
+Public Class ExecuteTests
+    Implements IClassFixture(Of Database)
+
+    Private ReadOnly db As Database
+    Private Shared ReadOnly Files As String = Path.Combine(Path.GetTempPath(), "mivera-execute-files")
+    Private Shared ReadOnly TagFile As String = Path.Combine(Path.GetTempPath(), "mivera-execute-tag.txt")
+    Private Const Saved As String = "اطلاعات با موفقیت در بانک اطلاعاتی ثبت شد"
+
+    Public Sub New(db As Database)
+        Me.db = db
+        ' What sits beside the program on a tablet: the photo folder Temp and the tablet template
+        ' database (Jet cannot open it under Mono; the form only copies it).
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Temp"))
+        If Not File.Exists(Path.Combine(Application.StartupPath, "exportvista.mdb")) Then File.WriteAllBytes(Path.Combine(Application.StartupPath, "exportvista.mdb"), New Byte() {})
+        Directory.CreateDirectory(Path.Combine(Files, "Files"))
+        SaveSetting("Vista_proj_1", "MySettings", "PathFile", Files)
+        SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs", "ESRI", "sample"))
+        SaveSetting("Vista_proj_1", "MySettings", "ModelReader", "1")
+        SaveSetting("Vista_proj_1", "MySettings", "RFID_portname", "1")
+        SaveSetting("Vista_proj_1", "MySettings", "Device_id", "0")
+        Environment.SetEnvironmentVariable("MIVERA_RFID_TAG_FILE", TagFile)
+        If File.Exists(TagFile) Then File.Delete(TagFile)
+    End Sub
+
+    ''' <summary>Logs in as the admin (profile 1) and runs the body on the main window, which is then
+    ''' disposed: its ACL keeps this class's server.</summary>
+    Private Shared Sub As_Admin(body As Action(Of MiveRa.FrmBazres))
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   MiveRa.My.MyProject.Forms.FrmBazres = Nothing
+                   Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(f)
+                                                       f.TxtUserName.Text = "admin"
+                                                       f.TxtPassword.Text = "admin"
+                                                       f.BtnLogin.PerformClick()
+                                                   End Sub)
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   Try
+                       Assert.True(main.Fun_Login())
+                       body(main)
+                   Finally
+                       main.Dispose()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>An activity with two sections (check box and two radio buttons; a text box), and
+    ''' today's order of it for the admin's profile on a manhole of the sample map.</summary>
+    Private Function Order(title As String, photos As Integer, pm As String, tag As String) As Guid
+        Dim faaliyat = CLng(db.Query("INSERT INTO Faaliyat_Tbl (Faaliyate_Title, Tedade_Akse_Morede_niyaz) VALUES (@p0, @p1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", title, photos).Rows(0)(0))
+        Dim b1 = CLng(db.Query("INSERT INTO Bakhsh_Tbl (Bakhsh_Title, Faaliyat_ID) VALUES (@p0, @p1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", "وضعیت منهول", faaliyat).Rows(0)(0))
+        Dim b2 = CLng(db.Query("INSERT INTO Bakhsh_Tbl (Bakhsh_Title, Faaliyat_ID) VALUES (@p0, @p1); SELECT CAST(SCOPE_IDENTITY() AS bigint)", "توضیحات", faaliyat).Rows(0)(0))
+        db.Query("INSERT INTO Faaliyat_Fields_Tbl (Bakhsh, Field, Field_Type, Has_default_Value) VALUES (@p0, N'تمیز شد', 1, 0), (@p0, N'سالم', 2, 1), (@p0, N'شکسته', 2, 0), (@p1, N'عمق', 3, 0)", b1, b2)
+        Dim id = Guid.NewGuid()
+        db.Query("INSERT INTO Dastour_Tbl (Dastour_ID, Faaliyat_ID, Profile_ID, Tarikhe_Sodour, Saate_Sodour, Gajet_ID, PM_Code, Vista_Tag, Vaziyat, Mane_Darad, Code_Mane_ID) VALUES (@p0, @p1, 1, @p2, '08:00', 1, @p3, @p4, 1, 0, 0)",
+                 id, faaliyat, MiveRa.ClsDif_min.Create_Date(), pm, tag)
+        Return id
+    End Function
+
+    Private Function Field(title As String) As Long
+        Return CLng(db.Query("SELECT Faaliyat_Fields_ID FROM Faaliyat_Fields_Tbl WHERE Field = @p0 ORDER BY Faaliyat_Fields_ID DESC", title).Rows(0)(0))
+    End Function
+
+    Private Shared Function Control_Of(f As Control, name As String) As Control
+        Return f.Controls.Find(name, True).First()
+    End Function
+
+    ''' <summary>A user's double click on a grid, or a click on one of its cells.</summary>
+    Private Shared Sub Double_Click(c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub Cell_Click(g As Telerik.WinControls.UI.RadGridView, row As Integer)
+        g.CurrentRow = g.Rows(row)
+        Dim h = CType(GetType(Telerik.WinControls.UI.RadGridView).GetField("CellClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(g), [Delegate])
+        h.DynamicInvoke(g, New Telerik.WinControls.UI.GridViewCellEventArgs(g.Rows(row), g.Columns(0)))
+    End Sub
+
+    ''' <summary>The checklist does its work in Load and shows its messages there, so the test
+    ''' fills it once it is shown: FrmMojri opens the default instance made here.</summary>
+    Private Shared Failure As Exception
+
+    Private Shared Sub Checklist(fill As Action(Of MiveRa.FrmSampashi_Shostesho))
+        Dim f = MiveRa.My.MyProject.Forms.FrmSampashi_Shostesho
+        AddHandler f.Shown, Sub() f.BeginInvoke(New MethodInvoker(Sub()
+                                                                     Try
+                                                                         fill(f)
+                                                                     Catch ex As Exception
+                                                                         ' The window refuses to close unsaved; the test ends it and fails.
+                                                                         Failure = ex
+                                                                         f.Dispose()
+                                                                     End Try
+                                                                 End Sub))
+    End Sub
+
+    Private Shared Sub Shot(f As Control, name As String)
+        Dim dir = Environment.GetEnvironmentVariable("MIVERA_SHOTS")
+        If String.IsNullOrEmpty(dir) Then Return
+        f.Refresh()
+        Application.DoEvents()
+        Process.Start("import", "-window root """ & Path.Combine(dir, name & ".png") & """").WaitForExit()
+    End Sub
+
+    ''' <summary>The executor scans the manhole's tag from the day screen; the checklist opens with
+    ''' its sections, takes answers and a photo, and saves them to the database and the photo folder.</summary>
+    <Fact>
+    Public Sub Tag_scan_opens_the_checklist_and_saves_answers_and_photo()
+        Dim dastour = Order("شستشو منهول", 1, "PM1003", "04A1B2C3")
+        File.WriteAllText(TagFile, "UID=04A1B2C3" & vbLf)
+        Failure = Nothing
+        Dim sections As New List(Of String)
+        Dim thumbs As Integer = -1
+        Dim viewed As Boolean = False
+        Try
+            As_Admin(Sub(main)
+                       Checklist(
+                           Sub(f)
+                               For Each g In f.Panel2.Controls.OfType(Of Telerik.WinControls.UI.RadGroupBox)().Where(Function(x) x.Name.StartsWith("GRP"))
+                                   sections.Add(g.Text)
+                               Next
+                               CType(Control_Of(f, "CTL" & Field("تمیز شد")), CheckBox).Checked = True
+                               CType(Control_Of(f, "CTL" & Field("شکسته")), RadioButton).Checked = True
+                               Control_Of(f, "CTL" & Field("عمق")).Text = "120"
+                               Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c)
+                                                                    Ui.WaitFor(Function() c.BtnSaveImage.Enabled)
+                                                                    c.BtnSaveImage.PerformClick()
+                                                                End Sub)
+                               f.BtnShowCamera.PerformClick()
+                               thumbs = f.Panel1.Controls.Count
+                               Ui.OnDialog(Of MiveRa.FrmShow_SelectedImage)(Sub(s)
+                                                                                Try
+                                                                                    Ui.WaitFor(Function() s.PictureBox1.BackgroundImage IsNot Nothing, 5)
+                                                                                    viewed = True
+                                                                                Catch ex As TimeoutException
+                                                                                End Try
+                                                                                s.Close()
+                                                                            End Sub)
+                               GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Panel1.Controls(0), New Object() {EventArgs.Empty})
+                               Shot(f, "checklist")
+                               f.BtnSave.PerformClick()
+                           End Sub)
+                       Ui.OnDialog(Of MiveRa.FrmMojri)(Sub(m)
+                                                           m.RadButton3.PerformClick()
+                                                           m.Close()
+                                                       End Sub)
+                       main.RadButtonElement8.PerformClick()
+                   End Sub)
+        Finally
+            File.Delete(TagFile)
+        End Try
+
+        Assert.Null(Failure)
+        Assert.Equal({"وضعیت منهول", "توضیحات"}, sections.ToArray())
+        Assert.Equal(1, thumbs)
+        Assert.True(viewed, String.Join("|", Ui.Messages))
+        Assert.Contains(Saved, Ui.Messages)
+        Assert.Equal(2, CInt(db.Query("SELECT Vaziyat FROM Dastour_Tbl WHERE Dastour_ID = @p0", dastour).Rows(0)(0)))
+        Dim archive = db.Query("SELECT Archive_ID, Tarikhe_Ejra_End, Type FROM Archive_Tbl WHERE Dastour_ID = @p0", dastour)
+        Assert.Equal(1, archive.Rows.Count)
+        Assert.Equal(MiveRa.ClsDif_min.Create_Date(), archive.Rows(0)("Tarikhe_Ejra_End").ToString())
+        Assert.False(CBool(archive.Rows(0)("Type")))
+        Dim a = CType(archive.Rows(0)("Archive_ID"), Guid)
+        Dim answers = db.Query("SELECT f.Field, v.Value FROM Field_Value_Tbl v JOIN Faaliyat_Fields_Tbl f ON f.Faaliyat_Fields_ID = v.Faaliyat_Fields_ID WHERE v.Archive_ID = @p0 ORDER BY f.Faaliyat_Fields_ID", a)
+        Assert.Equal({"تمیز شد=1", "سالم=0", "شکسته=1", "عمق=120"}, answers.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString() & "=" & r(1).ToString()).ToArray())
+        Dim photos = db.Query("SELECT File_Sampashi_Shostesho_ID FROM File_Sampashi_Shostesho_TBL WHERE Archive_ID = @p0", a)
+        Assert.Equal(1, photos.Rows.Count)
+        Assert.True(File.Exists(Path.Combine(Files, "Files", photos.Rows(0)(0).ToString() & ".jpg")))
+    End Sub
+
+    ''' <summary>Without a tag the executor picks an obstacle code; the order and its record keep it.</summary>
+    <Fact>
+    Public Sub Missing_tag_records_the_obstacle_code()
+        Dim dastour = Order("لایروبی", 0, "PM1005", "0A0B0C0D")
+        Dim code = CLng(db.Query("INSERT INTO Code_Mane_Tbl (Mane_Title, Code_Hamahangsazi, Bazdar, Vazn, Nomre) VALUES (N'درب منهول قفل است', N'7', 0, 0, 0); SELECT CAST(SCOPE_IDENTITY() AS bigint)").Rows(0)(0))
+        As_Admin(Sub(main)
+                   Ui.OnDialog(Of MiveRa.FrmScan_Tag)(Sub(s) s.BtnFaghedeTag.PerformClick())
+                   Ui.OnDialog(Of MiveRa.FormEntekhabCodeMane)(Sub(c)
+                                                                   c.DrpCodeMane.SelectedValue = code
+                                                                   c.BtnLogin.PerformClick()
+                                                               End Sub)
+                   Failure = Nothing
+                   Checklist(Sub(f) f.BtnSave.PerformClick())
+                   Ui.OnDialog(Of MiveRa.FrmMojri)(Sub(m)
+                                                       m.GridDasturat.CurrentRow = m.GridDasturat.Rows.First(Function(r) r.Cells("Dastour_ID").Value.Equals(dastour))
+                                                       m.RadButton3.PerformClick()
+                                                       m.Close()
+                                                   End Sub)
+                   main.RadButtonElement8.PerformClick()
+               End Sub)
+        Assert.Null(Failure)
+        Assert.Contains(Saved, Ui.Messages)
+        Dim d = db.Query("SELECT Vaziyat, Mane_Darad, Code_Mane_ID FROM Dastour_Tbl WHERE Dastour_ID = @p0", dastour).Rows(0)
+        Assert.Equal({"2", "True", code.ToString()}, {d(0).ToString(), d(1).ToString(), d(2).ToString()})
+        Dim a = db.Query("SELECT Mane_Darad, Code_Mane_ID FROM Archive_Tbl WHERE Dastour_ID = @p0", dastour).Rows(0)
+        Assert.Equal({"True", code.ToString()}, {a(0).ToString(), a(1).ToString()})
+    End Sub
+End Class
