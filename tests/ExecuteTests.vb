@@ -99,6 +99,40 @@ Public Class ExecuteTests
                                                                  End Sub))
     End Sub
 
+    ''' <summary>An order executed yesterday's way: the executor's record (Type 0) with answers
+    ''' (depth 80) and one photo in the photo folder.</summary>
+    Private Function Executed(title As String, pm As String) As Guid()
+        Dim dastour = Order(title, 1, pm, "11223344")
+        db.Query("UPDATE Dastour_Tbl SET Vaziyat = 2 WHERE Dastour_ID = @p0", dastour)
+        Dim archive = Record(dastour, 0, "80")
+        Dim photo = Guid.NewGuid()
+        db.Query("INSERT INTO File_Sampashi_Shostesho_TBL (File_Sampashi_Shostesho_ID, Archive_ID, Exten, ID) VALUES (@p0, @p1, '.jpg', 1)", photo, archive)
+        Using b As New System.Drawing.Bitmap(320, 240)
+            System.Drawing.Graphics.FromImage(b).Clear(System.Drawing.Color.SteelBlue)
+            b.Save(Path.Combine(Files, "Files", photo.ToString() & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Return {dastour, archive}
+    End Function
+
+    ''' <summary>A record of the order (Type 0 executor, 1 inspector) answering every field of its
+    ''' activity: check boxes 1, "شکسته" 0, the depth as given.</summary>
+    Private Function Record(dastour As Guid, type As Integer, depth As String) As Guid
+        Dim archive = Guid.NewGuid()
+        db.Query("INSERT INTO Archive_Tbl (Archive_ID, Dastour_ID, Tarikhe_Ejra_Start, Tarikhe_Ejra_End, Saate_Ejra_Start, Saate_Ejra_End, Zamane_sarf_Shode_be_Daghighe, Zamane_sarf_Shode_Koli, Vaziyat, Mane_Darad, Code_Mane_ID, Type) VALUES (@p0, @p1, @p2, @p2, '09:00', '09:20', 20, '0:20', 1, 0, 1, @p3)",
+                 archive, dastour, MiveRa.ClsDif_min.Create_Date(), type = 1)
+        db.Query("INSERT INTO Field_Value_Tbl (Faaliyat_Fields_ID, Archive_ID, Value) SELECT f.Faaliyat_Fields_ID, @p0, CASE f.Field WHEN N'عمق' THEN @p2 WHEN N'شکسته' THEN N'0' ELSE N'1' END FROM Faaliyat_Fields_Tbl f INNER JOIN Bakhsh_Tbl b ON b.Bakhsh_ID = f.Bakhsh INNER JOIN Dastour_Tbl d ON d.Faaliyat_ID = b.Faaliyat_ID WHERE d.Dastour_ID = @p1",
+                 archive, dastour, depth)
+        Return archive
+    End Function
+
+    Private Shared Function Map_Of(f As Form) As ESRI.ArcGIS.Carto.IMap
+        Return CType(f.GetType().GetProperty("axMapControl1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ESRI.ArcGIS.Controls.AxMapControl).Map
+    End Function
+
+    Private Shared Function Row_Of(g As Telerik.WinControls.UI.RadGridView, dastour As Guid) As Telerik.WinControls.UI.GridViewRowInfo
+        Return g.Rows.First(Function(r) r.Cells("Dastour_ID").Value.Equals(dastour))
+    End Function
+
     Private Shared Sub Shot(f As Control, name As String)
         Dim dir = Environment.GetEnvironmentVariable("MIVERA_SHOTS")
         If String.IsNullOrEmpty(dir) Then Return
@@ -199,5 +233,96 @@ Public Class ExecuteTests
         Assert.Equal({"2", "True", code.ToString()}, {d(0).ToString(), d(1).ToString(), d(2).ToString()})
         Dim a = db.Query("SELECT Mane_Darad, Code_Mane_ID FROM Archive_Tbl WHERE Dastour_ID = @p0", dastour).Rows(0)
         Assert.Equal({"True", code.ToString()}, {a(0).ToString(), a(1).ToString()})
+    End Sub
+    ''' <summary>View orders: the executed orders of the dates, shown on the map; a double click shows
+    ''' the record's photos and its manhole.</summary>
+    <Fact>
+    Public Sub View_orders_lists_executed_orders_and_opens_their_photos()
+        Dim ids = Executed("شستشو شبکه", "PM1007")
+        Dim listed As Boolean = False, onMap As Integer = -1, photos As Integer = -1, large As Boolean = False, located As Integer = -1
+        As_Admin(Sub(main)
+                     Ui.OnDialog(Of MiveRa.FrmAdmin_Dastur)(
+                         Sub(d)
+                             Dim row = Row_Of(d.GridDasturat, ids(0))
+                             listed = row.Cells("PM_Code").Value.ToString() = "PM1007" AndAlso row.Cells("Archive_ID").Value.Equals(ids(1))
+                             d.GridDasturat.CurrentRow = row
+                             d.BtnShowAllPoint.PerformClick()
+                             onMap = Map_Of(d).SelectionCount
+                             Ui.OnDialog(Of MiveRa.FrmShow_Selected_Archive_Info_bazres)(Sub(v)
+                                                                                            photos = v.Panel1.Controls.Count
+                                                                                            large = v.PictureBox1.BackgroundImage IsNot Nothing
+                                                                                            located = Map_Of(v).SelectionCount
+                                                                                            Shot(v, "review")
+                                                                                            v.Close()
+                                                                                        End Sub)
+                             Double_Click(d.GridDasturat)
+                             d.Close()
+                         End Sub)
+                     main.RadButtonElement6.PerformClick()
+                 End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.True(listed)
+        Assert.Equal(1, onMap)
+        Assert.Equal(1, photos)
+        Assert.True(large)
+        Assert.Equal(1, located)
+    End Sub
+
+    ''' <summary>Field check: from the executed orders the inspector opens the executor's checklist
+    ''' filled with the executor's answers and photos, corrects it and saves an inspector record.</summary>
+    <Fact>
+    Public Sub Field_check_prefills_the_executor_answers_and_saves_the_inspector_record()
+        Dim ids = Executed("سمپاشی", "PM1008")
+        Dim sections As Integer = -1, depth As String = Nothing, photos As Integer = -1
+        As_Admin(Sub(main)
+                     Ui.OnDialog(Of MiveRa.FrmAdmin_Dastur)(
+                         Sub(d)
+                             d.GridDasturat.CurrentRow = Row_Of(d.GridDasturat, ids(0))
+                             Ui.OnDialog(Of MiveRa.FrmAdminKontrolMeydani_info)(Sub(k)
+                                                                                   sections = k.Panel_Mojri.Controls.Cast(Of Control)().Count(Function(c) c.Name.StartsWith("GRP"))
+                                                                                   depth = Control_Of(k, "CTL" & Field("عمق")).Text
+                                                                                   photos = k.Panel_mojri_image.Controls.Count
+                                                                                   Control_Of(k, "CTL" & Field("عمق")).Text = "95"
+                                                                                   k.BtnSave.PerformClick()
+                                                                               End Sub)
+                             Double_Click(d.GridDasturat)
+                             d.Close()
+                         End Sub)
+                     main.RadButtonElement10.PerformClick()
+                 End Sub)
+        Assert.Equal(2, sections)
+        Assert.Equal("80", depth)
+        Assert.Equal(1, photos)
+        Dim nazer = db.Query("SELECT a.Archive_ID, v.Value FROM Archive_Tbl a INNER JOIN Field_Value_Tbl v ON v.Archive_ID = a.Archive_ID WHERE a.Dastour_ID = @p0 AND a.Type = 1 AND v.Faaliyat_Fields_ID = @p1", ids(0), Field("عمق"))
+        Assert.Equal(1, nazer.Rows.Count)
+        Assert.Equal("95", nazer.Rows(0)("Value").ToString())
+    End Sub
+
+    ''' <summary>Review: the inspector's records of an activity, and beside the chosen one the
+    ''' executor's record of the same order.</summary>
+    <Fact>
+    Public Sub Review_sets_the_inspector_record_beside_the_executor_record()
+        Dim ids = Executed("بازدید", "PM1009")
+        Record(ids(0), 1, "95")
+        Dim faaliyat = CLng(db.Query("SELECT Faaliyat_ID FROM Dastour_Tbl WHERE Dastour_ID = @p0", ids(0)).Rows(0)(0))
+        Dim nazer As String = Nothing, karmand As String = Nothing, rows As Integer = -1
+        As_Admin(Sub(main)
+                     Ui.OnDialog(Of MiveRa.FrmBarrsi_Sourt_Vaziyat)(
+                         Sub(b)
+                             b.DrpFaaliyat.SelectedValue = faaliyat
+                             b.BtnShow.PerformClick()
+                             rows = b.GridBazrea.Rows.Count
+                             nazer = b.GridBazrea.Rows(0).Cells("عمق").Value.ToString()
+                             Cell_Click(b.GridBazrea, 0)
+                             karmand = b.GridKarmand.Rows(0).Cells("عمق").Value.ToString()
+                             Shot(b, "review_inspector")
+                             b.Close()
+                         End Sub)
+                     main.RadButtonElement9.PerformClick()
+                 End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal(1, rows)
+        Assert.Equal("95", nazer)
+        Assert.Equal("80", karmand)
     End Sub
 End Class
