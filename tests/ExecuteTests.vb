@@ -15,6 +15,10 @@ Public Class ExecuteTests
 
     Public Sub New(db As Database)
         Me.db = db
+        Prepare()
+    End Sub
+
+    Friend Shared Sub Prepare()
         ' What sits beside the program on a tablet: the photo folder Temp and the tablet template
         ' database (Jet cannot open it under Mono; the form only copies it).
         Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Temp"))
@@ -283,6 +287,8 @@ Public Class ExecuteTests
                                                                                    depth = Control_Of(k, "CTL" & Field("عمق")).Text
                                                                                    photos = k.Panel_mojri_image.Controls.Count
                                                                                    Control_Of(k, "CTL" & Field("عمق")).Text = "95"
+                                                                                   Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c) c.BtnSaveImage.PerformClick())
+                                                                                   k.BtnShowCamera.PerformClick()
                                                                                    k.BtnSave.PerformClick()
                                                                                End Sub)
                              Double_Click(d.GridDasturat)
@@ -296,6 +302,9 @@ Public Class ExecuteTests
         Dim nazer = db.Query("SELECT a.Archive_ID, v.Value FROM Archive_Tbl a INNER JOIN Field_Value_Tbl v ON v.Archive_ID = a.Archive_ID WHERE a.Dastour_ID = @p0 AND a.Type = 1 AND v.Faaliyat_Fields_ID = @p1", ids(0), Field("عمق"))
         Assert.Equal(1, nazer.Rows.Count)
         Assert.Equal("95", nazer.Rows(0)("Value").ToString())
+        Dim photo = db.Query("SELECT File_Sampashi_Shostesho_ID FROM File_Sampashi_Shostesho_TBL WHERE Archive_ID = @p0", nazer.Rows(0)("Archive_ID"))
+        Assert.Equal(1, photo.Rows.Count)
+        Assert.True(File.Exists(Path.Combine(Files, "Files", photo.Rows(0)(0).ToString() & ".jpg")))
     End Sub
 
     ''' <summary>Review: the inspector's records of an activity, and beside the chosen one the
@@ -324,5 +333,60 @@ Public Class ExecuteTests
         Assert.Equal(1, rows)
         Assert.Equal("95", nazer)
         Assert.Equal("80", karmand)
+    End Sub
+End Class
+
+''' <summary>The spraying/washing record viewer FrmSampashi_Shostesho_show_info, which nothing in the
+''' program opens: shown as a caller would, with the executor's record. Its sections are the fixed
+''' sections 1 to 3, so it has a database of its own.</summary>
+Public Class ExecuteShowInfoTests
+    Implements IClassFixture(Of Database)
+
+    Private ReadOnly db As Database
+
+    Public Sub New(db As Database)
+        Me.db = db
+        ExecuteTests.Prepare()
+    End Sub
+
+    <Fact>
+    Public Sub Show_info_shows_the_executor_record_read_only_with_its_photo()
+        Dim files = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
+        Dim f1 = CLng(db.Query("INSERT INTO Faaliyat_Tbl (Faaliyate_Title, Tedade_Akse_Morede_niyaz) VALUES (N'سم پاشی', 1); SELECT CAST(SCOPE_IDENTITY() AS bigint)").Rows(0)(0))
+        db.Query("INSERT INTO Bakhsh_Tbl (Bakhsh_Title, Faaliyat_ID) VALUES (N'وضعیت شبکه', @p0), (N'وضعیت منهول', @p0), (N'وضعیت انشعاب', @p0)", f1)
+        db.Query("INSERT INTO Faaliyat_Fields_Tbl (Bakhsh, Field, Field_Type, Has_default_Value) VALUES (1, N'رسوب', 1, 0), (2, N'سالم', 2, 0), (2, N'شکسته', 2, 0), (3, N'نشت', 1, 0)")
+        Dim dastour = Guid.NewGuid(), archive = Guid.NewGuid(), photo = Guid.NewGuid()
+        db.Query("INSERT INTO Dastour_Tbl (Dastour_ID, Faaliyat_ID, Profile_ID, Tarikhe_Sodour, PM_Code, Vista_Tag, Vaziyat) VALUES (@p0, @p1, 1, @p2, 'PM1010', '55667788', 2)", dastour, f1, MiveRa.ClsDif_min.Create_Date())
+        db.Query("INSERT INTO Archive_Tbl (Archive_ID, Dastour_ID, Tarikhe_Ejra_End, Vaziyat, Mane_Darad, Code_Mane_ID, Type) VALUES (@p0, @p1, @p2, 1, 0, 1, 0)", archive, dastour, MiveRa.ClsDif_min.Create_Date())
+        db.Query("INSERT INTO Field_Value_Tbl (Faaliyat_Fields_ID, Archive_ID, Value) VALUES (1, @p0, N'1'), (2, @p0, N'0'), (3, @p0, N'1'), (4, @p0, N'0')", archive)
+        db.Query("INSERT INTO File_Sampashi_Shostesho_TBL (File_Sampashi_Shostesho_ID, Archive_ID, Exten, ID) VALUES (@p0, @p1, '.jpg', 1)", photo, archive)
+        Using b As New System.Drawing.Bitmap(320, 240)
+            b.Save(Path.Combine(files, "Files", photo.ToString() & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim shown As New List(Of String)
+        Dim photos As Integer = -1, large As Boolean = False
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Ui.OnDialog(Of MiveRa.FrmSampashi_Shostesho_show_info)(
+                       Sub(f)
+                           For Each g In {f.Group1, f.Group2, f.Group3}
+                               For Each c In g.Controls.OfType(Of ButtonBase)()
+                                   Dim isOn = If(TypeOf c Is CheckBox, CType(c, CheckBox).Checked, CType(c, RadioButton).Checked)
+                                   shown.Add(c.Text & "=" & If(isOn, "1", "0") & If(c.Enabled, " editable", ""))
+                               Next
+                           Next
+                           photos = f.Panel1.Controls.Count
+                           large = f.PictureBox1.BackgroundImage IsNot Nothing
+                           f.Close()
+                       End Sub)
+                   Dim v = MiveRa.My.MyProject.Forms.FrmSampashi_Shostesho_show_info
+                   v.Karmand_Archive_ID = archive
+                   v.ShowDialog()
+                   v.Dispose()
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"رسوب=1", "سالم=0", "شکسته=1", "نشت=0"}, shown.ToArray())
+        Assert.Equal(1, photos)
+        Assert.True(large)
     End Sub
 End Class
