@@ -296,6 +296,7 @@ Public Class ExecuteTests
                          End Sub)
                      main.RadButtonElement10.PerformClick()
                  End Sub)
+        Assert.Contains(Saved, Ui.Messages)
         Assert.Equal(2, sections)
         Assert.Equal("80", depth)
         Assert.Equal(1, photos)
