@@ -289,6 +289,7 @@ Public Class ExecuteTests
                                                                                    Control_Of(k, "CTL" & Field("عمق")).Text = "95"
                                                                                    Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c) c.BtnSaveImage.PerformClick())
                                                                                    k.BtnShowCamera.PerformClick()
+                                                                                   Shot(k, "fieldcheck")
                                                                                    k.BtnSave.PerformClick()
                                                                                End Sub)
                              Double_Click(d.GridDasturat)
