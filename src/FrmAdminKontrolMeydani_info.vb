@@ -431,11 +431,7 @@ Public Class FrmAdminKontrolMeydani_info
                 g.DrawString(Text, font, Brushes.White, New RectangleF(0, img.Height, img.Width, 30))
                 ' The file is named after a fresh GUID. Save_Images turns the same string back
                 ' into the GUID used as the image row's key.
-<<<<<<< ours
                 b.Save(IO.Path.Combine(Application.StartupPath, "Temp", filename.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
-=======
-                b.Save(System.IO.Path.Combine(Application.StartupPath, "Temp", filename.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
->>>>>>> theirs
                 Add_Image_into_Array(filename.ToString)
                 ' After Dispose, the next use of the default FrmCamera instance gets a new form.
                 FrmCamera.Dispose()

@@ -473,11 +473,7 @@ Public Class FrmSampashi_Shostesho
 
                 Dim Time_Pic As String = "PM : " & PM_Code & "   تاریخ : " & Today_Date & "   ساعت : " & Now.Hour & ":" & Now.Minute & "   فعایت : " & Form_Title
                 GR5.DrawString(Time_Pic, font, Brushes.White, New RectangleF(0, imgfuture.Height, imgfuture.Width, 30))
-<<<<<<< ours
                 bmp.Save(IO.Path.Combine(Application.StartupPath, "Temp", ImageName.ToString & ".jpg"), ImageFormat.Jpeg)
-=======
-                bmp.Save(Path.Combine(Application.StartupPath, "Temp", ImageName.ToString & ".jpg"), ImageFormat.Jpeg)
->>>>>>> theirs
                 Add_Image_into_Array(ImageName.ToString())
                 FrmCamera.Dispose()
                 Delete_PicturBox()

@@ -512,11 +512,7 @@ Public Class FrmSampashi_Shostesho_show_info
                 ' The file name is a 36-character GUID plus ".jpg", which is 40 characters.
                 ' Right(..., 40) and Substring(0, 36) elsewhere rely on this exact length to get
                 ' the name and the GUID back.
-<<<<<<< ours
                 final_Image.Save(IO.Path.Combine(Application.StartupPath, "Temp", f_guid.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
-=======
-                final_Image.Save(System.IO.Path.Combine(Application.StartupPath, "Temp", f_guid.ToString & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
->>>>>>> theirs
                 FrmCamera.Dispose()
                 ' The strip is cleared and rebuilt from every file in Temp, so it shows all photos
                 ' in that folder, not only the one just taken.
