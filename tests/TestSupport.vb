@@ -91,6 +91,22 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Closes the program's default form instances (My.Forms), so the next test class starts with new ones.</summary>
+    Public Sub Fresh_Forms()
+        Run(Sub()
+                Dim forms As Object = MiveRa.My.MyProject.Forms
+                For Each fi In forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Dim f = TryCast(fi.GetValue(forms), Form)
+                    If f Is Nothing Then Continue For
+                    fi.SetValue(forms, Nothing)
+                    Try
+                        f.Dispose()
+                    Catch
+                    End Try
+                Next
+            End Sub)
+    End Sub
+
     ''' <summary>Waits on the UI thread, letting the windows work, until the condition holds.</summary>
     Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim until = DateTime.Now.AddSeconds(seconds)
@@ -143,6 +159,7 @@ Public Class Database
         s.DatabaseUsername = "sa"
         s.Save()
         SqlConnection.ClearAllPools()
+        Ui.Fresh_Forms()
     End Sub
 
     ''' <summary>Runs a statement of the test's own against the stand-in and gives its rows.</summary>
