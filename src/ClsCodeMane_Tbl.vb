@@ -96,7 +96,7 @@ Public Class ClsCodeMane_Tbl
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
             ' Code_Mane_ID is not in the column list, so this insert does not supply the id.
-            Cmd.CommandText = "Insert into Code_Mane_Tbl (Mane_Title,Code_Hamahangsazi,Vazn,Nomre) Values(@Mane_Title,@Code_Hamahangsazi,@Vazn,@Nomre)"
+            Cmd.CommandText = "Insert into Code_Mane_Tbl (Mane_Title,Code_Hamahangsazi,Bazdar,Vazn,Nomre) Values(@Mane_Title,@Code_Hamahangsazi,@Bazdar,@Vazn,@Nomre)"
             ' With size 50, a longer title or Code_Hamahangsazi is cut to 50 characters when sent.
             Cmd.Parameters.Add("@Mane_Title", SqlDbType.NVarChar, 50).Value = Mane_Title
             Cmd.Parameters.Add("@Code_Hamahangsazi", SqlDbType.NVarChar, 50).Value = Code_Hamahangsazi
@@ -166,6 +166,7 @@ Public Class ClsCodeMane_Tbl
     Function Fun_Dastour_Tbl_Select_With_Code_Mane() As DataTable
         Dim Dt As New DataTable
         Try
+            Cmd = New SqlClient.SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con

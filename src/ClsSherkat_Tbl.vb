@@ -182,6 +182,7 @@ Public Class ClsSherkat_Tbl
     Public Function Fun_Profile_Tbl_Select_ALL(ByVal Sherkat_ID As Integer) As DataTable
         Dim Dt As New DataTable
         Try
+            Cmd = New SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con

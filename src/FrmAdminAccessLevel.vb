@@ -147,7 +147,7 @@ Public Class FrmAdminAccessLevel
                 Show_this_Profile_ID_permision(This_Profile_ID, Enum_Type.شخصی_سازی_شده)
                 BtnSave.Text = "ثبت"
             Else 'الگو
-                Show_this_Profile_ID_permision(5, Enum_Type.استفاده_از_الگوی_رول)
+                Show_this_Profile_ID_permision(DrpRole.SelectedIndex, Enum_Type.استفاده_از_الگوی_رول)
                 BtnSave.Text = "ثبت الگو برای کاربر"
             End If
         End If

@@ -134,6 +134,8 @@ Public Class FrmAdminBoodje
             Me.ObjClsBoodje_Tbl.TarikhS = Me.TxtTarikhS.Text
             Me.ObjClsBoodje_Tbl.TarikhE = Me.txtTarikhE.Text
             Me.ObjClsBoodje_Tbl.Tedad = Val(Me.txtTedad.Text)
+            Me.ObjClsBoodje_Tbl.Mantaghe_ID = Me.DrpManategh.SelectedValue
+            Me.ObjClsBoodje_Tbl.Nahiye_ID = Me.DrpNavahi.SelectedValue
             Me.ObjClsBoodje_Tbl.Sub_boodje_Tbl_Update_With_boodje_ID()
             Me.boodje_Tbl_Select_ALL()
             MsgBox("فعالیت جدید با موفقیت به روز شد", vbInformation, "فعالیت")

@@ -56,6 +56,7 @@ Partial Class FrmPersonal
         Me.Label2 = New System.Windows.Forms.Label()
         Me.BtnChangePsssword = New Telerik.WinControls.UI.RadButton()
         Me.BtnProfile = New Telerik.WinControls.UI.RadButton()
+        Me.RadButton1 = New Telerik.WinControls.UI.RadButton()
         CType(Me.GridViewPersonal_Tbl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridViewPersonal_Tbl.MasterTemplate, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RadButton5, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -384,11 +385,22 @@ Partial Class FrmPersonal
         Me.BtnProfile.TabIndex = 51
         Me.BtnProfile.Text = "پروفایل و سطح دسترسی"
         '
+        'RadButton1
+        '
+        Me.RadButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.RadButton1.Location = New System.Drawing.Point(3, 411)
+        Me.RadButton1.Name = "RadButton1"
+        Me.RadButton1.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.RadButton1.Size = New System.Drawing.Size(84, 31)
+        Me.RadButton1.TabIndex = 52
+        Me.RadButton1.Text = "نقش"
+        '
         'FrmPersonal
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(831, 454)
+        Me.Controls.Add(Me.RadButton1)
         Me.Controls.Add(Me.BtnProfile)
         Me.Controls.Add(Me.BtnChangePsssword)
         Me.Controls.Add(Me.Group1)
@@ -439,4 +451,5 @@ Partial Class FrmPersonal
     Friend WithEvents BtnChangePsssword As Telerik.WinControls.UI.RadButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents BtnProfile As Telerik.WinControls.UI.RadButton
+    Friend WithEvents RadButton1 As Telerik.WinControls.UI.RadButton
 End Class

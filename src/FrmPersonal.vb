@@ -199,7 +199,7 @@ Public Class FrmPersonal
         Show_Personal()
     End Sub
 
-    Private Sub RadButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButton1.Click
         FrmAdminRolePersonal.personal_id = This_Personal_ID
         FrmAdminRolePersonal.ShowDialog()
         FrmAdminRolePersonal.Dispose()

@@ -114,6 +114,7 @@ Public Class Session
             VarTypes = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For i = 2 To ps.Count - 1
                 Dim n = If(ps(i).Name.StartsWith("@"), ps(i).Name, "@" & ps(i).Name)
+                If Vars.ContainsKey(n) Then Throw New SqlError("The variable name '" & n & "' has already been declared. Variable names must be unique within a query batch or stored procedure.", 134)
                 Vars(n) = ToSqlite(ps(i).Value) : VarTypes(n) = ps(i).TypeName
             Next
             Depth += 1
@@ -139,6 +140,8 @@ Public Class Session
     ''' <summary>An RPC call of a stored procedure by name.</summary>
     Public Sub RunProcRequest(name As String, ps As List(Of RpcParam))
         Try
+            Dim twice = ps.GroupBy(Function(p) p.Name, StringComparer.OrdinalIgnoreCase).FirstOrDefault(Function(g) g.Key <> "" AndAlso g.Count() > 1)
+            If twice IsNot Nothing Then Throw New SqlError("Procedure or function " & name & " has too many arguments specified.", 8144)
             Dim status = CallProc(name, ps)
             W.ReturnStatus(status)
             For i = 0 To ps.Count - 1
