@@ -468,7 +468,7 @@ Public Class FrmSampashi_Shostesho
 
                 Dim Time_Pic As String = "PM : " & PM_Code & "   تاریخ : " & Today_Date & "   ساعت : " & Now.Hour & ":" & Now.Minute & "   فعایت : " & Form_Title
                 GR5.DrawString(Time_Pic, font, Brushes.White, New RectangleF(0, imgfuture.Height, imgfuture.Width, 30))
-                bmp.Save(Application.StartupPath & "\Temp\" & ImageName.ToString & ".jpg", ImageFormat.Jpeg)
+                bmp.Save(IO.Path.Combine(Application.StartupPath, "Temp", ImageName.ToString & ".jpg"), ImageFormat.Jpeg)
                 Add_Image_into_Array(ImageName.ToString())
                 FrmCamera.Dispose()
                 Delete_PicturBox()
@@ -893,7 +893,7 @@ Public Class FrmSampashi_Shostesho
             Try
                 ''''''''''''''''''
                 Dim sSecretKey As String
-                sSecretKey = "<SECRET_KEY>"
+                sSecretKey = "YOUR_ENCRYPTION_PASSWORD"
                 Dim EncptObject As EncryptDecrypt.MyEncryptor = New EncryptDecrypt.MyEncryptor(sSecretKey)
                 ' The output name starts with the Persian date and time, then the archive GUID.
                 ' For example, date "1394/02/02" and time "14:23" give "139402021423
