@@ -42,13 +42,22 @@ Public Class OrderTests
 
     ''' <summary>The main window (and its ACL's connection) is not left to the next class's database.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Run(Sub() MiveRa.My.MyProject.Forms.FrmBazres = Nothing)
+        Ui.Run(AddressOf Reset_Forms)
         LoggedIn = Nothing
+    End Sub
+
+    ''' <summary>The pickers' default instances hold the last choice and the windows they wrote to.</summary>
+    Private Shared Sub Reset_Forms()
+        MiveRa.My.MyProject.Forms.FrmEntekhabeMojri = Nothing
+        MiveRa.My.MyProject.Forms.FrmDastourKarModatdar = Nothing
+        MiveRa.My.MyProject.Forms.FrmDaturKar_2 = Nothing
+        MiveRa.My.MyProject.Forms.Excel_File_Import = Nothing
+        MiveRa.My.MyProject.Forms.FrmBazres = Nothing
     End Sub
 
     ''' <summary>The main window, logged in as admin on this class's database.</summary>
     Private Function Main() As MiveRa.FrmBazres
-        If LoggedIn IsNot Db Then MiveRa.My.MyProject.Forms.FrmBazres = Nothing
+        If LoggedIn IsNot Db Then Reset_Forms()
         Dim m = MiveRa.My.MyProject.Forms.FrmBazres
         If LoggedIn IsNot Db Then
             LoggedIn = Db
