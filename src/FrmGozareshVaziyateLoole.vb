@@ -283,6 +283,7 @@ Public Class FrmGozareshVaziyateLoole
         FrmGozareshLoole.PMEnteha = PM_Code_Grid2
         FrmGozareshLoole.IDloole = looleID
         FrmGozareshLoole.ShowDialog()
+        FrmGozareshLoole.Dispose()
     End Sub
 
     Private Sub RadGridView2_CellClick(sender As Object, e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles RadGridView2.CellClick

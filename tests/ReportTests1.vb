@@ -103,6 +103,39 @@ Public Class ReportTests1
         main.Current_Navahi_title = title
     End Sub
 
+    ''' <summary>Logs in as admin (the ribbon's access checks need the session) and gives the main window.</summary>
+    Private Shared Function Login() As MiveRa.FrmBazres
+        Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+        If main.Current_Profile_ID = 0 Then
+            Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(l)
+                                                l.TxtUserName.Text = "admin"
+                                                l.TxtPassword.Text = "admin"
+                                                l.BtnLogin.PerformClick()
+                                            End Sub)
+            Assert.True(main.Fun_Login())
+        End If
+        Return main
+    End Function
+
+    ''' <summary>Opens the window from its ribbon button; the body works in the shown window, which then closes.</summary>
+    Private Shared Sub FromRibbon(Of T As Form)(button As Telerik.WinControls.UI.RadButtonItem, body As Action(Of T))
+        Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim shown = False
+        Ui.OnDialog(Of T)(Sub(f)
+                              shown = True
+                              Try
+                                  body(f)
+                              Catch ex As Exception
+                                  failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                              Finally
+                                  f.Close()
+                              End Try
+                          End Sub)
+        button.PerformClick()
+        If failure IsNot Nothing Then failure.Throw()
+        Assert.True(shown)
+    End Sub
+
     ''' <summary>The grid's rows as lists of cell texts.</summary>
     Private Shared Function Cells(grid As Telerik.WinControls.UI.RadGridView, column As String) As List(Of String)
         Return grid.Rows.Select(Function(r) CStr(If(IsDBNull(r.Cells(column).Value), "", r.Cells(column).Value))).ToList()
@@ -224,8 +257,7 @@ Public Class ReportTests1
         Dim csv = Path.Combine(Path.GetTempPath(), "codemane-" & Guid.NewGuid().ToString("N") & ".csv")
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshCodeMane
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshCodeMane)(Login().RadButtonElement39, Sub(f)
                    Try
                        f.MaskedTextBox1.Text = "1402/05/01"
                        f.MaskedTextBox2.Text = "1402/05/30"
@@ -255,9 +287,8 @@ Public Class ReportTests1
                        Assert.Equal({"1"}, Cells(f.RadGridView2, "ترک"))
                        Assert.False(f.RadGridView2.Columns.Contains("عمق"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                    End Try
+                   End Sub)
                End Sub)
         For Each written In {File.ReadAllText(csv), Net.WebUtility.HtmlDecode(File.ReadAllText(csv & ".html"))}
             Assert.Contains("PM1005", written)
@@ -270,8 +301,7 @@ Public Class ReportTests1
         Dim html = Path.Combine(Path.GetTempPath(), "tarikh-" & Guid.NewGuid().ToString("N") & ".html")
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshParakandegiTarikh
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshParakandegiTarikh)(Login().RadButtonElement36, Sub(f)
                    Try
                        f.MaskedTextBox1.Text = "1402/05/01"
                        f.MaskedTextBox2.Text = "1402/05/30"
@@ -297,10 +327,9 @@ Public Class ReportTests1
                        Assert.Equal({"تایید ناظر", "عدم تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"", "رسوب زیاد"}, Cells(f.RadGridView2, "توضیحات ناظر"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                        db.Query("UPDATE Archive_Tbl SET Nazer = NULL, TozihNazer = NULL, PersonalIDNazer = NULL")
                    End Try
+                   End Sub)
                End Sub)
         Assert.Contains("PM1005", File.ReadAllText(html))
     End Sub
@@ -309,8 +338,7 @@ Public Class ReportTests1
     Public Sub ParakandegiZaman_shows_end_and_duration_and_the_supervisor_approves_and_rejects()
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshParakandegi_Zaman
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshParakandegi_Zaman)(Login().RadButtonElement48, Sub(f)
                    Try
                        f.MaskedTextBox1.Text = "1402/05/01"
                        f.MaskedTextBox2.Text = "1402/05/30"
@@ -337,10 +365,9 @@ Public Class ReportTests1
                        Assert.Equal({"عدم تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"درب باز نشد"}, Cells(f.RadGridView2, "توضیحات ناظر"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                        db.Query("UPDATE Archive_Tbl SET Nazer = NULL, TozihNazer = NULL, PersonalIDNazer = NULL")
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 
@@ -348,8 +375,7 @@ Public Class ReportTests1
     Public Sub VaziyateLoole_lists_the_pipe_work_of_the_scope_and_opens_the_pipe_history()
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshVaziyateLoole
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshVaziyateLoole)(Login().RadButtonElement34, Sub(f)
                    Try
                        f.MaskedTextBox1.Text = "1402/05/01"
                        f.MaskedTextBox2.Text = "1402/05/30"
@@ -372,11 +398,19 @@ Public Class ReportTests1
                        ClickCell(f.RadGridView2, "PM1005", MouseButtons.Right)
                        f.ToolStripMenuItem01.PerformClick()
                        Assert.Equal({"لوله 2005"}, history)
+                       ' a second pipe's history shows that pipe's work, not the first one's
+                       Scope(120, 1, "ALL Area")
+                       f.BtnShow.PerformClick()
+                       Ui.OnDialog(Of MiveRa.FrmGozareshLoole)(Sub(h)
+                                                                   history = Cells(h.GridViewGozareshAmaliyateLoole_Tbl, "Tozihat")
+                                                                   h.Close()
+                                                               End Sub)
+                       ClickCell(f.RadGridView2, "PM1001", MouseButtons.Right)
+                       f.ToolStripMenuItem01.PerformClick()
+                       Assert.Equal({"لوله 2001"}, history)
                    Finally
-                       f.Close()
-                       f.Dispose()
-                       MiveRa.My.MyProject.Forms.FrmGozareshLoole.Dispose()
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 
@@ -384,8 +418,7 @@ Public Class ReportTests1
     Public Sub GozareshLoole_finds_the_pipe_typed_or_picked_on_the_map_with_its_documents()
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshLoole
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshLoole)(Login().InfoPipe, Sub(f)
                    Try
                        ' typed end first: the pipe PM1001-PM1002 is still found
                        f.TxtPMCodeEbteda.Text = "PM1002"
@@ -405,9 +438,8 @@ Public Class ReportTests1
                        Assert.Equal("PM1006", f.TxtPMCodeEnteha.Text)
                        Assert.Equal({"لوله 2005"}, Cells(f.GridViewGozareshAmaliyateLoole_Tbl, "Tozihat"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 
@@ -415,8 +447,7 @@ Public Class ReportTests1
     Public Sub Taahod_counts_orders_done_jobs_and_obstacles_of_the_clicked_commitment()
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozareshTaahod
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozareshTaahod)(Login().RadButtonElement44, Sub(f)
                    Try
                        Assert.Equal({"لایروبی", "بازدید"}, Cells(f.GridViewBoodje_Tbl, "Faaliyate_Title"))
                        Dim counts = Function(title As String)
@@ -428,9 +459,8 @@ Public Class ReportTests1
                        Assert.Equal({"1", "0", "1"}, counts("لایروبی"))
                        Assert.Equal({"1", "1", "0"}, counts("بازدید"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 
@@ -438,8 +468,7 @@ Public Class ReportTests1
     Public Sub Gozaresh_2_counts_the_records_per_obstacle_region_and_zone()
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozaresh_2
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozaresh_2)(Login().RadButtonElement3, Sub(f)
                    Try
                        f.MaskedTextBox1.Text = "1402/05/01"
                        f.MaskedTextBox2.Text = "1402/05/30"
@@ -459,9 +488,8 @@ Public Class ReportTests1
                        Assert.Equal({"بدون مانع"}, Cells(f.RadGridView2, "عنوان"))
                        Assert.Equal({"منطقه یک"}, Cells(f.RadGridView2, "منطقه"))
                    Finally
-                       f.Close()
-                       f.Dispose()
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 
@@ -474,8 +502,7 @@ Public Class ReportTests1
         SaveSetting("Vista_proj_1", "MySettings", "RFID_portname", "1")
         Ui.Run(Sub()
                    Ui.Reset()
-                   Dim f = MiveRa.My.MyProject.Forms.FrmGozaresh_1
-                   f.Show()
+                   FromRibbon(Of MiveRa.FrmGozaresh_1)(Login().RadButtonElement2, Sub(f)
                    Try
                        f.TxtPMcode.Text = "PM1001"
                        f.RadButton1.PerformClick()
@@ -512,10 +539,9 @@ Public Class ReportTests1
                        Assert.Equal({"لایروبی", "بازدید"}, Cells(f.GridDasturat, "column2"))
                        Assert.Empty(Ui.Messages)
                    Finally
-                       f.Close()
-                       f.Dispose()
                        File.Delete(tagFile)
                    End Try
+                   End Sub)
                End Sub)
     End Sub
 End Class
