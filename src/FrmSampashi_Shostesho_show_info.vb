@@ -435,7 +435,7 @@ Public Class FrmSampashi_Shostesho_show_info
     Private Sub pic_Click_Bazras(sender As Object, e As EventArgs)
         Dim PB As PictureBox = CType(sender, PictureBox)
         Try
-            FrmShow_selected_image_Bazres.path = Application.StartupPath & "\temp\" & PB.Name.ToString
+            FrmShow_selected_image_Bazres.path = Application.StartupPath & "\Temp\" & PB.Name.ToString
             FrmShow_selected_image_Bazres.ShowDialog()
             FrmShow_selected_image_Bazres.Dispose()
 

@@ -291,7 +291,7 @@ Public Class MapDeviceTests
                        Dim rep = MiveRa.My.MyProject.Forms.FrmGozaresh_1
                        rep.Show()
                        rep.RadDropDownList1.SelectedIndex = 1
-                       Assert.Equal(m(1), rep.TxtPMcode.Text)
+                       Assert.Equal(m(0).ToString() & m(1), m(0).ToString() & rep.TxtPMcode.Text)
                        rep.Close()
                        rep.Dispose()
                        MiveRa.My.MyProject.Forms.FrmScan_Tag.Dispose()
@@ -394,6 +394,17 @@ Public Class MapDeviceTests
                        caller.Show()
                        CType(caller.Controls.Find("BtnShowCamera", True)(0), Telerik.WinControls.UI.RadButton).PerformClick()
                        Assert.Equal(before + 1, Directory.GetFiles(temp).Length)
+                       If TypeOf caller Is MiveRa.FrmSampashi_Shostesho_show_info Then
+                           ' A click on a photo of the strip opens it in the viewer.
+                           Dim shown As Size
+                           Ui.OnDialog(Of MiveRa.FrmShow_selected_image_Bazres)(Sub(v)
+                                                                                    If v.PictureBox1.BackgroundImage IsNot Nothing Then shown = v.PictureBox1.BackgroundImage.Size
+                                                                                    v.Close()
+                                                                                End Sub)
+                           Dim thumb = caller.Controls.Find("Panel3", True)(0).Controls(0)
+                           GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(thumb, New Object() {EventArgs.Empty})
+                           Assert.Equal(New Size(640, 530), shown)
+                       End If
                        caller.Close()
                    Next
                    Using img = Image.FromFile(Directory.GetFiles(temp)(0))
