@@ -29,6 +29,8 @@ Public Class MapDeviceTests
         SaveSetting("Vista_proj_1", "MySettings", "RFID_portname", "3")
         SaveSetting("Vista_proj_1", "MySettings", "ModelReader", hfModel.ToString())
         SaveSetting("Vista_proj_1", "MySettings", "UHFModelReader", uhfModel.ToString())
+        ' Mono's registry may give the old value for a moment after a save.
+        Ui.WaitFor(Function() GetSetting("Vista_proj_1", "MySettings", "ModelReader", "") = hfModel.ToString() AndAlso GetSetting("Vista_proj_1", "MySettings", "UHFModelReader", "") = uhfModel.ToString())
     End Sub
 
     ' ---- helpers ----
