@@ -52,6 +52,11 @@ Public Class MapDeviceTests
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(map, New Object() {e})
     End Sub
 
+    ''' <summary>Clicks a control that can't take a PerformClick (hidden, or a picture), raising its Click.</summary>
+    Private Shared Sub Press(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Draws a polygon on the map: a press on the first vertex, clicks on the others, a double click on the last.</summary>
     Private Shared Sub DrawPolygon(map As AxMapControl, ParamArray xy() As Double)
         ' The later clicks are posted first; they run inside the map's tracking loop.
@@ -404,7 +409,7 @@ Public Class MapDeviceTests
                                                                                     v.Close()
                                                                                 End Sub)
                            Dim thumb = caller.Controls.Find("Panel3", True)(0).Controls(0)
-                           GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(thumb, New Object() {EventArgs.Empty})
+                           Press(thumb)
                            Assert.Equal(New Size(640, 530), shown)
                        End If
                        caller.Close()
@@ -412,6 +417,33 @@ Public Class MapDeviceTests
                    Using img = Image.FromFile(Directory.GetFiles(temp)(0))
                        Assert.Equal(New Size(640, 530), img.Size)
                    End Using
+               End Sub)
+    End Sub
+
+    ' ---- the main window's developer buttons (hidden; the window itself opens only after the activation check) ----
+
+    <Fact>
+    Public Sub Developer_buttons_encode_hash_and_refuse_to_decode()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   main.TextBox1.Text = "mivera"
+                   Press(main.Button1)
+                   ' RSA (1024 bits) gives 128 bytes, 256 hex digits.
+                   Assert.Matches("^[0-9A-F]{256}$", main.Result.Text)
+                   Dim encoded = main.Result.Text
+                   Press(main.Button2)
+                   Assert.Equal(encoded, main.Result.Text)
+                   Assert.Single(Ui.Messages)
+                   Press(main.Button3)
+                   Assert.Equal(MiveRa.ClsHash.HashString("mivera"), main.Result.Text)
+                   Dim opened = False
+                   Ui.OnDialog(Of MiveRa.FrmCreateRegister)(Sub(f)
+                                                                opened = True
+                                                                f.Close()
+                                                            End Sub)
+                   Press(main.Button8)
+                   Assert.True(opened)
                End Sub)
     End Sub
 End Class
