@@ -275,6 +275,15 @@ Public Class MapDeviceTests
                                                         End Sub)
                    main.RadButtonElement25.PerformClick()
                    Assert.Equal("RadPageViewPage3", page)
+                   ' The GPS and camera buttons open the window on their own pages.
+                   For Each b In {New Object() {main.RadButtonElement24, "RadPageViewPage1"}, New Object() {main.RadButtonElement26, "RadPageViewPage2"}}
+                       Ui.OnDialog(Of MiveRa.FrmGps_Config)(Sub(f)
+                                                                page = f.RadPageView1.SelectedPage.Name
+                                                                f.Close()
+                                                            End Sub)
+                       CType(b(0), Telerik.WinControls.UI.RadButtonElement).PerformClick()
+                       Assert.Equal(b(1), page)
+                   Next
                    Dim f2 = MiveRa.My.MyProject.Forms.FrmGps_Config
                    f2.Show()
                    Assert.Equal({"4", "25", "7", "2", "8", "3", "800*600", "MiveRa stand-in camera"},
