@@ -29,6 +29,8 @@ Public Class MapDeviceTests
         SaveSetting("Vista_proj_1", "MySettings", "RFID_portname", "3")
         SaveSetting("Vista_proj_1", "MySettings", "ModelReader", hfModel.ToString())
         SaveSetting("Vista_proj_1", "MySettings", "UHFModelReader", uhfModel.ToString())
+        ' Mono's registry may give the old value for a moment after a save.
+        Ui.WaitFor(Function() GetSetting("Vista_proj_1", "MySettings", "ModelReader", "") = hfModel.ToString() AndAlso GetSetting("Vista_proj_1", "MySettings", "UHFModelReader", "") = uhfModel.ToString())
     End Sub
 
     ' ---- helpers ----
@@ -48,6 +50,11 @@ Public Class MapDeviceTests
         Dim p = DirectCast(GetType(AxMapControl).GetMethod("MapToScreen", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(map, New Object() {x, y}), PointF)
         Dim e As New MouseEventArgs(MouseButtons.Left, clicks, CInt(p.X), CInt(p.Y), 0)
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(map, New Object() {e})
+    End Sub
+
+    ''' <summary>Clicks a control that can't take a PerformClick (hidden, or a picture), raising its Click.</summary>
+    Private Shared Sub Press(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>Draws a polygon on the map: a press on the first vertex, clicks on the others, a double click on the last.</summary>
@@ -268,6 +275,15 @@ Public Class MapDeviceTests
                                                         End Sub)
                    main.RadButtonElement25.PerformClick()
                    Assert.Equal("RadPageViewPage3", page)
+                   ' The GPS and camera buttons open the window on their own pages.
+                   For Each b In {New Object() {main.RadButtonElement24, "RadPageViewPage1"}, New Object() {main.RadButtonElement26, "RadPageViewPage2"}}
+                       Ui.OnDialog(Of MiveRa.FrmGps_Config)(Sub(f)
+                                                                page = f.RadPageView1.SelectedPage.Name
+                                                                f.Close()
+                                                            End Sub)
+                       CType(b(0), Telerik.WinControls.UI.RadButtonElement).PerformClick()
+                       Assert.Equal(b(1), page)
+                   Next
                    Dim f2 = MiveRa.My.MyProject.Forms.FrmGps_Config
                    f2.Show()
                    Assert.Equal({"4", "25", "7", "2", "8", "3", "800*600", "MiveRa stand-in camera"},
@@ -291,7 +307,7 @@ Public Class MapDeviceTests
                        Dim rep = MiveRa.My.MyProject.Forms.FrmGozaresh_1
                        rep.Show()
                        rep.RadDropDownList1.SelectedIndex = 1
-                       Assert.Equal(m(1), rep.TxtPMcode.Text)
+                       Assert.Equal(m(0).ToString() & m(1), m(0).ToString() & rep.TxtPMcode.Text)
                        rep.Close()
                        rep.Dispose()
                        MiveRa.My.MyProject.Forms.FrmScan_Tag.Dispose()
@@ -394,11 +410,49 @@ Public Class MapDeviceTests
                        caller.Show()
                        CType(caller.Controls.Find("BtnShowCamera", True)(0), Telerik.WinControls.UI.RadButton).PerformClick()
                        Assert.Equal(before + 1, Directory.GetFiles(temp).Length)
+                       If TypeOf caller Is MiveRa.FrmSampashi_Shostesho_show_info Then
+                           ' A click on a photo of the strip opens it in the viewer.
+                           Dim shown As Size
+                           Ui.OnDialog(Of MiveRa.FrmShow_selected_image_Bazres)(Sub(v)
+                                                                                    If v.PictureBox1.BackgroundImage IsNot Nothing Then shown = v.PictureBox1.BackgroundImage.Size
+                                                                                    v.Close()
+                                                                                End Sub)
+                           Dim thumb = caller.Controls.Find("Panel3", True)(0).Controls(0)
+                           Press(thumb)
+                           Assert.Equal(New Size(640, 530), shown)
+                       End If
                        caller.Close()
                    Next
                    Using img = Image.FromFile(Directory.GetFiles(temp)(0))
                        Assert.Equal(New Size(640, 530), img.Size)
                    End Using
+               End Sub)
+    End Sub
+
+    ' ---- the main window's developer buttons (hidden; the window itself opens only after the activation check) ----
+
+    <Fact>
+    Public Sub Developer_buttons_encode_hash_and_refuse_to_decode()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim main = MiveRa.My.MyProject.Forms.FrmBazres
+                   main.TextBox1.Text = "mivera"
+                   Press(main.Button1)
+                   ' RSA (1024 bits) gives 128 bytes, 256 hex digits.
+                   Assert.Matches("^[0-9A-F]{256}$", main.Result.Text)
+                   Dim encoded = main.Result.Text
+                   Press(main.Button2)
+                   Assert.Equal(encoded, main.Result.Text)
+                   Assert.Single(Ui.Messages)
+                   Press(main.Button3)
+                   Assert.Equal(MiveRa.ClsHash.HashString("mivera"), main.Result.Text)
+                   Dim opened = False
+                   Ui.OnDialog(Of MiveRa.FrmCreateRegister)(Sub(f)
+                                                                opened = True
+                                                                f.Close()
+                                                            End Sub)
+                   Press(main.Button8)
+                   Assert.True(opened)
                End Sub)
     End Sub
 End Class
