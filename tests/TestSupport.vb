@@ -159,6 +159,11 @@ Public Class Database
         s.DatabaseUsername = "sa"
         s.Save()
         SqlConnection.ClearAllPools()
+        ' Each test class starts without the paths and device settings (GetSetting) of the one before.
+        Try
+            DeleteSetting("Vista_proj_1")
+        Catch
+        End Try
         Ui.Fresh_Forms()
     End Sub
 

@@ -20,6 +20,8 @@ extern void *mono_class_from_name(void *image, const char *name_space, const cha
 extern void *mono_class_get_method_from_name(void *klass, const char *name, int param_count);
 extern void *mono_runtime_invoke(void *method, void *obj, void **params, void **exc);
 extern void *mono_object_unbox(void *obj);
+extern void *mono_threads_enter_gc_unsafe_region(void **stackdata);
+extern void mono_threads_exit_gc_unsafe_region(void *cookie, void **stackdata);
 
 static void *devices_image(void)
 {
@@ -46,17 +48,21 @@ static void *devices_image(void)
 /* Calls the Shared Function <name> of Devices.<cls> with n arguments; -1 when it can't be called. */
 static int call(const char *cls, const char *name, int n, void **args)
 {
-    void *image, *klass, *method, *result, *exc = NULL;
+    void *image, *klass, *method, *result, *exc = NULL, *stackdata, *cookie;
+    int value = -1;
+    /* A P/Invoke runs in the runtime's GC-safe (blocking) state; calls back into it need the unsafe one. */
+    cookie = mono_threads_enter_gc_unsafe_region(&stackdata);
     mono_thread_attach(mono_get_root_domain());
     image = devices_image();
     klass = image ? mono_class_from_name(image, "Devices", cls) : NULL;
     method = klass ? mono_class_get_method_from_name(klass, name, n) : NULL;
-    if (!method)
-        return -1;
-    result = mono_runtime_invoke(method, NULL, args, &exc);
-    if (exc || !result)
-        return -1;
-    return *(int *)mono_object_unbox(result);
+    if (method) {
+        result = mono_runtime_invoke(method, NULL, args, &exc);
+        if (!exc && result)
+            value = *(int *)mono_object_unbox(result);
+    }
+    mono_threads_exit_gc_unsafe_region(cookie, &stackdata);
+    return value;
 }
 
 #define ARGS(...) void *a[] = {__VA_ARGS__}
