@@ -355,6 +355,9 @@ Public Class AdminTests
         Ui.Run(Sub()
                    Ui.Reset()
                    Db.Query("INSERT INTO Role_Tbl (Title, Role_grade) VALUES (@p0, 3)", "کارمند")
+                   Db.Query("INSERT INTO Mantaghe_Tbl (Mantaghe_ID, Mantaghe_Title) VALUES (4, @p0)", "منطقه چهار")
+                   Db.Query("INSERT INTO Nahiye_Tbl (Nahiye_Title, Mantaghe_ID) VALUES (@p0, 4)", "ناحیه چهار")
+                   Db.Query("INSERT INTO Sherkat_Tbl (Sherkat_Title, Nahiye_ID) SELECT @p0, Nahiye_ID FROM Nahiye_Tbl WHERE Mantaghe_ID=4", "شرکت چهار")
                    Login()
                    Open(Of FrmPersonal)(AddressOf Main.RadButtonElement19.PerformClick,
                        Sub(f)
@@ -386,12 +389,18 @@ Public Class AdminTests
 
                            Open(Of FrmAdminProfile)(AddressOf f.BtnProfile.PerformClick,
                                Sub(p)
+                                   p.DrpManategh.SelectedIndex = p.DrpManategh.FindString("منطقه چهار")
+                                   Assert.Equal("ناحیه چهار", p.DrpNavahi.Text)
+                                   Assert.Equal("شرکت چهار", p.DrpSherkat.Text)
+                                   p.BtnSave.PerformClick()
+                                   Assert.Equal(1, Count("SELECT * FROM Profile_Tbl WHERE Personal_ID=@p0 AND Nahiye_ID=@p1 AND Sherkat_ID=@p2", pid, p.DrpNavahi.SelectedValue, p.DrpSherkat.SelectedValue))
+                                   Dim prof = Db.Query("SELECT Profile_ID FROM Profile_Tbl WHERE Personal_ID=@p0", pid).Rows(0)(0)
+                                   ClickRow(p.GridViewPersonal_Tbl, "Profile_ID", prof)
+                                   p.DrpManategh.SelectedIndex = p.DrpManategh.FindString("همه مناطق")
                                    Assert.Equal("ALL Area", p.DrpNavahi.Text)
                                    Assert.Equal("مدیریت", p.DrpSherkat.Text)
                                    p.BtnSave.PerformClick()
-                                   Assert.Equal(1, Count("SELECT * FROM Profile_Tbl WHERE Personal_ID=@p0 AND Nahiye_ID=1 AND Sherkat_ID=1", pid))
-                                   Dim prof = Db.Query("SELECT Profile_ID FROM Profile_Tbl WHERE Personal_ID=@p0", pid).Rows(0)(0)
-                                   ClickRow(p.GridViewPersonal_Tbl, "Profile_ID", prof)
+                                   Assert.Equal(1, Count("SELECT * FROM Profile_Tbl WHERE Profile_ID=@p0 AND Nahiye_ID=1 AND Sherkat_ID=1", prof))
                                    Open(Of FrmAdminAccessLevel)(AddressOf p.RadButton1.PerformClick,
                                        Sub(a)
                                            a.BtnCheckAll.PerformClick()
@@ -403,6 +412,8 @@ Public Class AdminTests
                                        Sub(a)
                                            Assert.All(a.GridDasturat.Rows, Sub(r) Assert.True(CBool(r.Cells("Insert_data").Value)))
                                        End Sub)
+                                   p.BtnDelete.PerformClick()
+                                   Assert.Equal("این کاربر دارای اطلاعات زیر مجموعه می باشد و قابلیت حذف وجود ندارد", Ui.Messages.Last())
                                End Sub)
 
                            Open(Of FrmAdminRolePersonal)(AddressOf f.RadButton1.PerformClick,
