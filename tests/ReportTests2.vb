@@ -14,6 +14,8 @@ Public Class ReportTests2
     Private ReadOnly db As Database
     Private Shared Seeded As Database
     Private Shared ReadOnly Today As String = PersianToday()
+    ''' <summary>An empty folder of this run for the exported files.</summary>
+    Private Shared ReadOnly Exports As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mivera-exports-" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub New(db As Database)
         Me.db = db
@@ -147,20 +149,24 @@ Public Class ReportTests2
         End Using
     End Sub
 
-    ''' <summary>Answers the next save dialog (Mono's file dialog) with this path.</summary>
+    ''' <summary>Answers the next save dialog (Mono's file dialog) with this path, until it closes.</summary>
     Private Shared Sub SaveAs(file As String)
-        Dim t As New Timer With {.Interval = 50}
+        ' Mono's dialog starts in the desktop folder and refuses to save while that folder is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Dim t As New Timer With {.Interval = 100}
+        Dim until = DateTime.Now.AddSeconds(30)
+        Dim mine As Form = Nothing
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Visible AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
-                                       t.Stop()
-                                       Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                                       Dim ft = GetType(FileDialog)
-                                       CType(ft.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
-                                       CType(ft.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
-                                       Exit For
-                                   End If
-                               Next
+                               Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm")
+                               If dialog Is Nothing OrElse (mine IsNot Nothing AndAlso dialog IsNot mine) Then
+                                   If mine IsNot Nothing OrElse DateTime.Now > until Then t.Stop()
+                                   Return
+                               End If
+                               mine = dialog
+                               Dim owner = dialog.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                               Dim ft = GetType(FileDialog)
+                               CType(ft.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
+                               CType(ft.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
                            End Sub
         t.Start()
     End Sub
@@ -206,7 +212,7 @@ Public Class ReportTests2
                            SummariesOnColumns(g)
                            SummariesOnColumns(f.RadGridView1)
                            ' CSV export of the shown rows
-                           Dim csv = Path.Combine(Path.GetTempPath(), "akhrin-" & Guid.NewGuid().ToString("N") & ".csv")
+                           Dim csv = Path.Combine(Exports, "akhrin.csv")
                            SaveAs(csv)
                            Try
                                f.ToolStripMenuItemCSVExport.PerformClick()
@@ -272,7 +278,7 @@ Public Class ReportTests2
                            Snap(f, "GozareshEmtiyaz")
                            SummariesOnColumns(g)
                            ' Excel (XML spreadsheet) and HTML exports of the shown rows
-                           Dim xls = Path.Combine(Path.GetTempPath(), "emtiyaz-" & Guid.NewGuid().ToString("N") & ".xls")
+                           Dim xls = Path.Combine(Exports, "emtiyaz.xls")
                            SaveAs(xls)
                            Try
                                f.ToolStripMenuItemExcelExport.PerformClick()
@@ -281,7 +287,7 @@ Public Class ReportTests2
                            End Try
                            Dim sheet = XDocument.Load(xls)
                            Assert.Equal(4, sheet.Descendants().Where(Function(x) x.Name.LocalName = "Cell" AndAlso x.Value.StartsWith("PM100")).Count())
-                           Dim html = Path.Combine(Path.GetTempPath(), "emtiyaz-" & Guid.NewGuid().ToString("N") & ".html")
+                           Dim html = Path.Combine(Exports, "emtiyaz.html")
                            SaveAs(html)
                            f.ToolStripMenuItemHTMLExport.PerformClick()
                            Assert.Contains("درب قفل", Net.WebUtility.HtmlDecode(File.ReadAllText(html)))
@@ -324,6 +330,14 @@ Public Class ReportTests2
                            f.BtnShow.PerformClick()
                            Assert.Equal({"PM1001"}, Column(f.RadGridView2, "کد PM"))
                        End Sub)
+                   ' A region's "ALL Area" zone sees that region only.
+                   Scope(2, 4, "ALL Area")
+                   FromRibbon(Of MiveRa.ReportDastourKar)(main.RadButtonElement51,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 39
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1003"}, Column(f.RadGridView2, "کد PM"))
+                       End Sub)
                End Sub)
     End Sub
 
@@ -359,6 +373,13 @@ Public Class ReportTests2
                            f.BtnShow.PerformClick()
                            Assert.Equal({"PM1003"}, Column(f.RadGridView2, "کد pm"))
                            Assert.Equal("90", f.RadGridView2.Rows(0).Cells("عمق").Value.ToString())
+                       End Sub)
+                   Scope(1, 3, "ALL Area")
+                   FromRibbon(Of MiveRa.ReportGozareshTarikh)(main.RadButtonElement50,
+                       Sub(f)
+                           f.DrpFaaliyat.SelectedValue = 38
+                           f.BtnShow.PerformClick()
+                           Assert.Equal({"PM1001"}, Column(f.RadGridView2, "کد pm"))
                        End Sub)
                End Sub)
     End Sub
