@@ -9,7 +9,7 @@ Imports Xunit
 ''' scope and reads its grid.
 ''' </summary>
 Public Class ReportTests1
-    Implements IClassFixture(Of Database)
+    Implements IClassFixture(Of Database), IDisposable
 
     Private ReadOnly db As Database
     Private Shared Seeded As Database
@@ -26,6 +26,11 @@ Public Class ReportTests1
         End If
         SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs/ESRI/sample"))
         SaveSetting("Vista_proj_1", "MySettings", "PathFile", Files)
+    End Sub
+
+    ''' <summary>The main window's access object keeps this database's connection: the next class gets a new window.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub() MiveRa.My.MyProject.Forms.FrmBazres = Nothing)
     End Sub
 
     ''' <summary>
@@ -105,15 +110,16 @@ Public Class ReportTests1
 
     ''' <summary>Logs in as admin (the ribbon's access checks need the session) and gives the main window.</summary>
     Private Shared Function Login() As MiveRa.FrmBazres
+        ' a main window left by another class holds that class's database in its access object
+        MiveRa.My.MyProject.Forms.FrmBazres = Nothing
+        MiveRa.My.MyProject.Forms.FrmLogin = Nothing
         Dim main = MiveRa.My.MyProject.Forms.FrmBazres
-        If main.Current_Profile_ID = 0 Then
-            Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(l)
-                                                l.TxtUserName.Text = "admin"
-                                                l.TxtPassword.Text = "admin"
-                                                l.BtnLogin.PerformClick()
-                                            End Sub)
-            Assert.True(main.Fun_Login())
-        End If
+        Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(l)
+                                            l.TxtUserName.Text = "admin"
+                                            l.TxtPassword.Text = "admin"
+                                            l.BtnLogin.PerformClick()
+                                        End Sub)
+        Assert.True(main.Fun_Login())
         Return main
     End Function
 
@@ -336,6 +342,7 @@ Public Class ReportTests1
 
     <Fact>
     Public Sub ParakandegiZaman_shows_end_and_duration_and_the_supervisor_approves_and_rejects()
+        Dim xls = Path.Combine(Path.GetTempPath(), "zaman-" & Guid.NewGuid().ToString("N") & ".xls")
         Ui.Run(Sub()
                    Ui.Reset()
                    FromRibbon(Of MiveRa.FrmGozareshParakandegi_Zaman)(Login().RadButtonElement48, Sub(f)
@@ -350,6 +357,7 @@ Public Class ReportTests1
                        Assert.Equal({"80"}, Cells(f.RadGridView2, "عمق"))
                        Assert.Equal({"09:30"}, Cells(f.RadGridView2, "ساعت پایان"))
                        Assert.Equal({"90"}, Cells(f.RadGridView2, "مدت زمان اجرا"))
+                       Export(f.ContextMenuStrip1, f.ToolStripMenuItemExcelExport, xls)
                        Scope(120, 1, "ALL Area")
                        f.DrpFaaliyat.SelectedValue = Act2
                        f.BtnShow.PerformClick()
@@ -369,10 +377,14 @@ Public Class ReportTests1
                    End Try
                    End Sub)
                End Sub)
+        Dim sheet = File.ReadAllText(xls)
+        Assert.Contains("PM1005", sheet)
+        Assert.DoesNotContain("PM1001", sheet)
     End Sub
 
     <Fact>
     Public Sub VaziyateLoole_lists_the_pipe_work_of_the_scope_and_opens_the_pipe_history()
+        Dim csv = Path.Combine(Path.GetTempPath(), "vaziyat-" & Guid.NewGuid().ToString("N") & ".csv")
         Ui.Run(Sub()
                    Ui.Reset()
                    FromRibbon(Of MiveRa.FrmGozareshVaziyateLoole)(Login().RadButtonElement34, Sub(f)
@@ -390,6 +402,7 @@ Public Class ReportTests1
                        Scope(2, ZoneB, "ناحیه ب")
                        f.BtnShow.PerformClick()
                        Assert.Equal({"PM1005"}, Cells(f.RadGridView2, "PM_Ebteda"))
+                       Export(f.ContextMenuStrip1, f.ToolStripMenuItemCSVExport, csv)
                        Dim history As List(Of String) = Nothing
                        Ui.OnDialog(Of MiveRa.FrmGozareshLoole)(Sub(h)
                                                                    history = Cells(h.GridViewGozareshAmaliyateLoole_Tbl, "Tozihat")
@@ -412,6 +425,7 @@ Public Class ReportTests1
                    End Try
                    End Sub)
                End Sub)
+        Assert.Contains("لوله 2005", File.ReadAllText(csv))
     End Sub
 
     <Fact>
@@ -521,13 +535,16 @@ Public Class ReportTests1
                                                                                shown = p.PictureBox1.BackgroundImage
                                                                                p.Close()
                                                                            End Sub)
+                       Application.DoEvents()
                        f.GridImageList.CurrentRow = f.GridImageList.Rows(0)
                        f.GridImageList.Rows(0).IsSelected = True
                        Protected_Call(f.GridImageList, "OnDoubleClick", EventArgs.Empty)
-                       Assert.NotNull(shown)
+                       Assert.True(shown IsNot Nothing, String.Join("|", Ui.Messages))
                        ' scanned: the tag 04A1B2C3 is PM1005's
                        f.RadDropDownList1.SelectedIndex = 1
                        Assert.Equal("PM1005", f.TxtPMcode.Text)
+                       ' the scan window is shown and never disposed by the record window; its timers stop with it here
+                       MiveRa.My.MyProject.Forms.FrmScan_Tag = Nothing
                        Assert.Equal({"لایروبی"}, Cells(f.GridDasturat, "column2"))
                        ' picked on the map: manhole PM1001
                        Ui.OnDialog(Of MiveRa.FrmEntekhabManhool)(Sub(p)
