@@ -399,6 +399,7 @@ Public Class FrmGozaresh_1
                         Get_PMcode_by_Tag(Scaned_Tag_id)
                 End Select
             End If
+            FrmScan_Tag.Dispose()
         ElseIf RadDropDownList1.SelectedIndex = 2 Then
             If FrmEntekhabManhool.ShowDialog = Windows.Forms.DialogResult.OK Then
                 TxtPMcode.Text = PM_Manhool

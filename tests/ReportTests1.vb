@@ -543,8 +543,6 @@ Public Class ReportTests1
                        ' scanned: the tag 04A1B2C3 is PM1005's
                        f.RadDropDownList1.SelectedIndex = 1
                        Assert.Equal("PM1005", f.TxtPMcode.Text)
-                       ' the scan window is shown and never disposed by the record window; its timers stop with it here
-                       MiveRa.My.MyProject.Forms.FrmScan_Tag = Nothing
                        Assert.Equal({"لایروبی"}, Cells(f.GridDasturat, "column2"))
                        ' picked on the map: manhole PM1001
                        Ui.OnDialog(Of MiveRa.FrmEntekhabManhool)(Sub(p)
@@ -554,6 +552,9 @@ Public Class ReportTests1
                        f.RadDropDownList1.SelectedIndex = 2
                        Assert.Equal("PM1001", f.TxtPMcode.Text)
                        Assert.Equal({"لایروبی", "بازدید"}, Cells(f.GridDasturat, "column2"))
+                       ' a second scan reads the tag again
+                       f.RadDropDownList1.SelectedIndex = 1
+                       Assert.Equal("PM1005", f.TxtPMcode.Text)
                        Assert.Empty(Ui.Messages)
                    Finally
                        File.Delete(tagFile)
