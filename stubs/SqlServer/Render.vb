@@ -321,6 +321,9 @@ Public Class Renderer
                 name = se.ColumnName.Value
             ElseIf Not TypeOf x Is ColumnReferenceExpression Then
                 name = ""
+            ElseIf CType(x, ColumnReferenceExpression).MultiPartIdentifier IsNot Nothing Then
+                ' A plain column is named by its last part, as SQL Server does (SQLite may add ":1" to repeats).
+                name = CType(x, ColumnReferenceExpression).MultiPartIdentifier.Identifiers.Last().Value
             End If
             If TypeOf x Is CastCall Then type = TypeText(CType(x, CastCall).DataType)
             If TypeOf x Is ConvertCall Then type = TypeText(CType(x, ConvertCall).DataType)
