@@ -117,6 +117,13 @@ Public Class OrderTests
         GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(table, {args})
     End Sub
 
+    ''' <summary>A click on an item of the row menu: the menu closes, then the item does its work.</summary>
+    Private Shared Sub Menu_Click(item As ToolStripMenuItem)
+        CType(item.Owner, ToolStripDropDown).Close()
+        Application.DoEvents()
+        item.PerformClick()
+    End Sub
+
     ''' <summary>Selects on the map with a circle round a map point, through the form's own polygon selection.</summary>
     Private Shared Sub Select_On_Map(f As Form, x As Double, y As Double, r As Double)
         Dim map = CType(f.GetType().GetProperty("axMapControl1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ESRI.ArcGIS.Controls.AxMapControl)
@@ -303,9 +310,9 @@ Public Class OrderTests
                            f.BtnShow.PerformClick()
                            shown = f.GridDasturat.Rows.Count
                            Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1007"), 6)
-                           f.DeleteDastourToolStripMenuItem.PerformClick()
+                           Menu_Click(f.DeleteDastourToolStripMenuItem)
                            Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1008"), 6)
-                           f.DeleteDastourToolStripMenuItem.PerformClick()
+                           Menu_Click(f.DeleteDastourToolStripMenuItem)
                            Handle(Of MiveRa.FrmDastourManhoolMap)(
                                Sub(d)
                                    Handle(Of MiveRa.FrmEntekhabMojriManhool)(Sub(p) Pick_Executor(p.DrpPersonal, p.DrpGajet, p.RadButton1))
@@ -315,7 +322,7 @@ Public Class OrderTests
                                    d.Close()
                                End Sub)
                            Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1008"), 6)
-                           f.ToolStripMenuItem02.PerformClick()
+                           Menu_Click(f.ToolStripMenuItem02)
                            f.Close()
                        End Sub)
                    m.RadButtonElement14.PerformClick()
@@ -355,7 +362,7 @@ Public Class OrderTests
                                    d.Close()
                                End Sub)
                            Right_Click(f.GridDasturat, Row_Of(f.GridDasturat, "PM1011"), 6)
-                           f.ToolStripMenuItem02.PerformClick()
+                           Menu_Click(f.ToolStripMenuItem02)
                            f.Close()
                        End Sub)
                    m.RadButtonElement37.PerformClick()
