@@ -17,6 +17,11 @@ Public Class WindowTests
     End Sub
 
     Private Shared Sub Login()
+        ' The map folder and the camera a user sets (FrmPathFile, FrmGps_Config).
+        SaveSetting("Vista_proj_1", "MySettings", "PathMap", Path.Combine(Database.Root, "stubs", "ESRI", "sample"))
+        SaveSetting("Vista_proj_1", "MySettings", "Device_id", "0")
+        SaveSetting("Vista_proj_1", "MySettings", "cameraResolation_w", "640")
+        SaveSetting("Vista_proj_1", "MySettings", "cameraResolation_h", "480")
         MiveRa.My.MyProject.Forms.FrmBazres = Nothing
         Ui.Reset()
         Ui.OnDialog(Of MiveRa.FrmLogin)(Sub(f)
