@@ -160,60 +160,9 @@ Public Class ReportTests1
         End Using
     End Sub
 
-    ' ---- exports: the save dialog is answered with a file; the file is "opened" by a stand-in viewer.
-
-    Private Shared WithEvents SaveTimer As Timer
-    Private Shared SaveAs As String
-
-    ''' <summary>Answers the next file dialog with this file name (Mono shows it as an internal form).</summary>
-    Private Shared Sub AnswerSaveDialog(file As String)
-        SaveAs = file
-        If SaveTimer Is Nothing Then
-            SaveTimer = New Timer With {.Interval = 50}
-            SaveTimer.Start()
-        End If
-    End Sub
-
-    Private Shared InputText As String
-
-    ''' <summary>Answers the next InputBox (a plain Form on Mono) with this text and its OK button.</summary>
-    Private Shared Sub AnswerInputBox(text As String)
-        InputText = text
-        AnswerSaveDialog(Nothing)
-    End Sub
-
-    Private Shared Sub SaveTimer_Tick(sender As Object, e As EventArgs) Handles SaveTimer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible Then Continue For
-            If InputText IsNot Nothing AndAlso f.GetType() Is GetType(Form) Then
-                Dim box = AllControls(f).OfType(Of TextBox)().First()
-                box.Text = InputText
-                InputText = Nothing
-                AllControls(f).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b Is f.AcceptButton).PerformClick()
-                Exit Sub
-            End If
-            If SaveAs Is Nothing Then Continue For
-            For Each fi In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
-                Dim d = TryCast(fi.GetValue(f), FileDialog)
-                If d IsNot Nothing Then
-                    Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                    Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(d), Control)
-                    box.Text = SaveAs
-                    SaveAs = Nothing
-                    CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(d), Button).PerformClick()
-                    Exit Sub
-                End If
-            Next
-        Next
-    End Sub
-
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
     ''' <summary>Clicks the grid cell showing this text, as the mouse does (CellClick, then MouseUp).</summary>
     Private Shared Sub ClickCell(grid As Control, text As String, button As MouseButtons)
-        Dim t = AllControls(grid).OfType(Of DataGridView)().First()
+        Dim t = Ui.All_Controls(grid).OfType(Of DataGridView)().First()
         Dim find = Function() t.Rows.Cast(Of DataGridViewRow)().SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)()).FirstOrDefault(Function(c) c.Visible AndAlso Convert.ToString(c.Value) = text)
         Ui.WaitFor(Function() find() IsNot Nothing, 5)
         Dim cell = find()
@@ -229,7 +178,7 @@ Public Class ReportTests1
 
     ''' <summary>Presses the mouse on the map of this window at a point in map units.</summary>
     Private Shared Sub ClickMap(f As Form, x As Double, y As Double)
-        Dim map = AllControls(f).OfType(Of ESRI.ArcGIS.Controls.AxMapControl)().First()
+        Dim map = Ui.All_Controls(f).OfType(Of ESRI.ArcGIS.Controls.AxMapControl)().First()
         Dim sx, sy As Integer
         map.ActiveView.ScreenDisplay.DisplayTransformation.FromMapPoint(New ESRI.ArcGIS.Geometry.Point With {.X = x, .Y = y}, sx, sy)
         Protected_Call(map, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, sx, sy, 0))
@@ -241,7 +190,7 @@ Public Class ReportTests1
     ''' throws Win32Exception after the file is written and the success message shown.
     ''' </summary>
     Private Shared Sub Export(menu As ContextMenuStrip, item As ToolStripItem, file As String)
-        AnswerSaveDialog(file)
+        Ui.SaveFileAs = file
         Try
             Click(menu, item)
         Catch ex As ComponentModel.Win32Exception
@@ -276,7 +225,6 @@ Public Class ReportTests1
                        Assert.Equal({"1", "0"}, Cells(f.RadGridView2, "رسوب"))
                        Assert.Equal({"درب قفل", "درب قفل"}, Cells(f.RadGridView2, "مانع"))
                        Shoot(f, "report-codemane")
-                       AnswerSaveDialog(csv)
                        Export(f.ContextMenuStrip1, f.ToolStripMenuItemCSVExport, csv)
                        Export(f.ContextMenuStrip1, f.ToolStripMenuItemHTMLExport, csv & ".html")
                        ' region 1 as "ALL Area" sees PM1001 only; zone B sees PM1005 only
@@ -328,7 +276,7 @@ Public Class ReportTests1
                        Assert.Equal({"مدیر سیستم", ""}, Cells(f.RadGridView2, "نام ناظر"))
                        f.RadGridView2.Rows(0).IsSelected = False
                        f.RadGridView2.Rows(1).IsSelected = True
-                       AnswerInputBox("رسوب زیاد")
+                       Ui.InputText = "رسوب زیاد"
                        Click(f.ContextMenuStrip1, f.AdamTayidNazerToolStripMenuItem)
                        Assert.Equal({"تایید ناظر", "عدم تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"", "رسوب زیاد"}, Cells(f.RadGridView2, "توضیحات ناظر"))
@@ -368,7 +316,7 @@ Public Class ReportTests1
                        Assert.Equal({"تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"مدیر سیستم"}, Cells(f.RadGridView2, "نام ناظر"))
                        f.RadGridView2.Rows(0).IsSelected = True
-                       AnswerInputBox("درب باز نشد")
+                       Ui.InputText = "درب باز نشد"
                        Click(f.ContextMenuStrip1, f.AdamTayidNazerToolStripMenuItem)
                        Assert.Equal({"عدم تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"درب باز نشد"}, Cells(f.RadGridView2, "توضیحات ناظر"))

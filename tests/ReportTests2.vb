@@ -149,28 +149,6 @@ Public Class ReportTests2
         End Using
     End Sub
 
-    ''' <summary>Answers the next save dialog (Mono's file dialog) with this path, until it closes.</summary>
-    Private Shared Sub SaveAs(file As String)
-        ' Mono's dialog starts in the desktop folder and refuses to save while that folder is missing.
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
-        Dim t As New Timer With {.Interval = 100}
-        Dim until = DateTime.Now.AddSeconds(30)
-        Dim mine As Form = Nothing
-        AddHandler t.Tick, Sub()
-                               Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm")
-                               If dialog Is Nothing OrElse (mine IsNot Nothing AndAlso dialog IsNot mine) Then
-                                   If mine IsNot Nothing OrElse DateTime.Now > until Then t.Stop()
-                                   Return
-                               End If
-                               mine = dialog
-                               Dim owner = dialog.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
-                               Dim ft = GetType(FileDialog)
-                               CType(ft.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
-                               CType(ft.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>The print preview of a report: its first page as shown.</summary>
     Private Shared Function PreviewPage(dialog As RadPrintPreviewDialog) As Bitmap
         Dim pages = CType(GetType(RadPrintPreviewDialog).GetProperty("Pages", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), IList(Of Bitmap))
@@ -213,7 +191,7 @@ Public Class ReportTests2
                            SummariesOnColumns(f.RadGridView1)
                            ' CSV export of the shown rows
                            Dim csv = Path.Combine(Exports, "akhrin.csv")
-                           SaveAs(csv)
+                           Ui.SaveFileAs = csv
                            Try
                                f.ToolStripMenuItemCSVExport.PerformClick()
                            Catch ex As ComponentModel.Win32Exception
@@ -279,7 +257,7 @@ Public Class ReportTests2
                            SummariesOnColumns(g)
                            ' Excel (XML spreadsheet) and HTML exports of the shown rows
                            Dim xls = Path.Combine(Exports, "emtiyaz.xls")
-                           SaveAs(xls)
+                           Ui.SaveFileAs = xls
                            Try
                                f.ToolStripMenuItemExcelExport.PerformClick()
                            Catch ex As ComponentModel.Win32Exception
@@ -288,7 +266,7 @@ Public Class ReportTests2
                            Dim sheet = XDocument.Load(xls)
                            Assert.Equal(4, sheet.Descendants().Where(Function(x) x.Name.LocalName = "Cell" AndAlso x.Value.StartsWith("PM100")).Count())
                            Dim html = Path.Combine(Exports, "emtiyaz.html")
-                           SaveAs(html)
+                           Ui.SaveFileAs = html
                            f.ToolStripMenuItemHTMLExport.PerformClick()
                            Assert.Contains("درب قفل", Net.WebUtility.HtmlDecode(File.ReadAllText(html)))
                        End Sub)

@@ -19,6 +19,10 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>The button a message box gets: OK, Yes, No ...</summary>
     Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>The file name the next save dialog gets (Mono shows it as a form of its own), saved with its button.</summary>
+    Public SaveFileAs As String
+    ''' <summary>The text the next InputBox (a plain Form on Mono) gets, with its OK button.</summary>
+    Public InputText As String
 
     ''' <summary>Runs the action on the UI thread and waits for it; its exception is thrown here.</summary>
     Public Sub Run(action As Action)
@@ -59,6 +63,8 @@ Public Module Ui
         Messages.Clear()
         Handlers.Clear()
         Seen.Clear()
+        SaveFileAs = Nothing
+        InputText = Nothing
         Answer = DialogResult.OK
     End Sub
 
@@ -78,6 +84,24 @@ Public Module Ui
                 f.DialogResult = Answer
                 Continue For
             End If
+            If SaveFileAs IsNot Nothing AndAlso tf.FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
+                Seen.Add(f)
+                Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                Dim d = tf.GetField("owner", flags).GetValue(f)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(d), Control).Text = SaveFileAs
+                SaveFileAs = Nothing
+                Dim save = CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(d), Button)
+                f.BeginInvoke(New MethodInvoker(AddressOf save.PerformClick))
+                Continue For
+            End If
+            If InputText IsNot Nothing AndAlso tf Is GetType(Form) Then
+                Seen.Add(f)
+                All_Controls(f).OfType(Of TextBox)().First().Text = InputText
+                InputText = Nothing
+                Dim ok = All_Controls(f).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b Is f.AcceptButton)
+                f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
+                Continue For
+            End If
             For Each h In Handlers
                 If h.Key = tf.FullName Then
                     Seen.Add(f)
@@ -90,6 +114,11 @@ Public Module Ui
             Next
         Next
     End Sub
+
+    ''' <summary>A window's controls and all the controls inside them.</summary>
+    Public Function All_Controls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(All_Controls(x)))
+    End Function
 
     ''' <summary>Closes the program's default form instances (My.Forms), so the next test class starts with new ones.</summary>
     Public Sub Fresh_Forms()
