@@ -9,8 +9,8 @@ Public Class ExecuteTests
     Implements IClassFixture(Of Database)
 
     Private ReadOnly db As Database
-    Private Shared ReadOnly Files As String = Path.Combine(Path.GetTempPath(), "mivera-execute-files")
-    Private Shared ReadOnly TagFile As String = Path.Combine(Path.GetTempPath(), "mivera-execute-tag.txt")
+    Private Shared ReadOnly Files As String = Path.Combine(Path.GetTempPath(), "mivera-execute-files-" & Guid.NewGuid().ToString("N"))
+    Private Shared ReadOnly TagFile As String = Path.Combine(Path.GetTempPath(), "mivera-execute-tag-" & Guid.NewGuid().ToString("N") & ".txt")
     Private Const Saved As String = "اطلاعات با موفقیت در بانک اطلاعاتی ثبت شد"
 
     Public Sub New(db As Database)

@@ -147,18 +147,6 @@ Public Class ReportTests1
         Return grid.Rows.Select(Function(r) CStr(If(IsDBNull(r.Cells(column).Value), "", r.Cells(column).Value))).ToList()
     End Function
 
-    Private Shared Sub Shoot(f As Form, name As String)
-        Dim until = DateTime.Now.AddSeconds(1)
-        While DateTime.Now < until
-            Application.DoEvents()
-        End While
-        Using b As New Bitmap(f.Width, f.Height)
-            Using g = Graphics.FromImage(b)
-                g.CopyFromScreen(f.Location, Point.Empty, f.Size)
-            End Using
-            b.Save(Path.Combine(Path.GetTempPath(), name & ".png"))
-        End Using
-    End Sub
 
     ''' <summary>Clicks the grid cell showing this text, as the mouse does (CellClick, then MouseUp).</summary>
     Private Shared Sub ClickCell(grid As Control, text As String, button As MouseButtons)
@@ -224,7 +212,6 @@ Public Class ReportTests1
                        Assert.Equal({"120", "80"}, Cells(f.RadGridView2, "عمق"))
                        Assert.Equal({"1", "0"}, Cells(f.RadGridView2, "رسوب"))
                        Assert.Equal({"درب قفل", "درب قفل"}, Cells(f.RadGridView2, "مانع"))
-                       Shoot(f, "report-codemane")
                        Export(f.ContextMenuStrip1, f.ToolStripMenuItemCSVExport, csv)
                        Export(f.ContextMenuStrip1, f.ToolStripMenuItemHTMLExport, csv & ".html")
                        ' region 1 as "ALL Area" sees PM1001 only; zone B sees PM1005 only
@@ -476,7 +463,6 @@ Public Class ReportTests1
                        Assert.Equal({"1"}, Cells(f.RadGridView1, "رسوب"))
                        ClickCell(f.GridDasturat, "بازدید", MouseButtons.Left)
                        Assert.Equal({"1"}, Cells(f.RadGridView1, "ترک"))
-                       Shoot(f, "report-gozaresh1")
                        ' the photo opens large on a double click
                        Dim shown As Image = Nothing
                        Ui.OnDialog(Of MiveRa.FrmShow_selected_image_Bazres)(Sub(p)

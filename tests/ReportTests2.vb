@@ -135,19 +135,6 @@ Public Class ReportTests2
         Assert.True(ran, GetType(T).Name & " did not show")
     End Sub
 
-    Private Shared Sub Snap(f As Control, name As String)
-        Dim dir = Path.Combine(Path.GetTempPath(), "mivera-shots")
-        Directory.CreateDirectory(dir)
-        Dim until = DateTime.Now.AddSeconds(1.5)
-        Ui.WaitFor(Function() DateTime.Now > until)
-        Dim r = f.RectangleToScreen(f.ClientRectangle)
-        Using b As New Bitmap(r.Width, r.Height)
-            Using g = Graphics.FromImage(b)
-                g.CopyFromScreen(r.Location, Point.Empty, r.Size)
-            End Using
-            b.Save(Path.Combine(dir, name & ".png"))
-        End Using
-    End Sub
 
     ''' <summary>The print preview of a report: its first page as shown.</summary>
     Private Shared Function PreviewPage(dialog As RadPrintPreviewDialog) As Bitmap
@@ -180,13 +167,11 @@ Public Class ReportTests2
                            Dim r = Column(g, "کد pm").IndexOf("PM1003")
                            Assert.Equal("90", g.Rows(r).Cells("عمق").Value.ToString())
                            Assert.Equal("0", g.Rows(r).Cells("رسوب").Value.ToString())
-                           Snap(f, "GozareshAkhrinVaziyat")
                            ' The record's orders
                            g.CurrentRow = g.Rows(r)
                            f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(r), g.Columns(0))})
                            Assert.Equal(1, f.RadGridView1.Rows.Count)
                            Assert.Equal("بازدید منهول", f.RadGridView1.Rows(0).Cells(0).Value.ToString())
-                           Snap(f, "GozareshAkhrinVaziyat-orders")
                            SummariesOnColumns(g)
                            SummariesOnColumns(f.RadGridView1)
                            ' CSV export of the shown rows
@@ -228,7 +213,6 @@ Public Class ReportTests2
                            Assert.Equal({100.0, 100.0}, Ys(Member(f, "Chart1").Series(0)))
                            Assert.Equal(2, Member(f, "Chart2").Series.Count)
                            Assert.Equal({50.0, 50.0}, Ys(Member(f, "Chart3").Series(0)))
-                           Snap(f, "GozareshAmari")
                        End Sub)
                    Scope(1, 2, "ناحیه یک")
                    FromRibbon(Of MiveRa.GozareshAmari)(main.RadButtonElement54,
@@ -253,7 +237,6 @@ Public Class ReportTests2
                            f.GetType().GetMethod("RadGridView2_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New GridViewCellEventArgs(g.Rows(r), g.Columns(0))})
                            Dim d = f.RadGridView1
                            Assert.Equal({"ترک", "درب قفل"}, Enumerable.Range(0, d.Rows.Count).Select(Function(i) d.Rows(i).Cells(0).Value.ToString()).OrderBy(Function(x) x))
-                           Snap(f, "GozareshEmtiyaz")
                            SummariesOnColumns(g)
                            ' Excel (XML spreadsheet) and HTML exports of the shown rows
                            Dim xls = Path.Combine(Exports, "emtiyaz.xls")
@@ -297,7 +280,6 @@ Public Class ReportTests2
                                                                  End Sub)
                            f.RadButton1.PerformClick()
                            Assert.NotNull(page)
-                           page.Save(Path.Combine(Path.GetTempPath(), "mivera-shots", "ReportDastourKar-print.png"))
                            Assert.True(Inked(page, 0.02, 0.15), "no header")
                            Assert.True(Inked(page, 0.2, 0.4), "no rows")
                        End Sub)
@@ -333,14 +315,12 @@ Public Class ReportTests2
                            Assert.Equal({"PM1002", "PM1003"}, Column(g, "کد pm"))
                            Assert.Equal({"حجم", "شستشو"}, Headers(g).Skip(12))
                            Assert.Equal("4", g.Rows(1).Cells("حجم").Value.ToString())
-                           Snap(f, "ReportGozareshTarikh")
                            Dim page As Bitmap = Nothing
                            Ui.OnDialog(Of RadPrintPreviewDialog)(Sub(d)
                                                                      page = PreviewPage(d)
                                                                      d.Close()
                                                                  End Sub)
                            f.RadButton1.PerformClick()
-                           page.Save(Path.Combine(Path.GetTempPath(), "mivera-shots", "ReportGozareshTarikh-print.png"))
                            Assert.True(Inked(page, 0.02, 0.15), "no header")
                            Assert.True(Inked(page, 0.2, 0.4), "no rows")
                        End Sub)
@@ -383,7 +363,6 @@ Public Class ReportTests2
                            Assert.Contains("ترک", Headers(f.RadGridView2))
                            Assert.Equal("2", f.CountSelection.Text)
                            Assert.Equal(2, Member(f, "axMapControl1").Map.SelectionCount)
-                           Snap(f, "FrmPrakandedi_bazres")
                        End Sub)
                    Scope(1, 3, "ALL Area")
                    FromRibbon(Of MiveRa.FrmPrakandedi_bazres)(main.RadButtonElement7,
