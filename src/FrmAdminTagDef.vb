@@ -399,6 +399,7 @@ Public Class FrmAdminTagDef
                 End Select
 
             End If
+            FrmAdminTagHFRead.Dispose()
         End If
 
     End Sub

@@ -331,6 +331,8 @@ Public Class AdminTests
                            f.DrpFieldType.SelectedIndex = 2
                            f.BtnSave.PerformClick()
                            Assert.Equal(1, Count("SELECT * FROM Faaliyat_Fields_Tbl WHERE Field=@p0 AND Field_Type=3", "درپوش شکسته"))
+                           ' A check box answered by default comes up checked in the preview.
+                           Db.Query("INSERT INTO Faaliyat_Fields_Tbl (Bakhsh, Field, Field_Type, Has_default_Value) SELECT Bakhsh, @p0, 1, 1 FROM Faaliyat_Fields_Tbl", "درپوش تمیز")
                            Open(Of Frm_ViewCreateForm)(AddressOf f.RadButton1.PerformClick,
                                Sub(v)
                                    Assert.Equal("بازرسی منهول", v.LblFaaliyat.Text)
@@ -342,10 +344,11 @@ Public Class AdminTests
                                    walk(v)
                                    Assert.Contains(all, Function(c) TypeOf c Is TextBox AndAlso c.Name.StartsWith("TXT"))
                                    Assert.Contains(all, Function(c) c.Text = "درپوش")
+                                   Assert.True(all.OfType(Of CheckBox)().Single().Checked)
                                End Sub)
                            ClickRow(f.GridDasturat, "Field", "درپوش شکسته")
                            f.BtnDelete.PerformClick()
-                           Assert.Equal(0, Count("SELECT * FROM Faaliyat_Fields_Tbl"))
+                           Assert.Equal(0, Count("SELECT * FROM Faaliyat_Fields_Tbl WHERE Field=@p0", "درپوش شکسته"))
                        End Sub)
                End Sub)
     End Sub

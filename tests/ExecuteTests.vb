@@ -154,7 +154,10 @@ Public Class ExecuteTests
         Failure = Nothing
         Dim sections As New List(Of String)
         Dim thumbs As Integer = -1
-        Dim viewed As Boolean = False
+        Dim viewed As Boolean = False, defaultChecked As Boolean = False
+        ' A photo left in Temp by an earlier record: the scan empties the folder first.
+        Dim stale = Path.Combine(Application.StartupPath, "Temp", "stale.jpg")
+        File.WriteAllBytes(stale, {1})
         Try
             As_Admin(Sub(main)
                        Checklist(
@@ -162,6 +165,7 @@ Public Class ExecuteTests
                                For Each g In f.Panel2.Controls.OfType(Of Telerik.WinControls.UI.RadGroupBox)().Where(Function(x) x.Name.StartsWith("GRP"))
                                    sections.Add(g.Text)
                                Next
+                               defaultChecked = CType(Control_Of(f, "CTL" & Field("سالم")), RadioButton).Checked
                                CType(Control_Of(f, "CTL" & Field("تمیز شد")), CheckBox).Checked = True
                                CType(Control_Of(f, "CTL" & Field("شکسته")), RadioButton).Checked = True
                                Control_Of(f, "CTL" & Field("عمق")).Text = "120"
@@ -194,6 +198,8 @@ Public Class ExecuteTests
         End Try
 
         Assert.Null(Failure)
+        Assert.False(File.Exists(stale))
+        Assert.True(defaultChecked)
         Assert.Equal({"وضعیت منهول", "توضیحات"}, sections.ToArray())
         Assert.Equal(1, thumbs)
         Assert.True(viewed, String.Join("|", Ui.Messages))
@@ -278,6 +284,8 @@ Public Class ExecuteTests
     Public Sub Field_check_prefills_the_executor_answers_and_saves_the_inspector_record()
         Dim ids = Executed("سمپاشی", "PM1008")
         Dim sections As Integer = -1, depth As String = Nothing, photos As Integer = -1
+        Dim stale = Path.Combine(Application.StartupPath, "Temp", "stale.jpg")
+        File.WriteAllBytes(stale, {1})
         As_Admin(Sub(main)
                      Ui.OnDialog(Of MiveRa.FrmAdmin_Dastur)(
                          Sub(d)
@@ -298,6 +306,7 @@ Public Class ExecuteTests
                      main.RadButtonElement10.PerformClick()
                  End Sub)
         Assert.Contains(Saved, Ui.Messages)
+        Assert.False(File.Exists(stale))
         Assert.Equal(2, sections)
         Assert.Equal("80", depth)
         Assert.Equal(1, photos)

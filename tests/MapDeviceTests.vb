@@ -381,6 +381,28 @@ Public Class MapDeviceTests
                    Assert.Single(Ui.Messages)
                    d2.Close()
                    d2.Dispose()
+                   ' After a definition read with model 3, a scan reads the tag (the read window is gone).
+                   PutTag("11223344", "E2003412B8020117")
+                   Reader(3, 3)
+                   Dim d3 = MiveRa.My.MyProject.Forms.FrmAdminTagDef
+                   d3.Show()
+                   d3.PMCode.Text = "PM1007"
+                   d3.BtnReadHF.PerformClick()
+                   Assert.Equal("E2003412B8020117", d3.txtHFrfid.Text)
+                   d3.Close()
+                   d3.Dispose()
+                   Ui.OnDialog(Of MiveRa.FrmScan_Tag)(Sub(s)
+                                                          Try
+                                                              Ui.WaitFor(Function() s.DialogResult = DialogResult.OK, 10)
+                                                          Catch ex As TimeoutException
+                                                              s.Close()
+                                                          End Try
+                                                      End Sub)
+                   Dim scan = MiveRa.My.MyProject.Forms.FrmScan_Tag
+                   scan.Active_User = MiveRa.FrmScan_Tag.enum_User.مجری
+                   Assert.Equal(DialogResult.OK, scan.ShowDialog())
+                   Assert.Equal("E2003412B8020117", MiveRa.My.MyProject.Forms.FrmMojri.Scaned_Tag_id)
+                   scan.Dispose()
                End Sub)
     End Sub
 

@@ -129,7 +129,7 @@ CREATE TABLE Faaliyat_Fields_Tbl (
     Field_Type int NULL,
     Vazn bigint NULL,
     Nomre bigint NULL,
-    Has_default_Value bit NOT NULL DEFAULT 0
+    Has_default_Value int NOT NULL DEFAULT 0
 )
 GO
 
