@@ -287,12 +287,14 @@ Public Class ACL
                 Next
 
                 If b = False Then
+                    Message = "نام کاربری یا کلمه عبور اشتباه است"
                     Is_Account_lockedOut(DT)
                     Return False
 
                 End If
 
             Else
+                Message = "نام کاربری یا کلمه عبور اشتباه است"
                 Return False
             End If
         Catch ex As Exception

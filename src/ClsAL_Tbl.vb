@@ -82,6 +82,16 @@ Public Class ClsAL_Tbl
         End Get
     End Property
 
+    Private _Role_ID As Integer
+    Public Property Role_ID() As Integer
+        Set(ByVal value As Integer)
+            _Role_ID = value
+        End Set
+        Get
+            Return _Role_ID
+        End Get
+    End Property
+
     Private _Froms_id As Integer
     Public Property Froms_id() As Integer
         Set(ByVal value As Integer)
@@ -277,6 +287,46 @@ Public Class ClsAL_Tbl
             Throw New Exception(Err.Number())
         End Try
     End Sub
+    ''' <summary>The rights of a role template (Role_ID), apart from the profiles' rights.</summary>
+    Public Sub Sub_Role_AL_Tbl_Delete()
+        Try
+            Cmd = New SqlCommand()
+            Con.Open()
+            Cmd.CommandType = CommandType.Text
+            Cmd.Connection = Con
+            Cmd.CommandText = "DELETE FROM AL_Tbl WHERE Role_ID=@Role_ID"
+            Cmd.Parameters.Add("@Role_ID", SqlDbType.BigInt).Value = Role_ID
+            Cmd.ExecuteNonQuery()
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
+        Catch
+            Throw New Exception(Err.Number())
+        End Try
+    End Sub
+
+    Public Sub Sub_Role_AL_Tbl_Insert()
+        Try
+            Cmd = New SqlCommand()
+            Con.Open()
+            Cmd.CommandType = CommandType.Text
+            Cmd.Connection = Con
+            Cmd.CommandText = "insert into AL_Tbl (View_data,Insert_data,Update_data,Delete_data,Role_ID,Froms_id) values (@View_data,@Insert_data,@Update_data,@Delete_data,@Role_ID,@Froms_id)"
+            Cmd.Parameters.Add("@View_data", SqlDbType.Bit).Value = View_data
+            Cmd.Parameters.Add("@Insert_data", SqlDbType.Bit).Value = Insert_data
+            Cmd.Parameters.Add("@Update_data", SqlDbType.Bit).Value = Update_data
+            Cmd.Parameters.Add("@Delete_data", SqlDbType.Bit).Value = Delete_data
+            Cmd.Parameters.Add("@Role_ID", SqlDbType.BigInt).Value = Role_ID
+            Cmd.Parameters.Add("@Froms_id", SqlDbType.BigInt).Value = Froms_id
+            Cmd.ExecuteNonQuery()
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
+        Catch
+            Throw New Exception(Err.Number())
+        End Try
+    End Sub
+
     Public Function Sub_AL_Tbl_select_AL_used_in_personal_tbl() As DataTable
         Dim DT As New DataTable()
         Try

@@ -1,5 +1,7 @@
 Public Class FrmAdminAccessLevel
     Public This_Profile_ID As Integer
+    ''' <summary>Set by the roles window: the form then shows and stores that role's rights.</summary>
+    Public This_Role_ID As Integer
 
     Enum Enum_Type As Int16
         شخصی_سازی_شده = 1
@@ -9,8 +11,13 @@ Public Class FrmAdminAccessLevel
 #Region "FORM EVENTS"
     Private Sub FrmAdminAccessLevel_Load(sender As Object, e As EventArgs) Handles Me.Load
         Telerik.WinControls.Localization.LocalizationProvider(Of Telerik.WinControls.UI.Localization.RadGridLocalizationProvider).CurrentProvider = New MiveRa.PersianRGLP
-        ' The form always opens on the profile's own rights, whatever DrpRole shows.
-        Show_this_Profile_ID_permision(This_Profile_ID, Enum_Type.شخصی_سازی_شده)
+        ' Opened from the roles window, the form shows that role's rights; otherwise it opens on the
+        ' profile's own rights, whatever DrpRole shows.
+        If This_Role_ID > 0 Then
+            Show_this_Profile_ID_permision(This_Role_ID, Enum_Type.استفاده_از_الگوی_رول)
+        Else
+            Show_this_Profile_ID_permision(This_Profile_ID, Enum_Type.شخصی_سازی_شده)
+        End If
         clear_form()
     End Sub
 #End Region
@@ -99,9 +106,10 @@ Public Class FrmAdminAccessLevel
         Dim Cls As New ClsAL_Tbl
         Try
             Cls.Profile_ID = This_Profile_ID
+            Cls.Role_ID = This_Role_ID
             ' All existing rows for this profile are deleted before the grid is reinserted, so a
             ' failure partway leaves only the rows inserted so far.
-            Cls.Sub_AL_Tbl_Delete_With_Role_id()
+            If This_Role_ID > 0 Then Cls.Sub_Role_AL_Tbl_Delete() Else Cls.Sub_AL_Tbl_Delete_With_Role_id()
             ' One row is inserted per grid row, keyed by the hidden Froms_id column.
             For i = 0 To GridDasturat.Rows.Count - 1
                 Cls.View_data = GridDasturat.Rows(i).Cells("View_data").Value
@@ -109,7 +117,7 @@ Public Class FrmAdminAccessLevel
                 Cls.Update_data = GridDasturat.Rows(i).Cells("Update_data").Value
                 Cls.Delete_data = GridDasturat.Rows(i).Cells("Delete_data").Value
                 Cls.Froms_id = GridDasturat.Rows(i).Cells("Froms_id").Value
-                Cls.Sub_AL_Tbl_Insert()
+                If This_Role_ID > 0 Then Cls.Sub_Role_AL_Tbl_Insert() Else Cls.Sub_AL_Tbl_Insert()
             Next
             MsgBox("دسترسی های مربوط به نقش مورد نظر با موفقیت به روز شدند ", MsgBoxStyle.Information, "نقش ها")
         Catch ex As Exception

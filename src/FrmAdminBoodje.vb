@@ -152,6 +152,8 @@ Public Class FrmAdminBoodje
         Me.TxtTarikhS.Text = GridViewBoodje_Tbl.CurrentRow.Cells("TarikhS").Value.ToString
         Me.txtTarikhE.Text = GridViewBoodje_Tbl.CurrentRow.Cells("TarikhE").Value.ToString
         Me.txtTedad.Text = GridViewBoodje_Tbl.CurrentRow.Cells("Tedad").Value.ToString
+        Me.DrpManategh.SelectedValue = GridViewBoodje_Tbl.CurrentRow.Cells("Mantaghe_ID").Value
+        Me.DrpNavahi.SelectedValue = GridViewBoodje_Tbl.CurrentRow.Cells("Nahiye_ID").Value
         ' Delete is enabled only here and disabled by Clear_Page_boodje_Tbl, so a delete always
         ' targets the id of the last clicked row.
         Me.BtnDelete.Enabled = True

@@ -127,6 +127,8 @@ Public Class FrmAdminRole
     End Sub
 
     Private Sub BtnAccessLevel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAccessLevel.Click
-
+        FrmAdminAccessLevel.This_Role_ID = This_Role_ID
+        FrmAdminAccessLevel.ShowDialog()
+        FrmAdminAccessLevel.Dispose()
     End Sub
 End Class

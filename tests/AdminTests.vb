@@ -255,27 +255,32 @@ Public Class AdminTests
         Ui.Run(Sub()
                    Ui.Reset()
                    Db.Query("INSERT INTO Faaliyat_Tbl (Faaliyate_Title, Code_Hamahangsazi, Tedade_Akse_Morede_niyaz) VALUES (@p0, 'T', 1)", "شستشو")
+                   Db.Query("INSERT INTO Mantaghe_Tbl (Mantaghe_ID, Mantaghe_Title) VALUES (41, @p0)", "منطقه ۴۱")
+                   Db.Query("INSERT INTO Nahiye_Tbl (Nahiye_Title, Mantaghe_ID) VALUES (@p0, 41), (@p1, 41)", "ناحیه غرب", "ناحیه شرق")
+                   Dim east = Db.Query("SELECT Nahiye_ID FROM Nahiye_Tbl WHERE Nahiye_Title=@p0", "ناحیه شرق").Rows(0)(0)
                    Login()
                    Open(Of FrmAdminBoodje)(AddressOf Main.RadButtonElement43.PerformClick,
                        Sub(f)
                            f.BtnBoodje_TblInsert.PerformClick()
                            Assert.Equal(Invalid, Ui.Messages.Last())
                            f.DrpFaaliyat.SelectedIndex = f.DrpFaaliyat.FindString("شستشو")
+                           f.DrpManategh.SelectedValue = 41L
+                           f.DrpNavahi.SelectedValue = east
                            f.TxtTarikhS.Text = "1403/01/01"
                            f.txtTarikhE.Text = "1403/12/29"
                            f.txtTedad.Text = "15"
                            f.BtnBoodje_TblInsert.PerformClick()
-                           Dim zone = f.DrpNavahi.SelectedValue
-                           Assert.Equal(1, Count("SELECT * FROM Boodje_Tbl WHERE Tedad=15 AND Mantaghe_ID=120 AND Nahiye_ID=@p0", zone))
+                           Assert.Equal(1, Count("SELECT * FROM Boodje_Tbl WHERE Tedad=15 AND Mantaghe_ID=41 AND Nahiye_ID=@p0", east))
                        End Sub)
-                   ' Edited in a window opened afresh, as a user does another day.
+                   ' Edited in a window opened afresh, as a user does another day: the row's region
+                   ' and zone show in the drop-downs and are saved again.
                    Open(Of FrmAdminBoodje)(AddressOf Main.RadButtonElement43.PerformClick,
                        Sub(f)
-                           Dim zone = f.DrpNavahi.SelectedValue
                            ClickRow(f.GridViewBoodje_Tbl, "Tedad", 15)
+                           Assert.Equal("ناحیه شرق", f.DrpNavahi.Text)
                            f.txtTedad.Text = "20"
                            f.BtnBoodje_TblInsert.PerformClick()
-                           Assert.Equal(1, Count("SELECT * FROM Boodje_Tbl WHERE Tedad=20 AND Mantaghe_ID=120 AND Nahiye_ID=@p0", zone))
+                           Assert.Equal(1, Count("SELECT * FROM Boodje_Tbl WHERE Tedad=20 AND Mantaghe_ID=41 AND Nahiye_ID=@p0", east))
                            f.BtnDelete.PerformClick()
                            Assert.Equal(0, Count("SELECT * FROM Boodje_Tbl"))
                        End Sub)
@@ -433,25 +438,39 @@ Public Class AdminTests
                End Sub)
     End Sub
 
+    ''' <summary>A role's rights are set in the roles window; chosen as a template in a person's
+    ''' profile they show and are stored as the profile's rights, which the access check follows.</summary>
     <Fact>
-    Public Sub Role_templates_load_the_rights_of_the_chosen_role()
+    Public Sub Role_rights_set_in_the_roles_window_become_a_profile_template()
         Ui.Run(Sub()
                    Ui.Reset()
                    Db.Query("INSERT INTO Profile_Tbl (Personal_ID, Nahiye_ID, Sherkat_ID) VALUES (NULL, 1, 1)")
-                   Dim prof = Db.Query("SELECT MAX(Profile_ID) FROM Profile_Tbl").Rows(0)(0)
-                   ' Only role 1 has a template here.
-                   Db.Query("DELETE FROM AL_Tbl WHERE Profile_ID=5")
+                   Dim prof = CInt(Db.Query("SELECT MAX(Profile_ID) FROM Profile_Tbl").Rows(0)(0))
+                   Dim regions = CInt(MiveRa.ACL.Enum_FormsName.مناطق)
                    Login()
-                   MiveRa.My.MyProject.Forms.FrmAdminAccessLevel.This_Profile_ID = CInt(prof)
+                   ' The senior inspector (the second template) may see the regions, nothing else.
+                   Open(Of FrmAdminRole)(AddressOf Main.RadButtonElement28.PerformClick,
+                       Sub(r)
+                           ClickRow(r.GridDasturat, "Title", "بازرس ارشد (پیشفرض)")
+                           Open(Of FrmAdminAccessLevel)(AddressOf r.BtnAccessLevel.PerformClick,
+                               Sub(a)
+                                   Assert.All(a.GridDasturat.Rows, Sub(x) Assert.False(CBool(x.Cells("View_data").Value)))
+                                   a.GridDasturat.Rows.First(Function(x) CInt(x.Cells("Froms_id").Value) = regions).Cells("View_data").Value = True
+                                   a.BtnSave.PerformClick()
+                               End Sub)
+                       End Sub)
+                   MiveRa.My.MyProject.Forms.FrmAdminAccessLevel.This_Profile_ID = prof
                    Open(Of FrmAdminAccessLevel)(Sub() MiveRa.My.MyProject.Forms.FrmAdminAccessLevel.ShowDialog(),
                        Sub(a)
-                           Assert.All(a.GridDasturat.Rows, Sub(r) Assert.False(CBool(r.Cells("View_data").Value)))
-                           ' The first template (senior manager) is the rights stored under role 1: all of them.
-                           a.DrpRole.SelectedIndex = 1
-                           Assert.All(a.GridDasturat.Rows, Sub(r) Assert.True(CBool(r.Cells("View_data").Value)))
+                           a.DrpRole.SelectedIndex = 2
+                           Assert.Equal({regions}, a.GridDasturat.Rows.Where(Function(x) CBool(x.Cells("View_data").Value)).Select(Function(x) CInt(x.Cells("Froms_id").Value)).ToArray())
                            a.BtnSave.PerformClick()
                        End Sub)
-                   Assert.Equal(Count("SELECT * FROM AL_Tbl WHERE Profile_ID=1"), Count("SELECT * FROM AL_Tbl WHERE Profile_ID=@p0 AND Update_data=1", prof))
+                   MiveRa.My.MyProject.Forms.FrmAdminAccessLevel.Dispose()
+                   Dim user As New MiveRa.ACL With {.Currnent_Profile_ID = prof}
+                   Assert.True(user.Allow_Me_to_do(MiveRa.ACL.Enum_FormsName.مناطق, MiveRa.ACL.Enum_Command.مشاهده))
+                   Assert.False(user.Allow_Me_to_do(MiveRa.ACL.Enum_FormsName.مناطق, MiveRa.ACL.Enum_Command.ویرایش))
+                   Assert.False(user.Allow_Me_to_do(MiveRa.ACL.Enum_FormsName.نواحی, MiveRa.ACL.Enum_Command.مشاهده))
                End Sub)
     End Sub
 

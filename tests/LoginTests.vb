@@ -30,13 +30,37 @@ Public Class LoginTests
     <Fact>
     Public Sub Wrong_password_is_counted_up_to_lock_out()
         New_User("lock1", True)
+        Dim said As New List(Of String)
         For i = 1 To 3
-            Assert.False(New MiveRa.ACL With {.Username = "lock1", .Password = "bad"}.Login())
+            Dim bad As New MiveRa.ACL With {.Username = "lock1", .Password = "bad"}
+            Assert.False(bad.Login())
+            said.Add(bad.Message)
         Next
+        Assert.Equal(Wrong, said(0))
+        Assert.Equal(Wrong, said(1))
+        Assert.Contains("مسدود", said(2))
         Assert.True(CBool(Db.Query("select IsLockedOut from Personal_Tbl where Username='lock1'").Rows(0)(0)))
         Dim acl As New MiveRa.ACL With {.Username = "lock1", .Password = "pw"}
         Assert.False(acl.Login())
         Assert.Contains("مسدود", acl.Message)
+    End Sub
+
+    Private Const Wrong As String = "نام کاربری یا کلمه عبور اشتباه است"
+
+    ''' <summary>The login window shows why an unknown user name is refused.</summary>
+    <Fact>
+    Public Sub Unknown_user_is_told_in_the_login_window()
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   Dim f = MiveRa.My.MyProject.Forms.FrmLogin
+                   f.Show()
+                   f.TxtUserName.Text = "nobody"
+                   f.TxtPassword.Text = "pw"
+                   f.BtnLogin.PerformClick()
+                   f.Close()
+                   f.Dispose()
+               End Sub)
+        Assert.Equal({Wrong}, Ui.Messages.ToArray())
     End Sub
 
     <Fact>

@@ -82,6 +82,8 @@ CREATE TABLE Forms_Tbl (
 )
 GO
 
+-- A row holds the rights of a user's profile (Profile_ID) or of a role template (Role_ID, set in
+-- the roles window and read by Default_AL_For_role).
 CREATE TABLE AL_Tbl (
     AL_ID bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     View_data bit NOT NULL DEFAULT 0,
@@ -89,7 +91,8 @@ CREATE TABLE AL_Tbl (
     Update_data bit NOT NULL DEFAULT 0,
     Delete_data bit NOT NULL DEFAULT 0,
     Profile_ID bigint NULL,
-    Froms_id bigint NULL
+    Froms_id bigint NULL,
+    Role_ID bigint NULL
 )
 GO
 
@@ -573,7 +576,7 @@ BEGIN
 END
 GO
 
--- A role template is the rights stored under that id.
+-- A role template is the rights stored for that role.
 CREATE PROCEDURE Default_AL_For_role
     @Role_id bigint
 AS
@@ -581,7 +584,7 @@ BEGIN
     SELECT AL_Tbl.Froms_id, Forms_Tbl.Title, AL_Tbl.View_data, AL_Tbl.Insert_data, AL_Tbl.Update_data, AL_Tbl.Delete_data, AL_Tbl.AL_ID
     FROM AL_Tbl
     INNER JOIN Forms_Tbl ON AL_Tbl.Froms_id = Forms_Tbl.Froms_id
-    WHERE AL_Tbl.Profile_ID = @Role_id
+    WHERE AL_Tbl.Role_ID = @Role_id
     ORDER BY AL_Tbl.Froms_id
 END
 GO
@@ -1220,6 +1223,12 @@ INSERT INTO Sherkat_Tbl (Sherkat_Title, Nahiye_ID) VALUES (N'مدیریت', 1)
 INSERT INTO Personal_Tbl (Fname, Lname, Username, Password, Vaziyat, Image_darad, Rahnamaye_ramze_obur, IsLockedOut, FailedPasswordAttemptCount)
 VALUES (N'مدیر', N'سیستم', N'admin', N'admin', 1, 0, N'', 0, 0)
 INSERT INTO Profile_Tbl (Personal_ID, Nahiye_ID, Sherkat_ID) VALUES (1, 1, 1)
+
+-- The role templates the access-level window lists, in its order (list index i is Role_ID i).
+INSERT INTO Role_Tbl (Title, Role_grade) VALUES (N'مدیر ارشد (پیشفرض)', 1)
+INSERT INTO Role_Tbl (Title, Role_grade) VALUES (N'بازرس ارشد (پیشفرض)', 2)
+INSERT INTO Role_Tbl (Title, Role_grade) VALUES (N'بازرس (پیشفرض)', 3)
+INSERT INTO Role_Tbl (Title, Role_grade) VALUES (N'کارمند (پیشفرض)', 4)
 INSERT INTO AL_Tbl (View_data, Insert_data, Update_data, Delete_data, Profile_ID, Froms_id) VALUES (1, 1, 1, 1, 1, 1)
 INSERT INTO AL_Tbl (View_data, Insert_data, Update_data, Delete_data, Profile_ID, Froms_id) VALUES (1, 1, 1, 1, 1, 2)
 INSERT INTO AL_Tbl (View_data, Insert_data, Update_data, Delete_data, Profile_ID, Froms_id) VALUES (1, 1, 1, 1, 1, 3)
