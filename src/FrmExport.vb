@@ -114,7 +114,7 @@ Public Class FrmExport
     ''' zips. Each inner archive brings .jpg files under File\ and a Jet database at
     ''' Bank\ExportVista.mdb, and these are merged into the server in turn.
     ''' </summary>
-    Private Sub BtnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImport.Click
+    Friend Sub BtnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImport.Click
         Try
             Cursor = Windows.Forms.Cursors.WaitCursor
             ' The photo target folder comes from the VB registry settings. Images are copied into

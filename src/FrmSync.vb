@@ -1,7 +1,11 @@
 Public Class FrmSync
 
+    ''' <summary>
+    ''' Imports a package's bank and files: the user picks it in FrmExport's import, which does the rest.
+    ''' </summary>
     Private Sub BtnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnShow.Click
-
+        FrmExport.BtnImport_Click(sender, e)
+        FrmExport.Dispose()
     End Sub
 
     ''' <summary>
@@ -46,10 +50,38 @@ Public Class FrmSync
         myConnection.Dispose()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-
+        Dim SaveFileDialog1 As New SaveFileDialog
+        If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Run_Backup_Restore("BACKUP DATABASE @Database TO DISK = @File", SaveFileDialog1.FileName, "پشتیبان گیری اطلاعات با موفقیت انجام شد", "پشتیبان گیری")
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim OpenFileDialog1 As New OpenFileDialog
+        If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' The program's open (pooled) connections hold the database; they are closed first.
+        SqlClient.SqlConnection.ClearAllPools()
+        Run_Backup_Restore("RESTORE DATABASE @Database FROM DISK = @File WITH REPLACE", OpenFileDialog1.FileName, "بازیابی اطلاعات با موفقیت انجام شد", "بازیابی")
+    End Sub
 
+    ''' <summary>
+    ''' Backs up or restores the settings' database from master, the database and the file given as
+    ''' parameters.
+    ''' </summary>
+    Private Sub Run_Backup_Restore(ByVal Sql As String, ByVal FileName As String, ByVal Message As String, ByVal Title As String)
+        Try
+            Dim Builder As New SqlClient.SqlConnectionStringBuilder(ClsConnectionString.MyConnection)
+            Dim Database As String = Builder.InitialCatalog
+            Builder.InitialCatalog = "master"
+            Using Con As New SqlClient.SqlConnection(Builder.ConnectionString)
+                Dim Cmd As New SqlClient.SqlCommand(Sql, Con)
+                Cmd.Parameters.Add("@Database", SqlDbType.NVarChar).Value = Database
+                Cmd.Parameters.Add("@File", SqlDbType.NVarChar).Value = FileName
+                Con.Open()
+                Cmd.ExecuteNonQuery()
+            End Using
+            MsgBox(Message, MsgBoxStyle.Information, Title)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 End Class

@@ -344,17 +344,39 @@ Public Class ExchangeTests
         Next
     End Sub
 
+    ''' <summary>The sync window from the ribbon: a backup, an order added after it, a restore that
+    ''' brings the database back to the backup (the order is gone); its import is FrmExport's, which
+    ''' runs up to its Jet step.</summary>
     <Fact>
-    Public Sub Synchronise_opens_its_window()
-        Dim title As String = Nothing
+    Public Sub Sync_window_backs_up_restores_and_imports_a_package()
+        Dim backup = Path.Combine(Work, "vista.bak")
+        Dim order = Guid.NewGuid()
+        Dim added As Integer = -1
+        Dim photo(1023) As Byte
+        Call New Random(3).NextBytes(photo)
+        Dim photoId = Guid.NewGuid()
+        Make_Order_Package(photo, photoId)
+        ZipFile.CreateFromDirectory(Path.Combine(Start, "File_Send_Server"), Path.Combine(Work, "outer.zip"))
+        Dim package = Path.Combine(Work, "vista.Export")
+        Call New EncryptDecrypt.MyEncryptor("YOUR_ENCRYPTION_PASSWORD").Encrypt(Path.Combine(Work, "outer.zip"), package)
         Ui.Run(Sub()
                    Login()
                    Ui.OnDialog(Of MiveRa.FrmSync)(Sub(f)
-                                                      title = f.Text
+                                                      Ui.SaveFileAs = backup
+                                                      f.Button1.PerformClick()
+                                                      db.Query("INSERT INTO Dastour_Tbl (Dastour_ID, Faaliyat_ID, Profile_ID, Tarikhe_Sodour, PM_Code, Vaziyat) VALUES (@p0, 1, 1, '1404/01/01', 'PM1001', 0)", order)
+                                                      added = db.Query("SELECT * FROM Dastour_Tbl WHERE Dastour_ID = @p0", order).Rows.Count
+                                                      Ui.SaveFileAs = backup
+                                                      f.Button2.PerformClick()
+                                                      Ui.SaveFileAs = package
+                                                      f.BtnShow.PerformClick()
                                                       f.Close()
                                                   End Sub)
                    MiveRa.My.MyProject.Forms.FrmBazres.RadButtonElement27.PerformClick()
                End Sub)
-        Assert.Equal("FrmSync", title)
+        Assert.Equal({"پشتیبان گیری اطلاعات با موفقیت انجام شد", "بازیابی اطلاعات با موفقیت انجام شد", "بروز مشکل هنگام بارگیری اطلاعات"}, Ui.Messages)
+        Assert.Equal(1, added)
+        Assert.Equal(0, db.Query("SELECT * FROM Dastour_Tbl WHERE Dastour_ID = @p0", order).Rows.Count)
+        Assert.Equal(photo, File.ReadAllBytes(Path.Combine(Work, "PathFile", "Files", photoId.ToString & ".jpg")))
     End Sub
 End Class

@@ -156,6 +156,24 @@ Public Class Database
         Return p
     End Function
 
+    ''' <summary>BACKUP DATABASE: the SQLite file's data copied to the given file.</summary>
+    Public Sub Backup(file As String)
+        Using dest As New SqliteConnection("Data Source=" & file & ";Pooling=False")
+            dest.Open()
+            Conn.BackupDatabase(dest)
+        End Using
+    End Sub
+
+    ''' <summary>RESTORE DATABASE: the data of a backup file copied over the database's own.</summary>
+    Public Sub Restore(file As String)
+        If Not IO.File.Exists(file) Then Throw New SqlError("Cannot open backup device '" & file & "'. Operating system error 2(The system cannot find the file specified.).", 3201)
+        Using src As New SqliteConnection("Data Source=" & file & ";Mode=ReadOnly;Pooling=False")
+            src.Open()
+            src.BackupDatabase(Conn)
+        End Using
+        Procs.Clear()
+    End Sub
+
     ''' <summary>Runs every *.sql of the folder in name order (batches split on GO lines); failures go to stderr.</summary>
     Public Sub LoadScripts(dir As String)
         Dim sess As New Session(Me, New TdsWriter())

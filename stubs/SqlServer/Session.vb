@@ -244,6 +244,8 @@ Public Class Session
                  TypeOf s Is AlterTableConstraintModificationStatement
                 ' nothing to do on SQLite
             Case TypeOf s Is CreateTableStatement : CreateTable(CType(s, CreateTableStatement))
+            Case TypeOf s Is BackupDatabaseStatement : Db.Backup(ToStr(Eval(CType(s, BackupDatabaseStatement).Devices(0).PhysicalDevice)))
+            Case TypeOf s Is RestoreStatement : Db.Restore(ToStr(Eval(CType(s, RestoreStatement).Devices(0).PhysicalDevice)))
             Case TypeOf s Is AlterTableAddTableElementStatement
                 Dim a = CType(s, AlterTableAddTableElementStatement)
                 For Each c In a.Definition.ColumnDefinitions
