@@ -342,7 +342,7 @@ Public Class ACL
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
 
-            Cmd.CommandText = "Update Personal_Tbl set LastLoginDate=@LastLoginDate where Personal_ID=@Personal_ID"
+            Cmd.CommandText = "Update Personal_Tbl set LastLoginDate=@LastLoginDate, FailedPasswordAttemptCount=0 where Personal_ID=@Personal_ID"
             Cmd.Parameters.Add("@LastLoginDate", SqlDbType.NVarChar, 10).Value = ClsDif_min.Create_Date()
             Cmd.Parameters.Add("@Personal_ID", SqlDbType.BigInt).Value = Personal_ID
             Cmd.ExecuteNonQuery()

@@ -43,6 +43,15 @@ Public Class LoginTests
         Dim acl As New MiveRa.ACL With {.Username = "lock1", .Password = "pw"}
         Assert.False(acl.Login())
         Assert.Contains("مسدود", acl.Message)
+
+        ' A right password in between starts the count again: two more wrong tries do not lock.
+        New_User("lock2", True)
+        For Each pass In {"bad", "bad", "pw", "bad", "bad"}
+            acl = New MiveRa.ACL With {.Username = "lock2", .Password = pass}
+            Assert.Equal(pass = "pw", acl.Login())
+        Next
+        Assert.Equal(Wrong, acl.Message)
+        Assert.False(CBool(Db.Query("select IsLockedOut from Personal_Tbl where Username='lock2'").Rows(0)(0)))
     End Sub
 
     Private Const Wrong As String = "نام کاربری یا کلمه عبور اشتباه است"
