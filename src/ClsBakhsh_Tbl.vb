@@ -43,6 +43,7 @@ Public Class ClsBakhsh_Tbl
     Function Fun_Bakhsh_Tbl_Select_ALL() As DataTable
         Dim Dt As New DataTable
         Try
+            Cmd = New SqlClient.SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
@@ -56,6 +57,7 @@ Public Class ClsBakhsh_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -65,6 +67,7 @@ Public Class ClsBakhsh_Tbl
     Function Fun_Bakhsh_Tbl_Select_ALL(ByVal Faaliyat_ID As Integer) As DataTable
         Dim Dt As New DataTable
         Try
+            Cmd = New SqlClient.SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
@@ -149,6 +152,7 @@ Public Class ClsBakhsh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
