@@ -125,6 +125,10 @@ Public Class ClsBoodje
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
     ''' <summary>
@@ -162,7 +166,7 @@ Public Class ClsBoodje
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
             Cmd.CommandText = "DELETE FROM Boodje_Tbl WHERE Boodje_ID=@Boodje_ID"
-            Cmd.Parameters.Add("@Boodje_ID", SqlDbType.BigInt).Value = Boodje_ID
+            Cmd.Parameters.Add("@Boodje_ID", SqlDbType.BigInt).Value = Code_Mane_ID
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then
                 Con.Close()
