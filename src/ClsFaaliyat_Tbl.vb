@@ -74,6 +74,7 @@ Public Class ClsFaaliyat_Tbl
         Catch ex As Exception
             ' Callers get a new exception whose message is only Err.Number. The original exception
             ' is not attached as InnerException.
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -173,6 +174,7 @@ Public Class ClsFaaliyat_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
