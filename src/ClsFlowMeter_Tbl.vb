@@ -70,6 +70,10 @@ Public Class ClsFlowMeter_Tbl
         Catch ex As Exception
             ' The message carries only Err.Number; the original exception is not attached.
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Function
    
@@ -98,6 +102,10 @@ Public Class ClsFlowMeter_Tbl
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
     Public Sub Sub_FlowMeter_Tbl_Update_With_FlowMeter_ID()
@@ -121,6 +129,10 @@ Public Class ClsFlowMeter_Tbl
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
     Public Sub Sub_FlowMeter_Tbl_Delete_With_FlowMeter_ID()
@@ -140,6 +152,10 @@ Public Class ClsFlowMeter_Tbl
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
 
