@@ -31,6 +31,10 @@ Public Class ClsGajet_Tbl
             Return (DTable_Fun_Gajet_Tbl_Select_ALL)
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Function
 #End Region
