@@ -49,16 +49,18 @@ Public Class ClsManategh_Tbl
             End If
             Return (DTable_Fun_Mantaghe_Tbl_Select_ALL)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
     ''' <summary>
-    ''' This overload is filtered by Personal_ID through a stored procedure. It also reuses the
-    ''' instance's command instead of creating one.
+    ''' This overload is filtered by Personal_ID through a stored procedure. It creates a new
+    ''' command on each call.
     ''' </summary>
     Public Function Fun_Mantaghe_Tbl_Select_ALL(ByVal Personal_ID As Integer) As DataTable
         Dim DTable_Fun_Mantaghe_Tbl_Select_ALL As New DataTable
         Try
+            Cmd = New SqlClient.SqlCommand
             Con.Open()
 
             Cmd.CommandType = CommandType.StoredProcedure
@@ -74,6 +76,7 @@ Public Class ClsManategh_Tbl
             End If
             Return (DTable_Fun_Mantaghe_Tbl_Select_ALL)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -99,6 +102,7 @@ Public Class ClsManategh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -119,6 +123,7 @@ Public Class ClsManategh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -138,6 +143,7 @@ Public Class ClsManategh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -164,6 +170,7 @@ Public Class ClsManategh_Tbl
             End If
             Return (DT)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -189,6 +196,7 @@ Public Class ClsManategh_Tbl
             End If
             Return (DT)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
