@@ -64,6 +64,10 @@ Public Class ClsNahiye_Tbl
         Catch ex As Exception
             ' Callers get only the VB error number as the message text.
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
 
     End Function
@@ -111,6 +115,10 @@ Public Class ClsNahiye_Tbl
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
 
@@ -143,6 +151,7 @@ Public Class ClsNahiye_Tbl
     Public Function Fun_Sherkat_Tbl_Select_ALL(ByVal Nahiye_ID As Integer) As DataTable
         Dim dt As New DataTable
         Try
+            Cmd = New SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
@@ -178,6 +187,10 @@ Public Class ClsNahiye_Tbl
             End If
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         End Try
     End Sub
 End Class
