@@ -15,6 +15,7 @@ Public Class ClsPersonal_Role
     Public Function Fun_Personal_Role_Tbl_Select__by_Personal_id(ByVal Personal_ID As Integer) As DataTable
         Dim dt As New DataTable
         Try
+            Cmd = New SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
@@ -50,6 +51,9 @@ Public Class ClsPersonal_Role
                 Con.Close()
             End If
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
             Throw New Exception(Err.Number)
         End Try
     End Sub
