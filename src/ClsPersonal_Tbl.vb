@@ -140,6 +140,7 @@ Public Class ClsPersonal_Tbl
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
             Cmd.CommandText = "Personal_Tbl_Select_All"
+            Cmd.Parameters.Clear()
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
             Adap.Fill(dt)
@@ -148,6 +149,7 @@ Public Class ClsPersonal_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -176,6 +178,7 @@ Public Class ClsPersonal_Tbl
                                     & " dbo.Profile_Tbl ON dbo.Nahiye_Tbl.Nahiye_ID = dbo.Profile_Tbl.Nahiye_ID ON dbo.Sherkat_Tbl.Sherkat_ID = dbo.Profile_Tbl.Sherkat_ID RIGHT OUTER JOIN" _
                                     & " dbo.Personal_Tbl ON dbo.Profile_Tbl.Personal_ID = dbo.Personal_Tbl.Personal_ID" _
                                     & " WHERE (Mantaghe_Tbl.Mantaghe_ID = @Mantaghe_ID OR Mantaghe_Tbl.Mantaghe_ID IS NULL)"
+                Cmd.Parameters.Clear()
                 Cmd.Parameters.Add("@Mantaghe_ID", SqlDbType.BigInt).Value = FrmBazres.Current_Manategh_ID
 
             Else
@@ -208,6 +211,7 @@ Public Class ClsPersonal_Tbl
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
             Cmd.CommandText = "Personal_Tbl_Select_All"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Sherkat_ID", SqlDbType.BigInt).Value = Sherkat_ID
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
@@ -232,6 +236,7 @@ Public Class ClsPersonal_Tbl
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
             Cmd.CommandText = "SELECT Dastour_ID FROM Dastour_Tbl WHERE Mojri_Personal_ID=@Personal_id"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Personal_id", SqlDbType.BigInt).Value = Personal_id
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
