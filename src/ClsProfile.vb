@@ -25,6 +25,7 @@ Public Class ClsProfile
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
             Cmd.CommandText = "Select_from_Profile"
+            Cmd.Parameters.Clear()
 
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
@@ -32,6 +33,7 @@ Public Class ClsProfile
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -46,6 +48,7 @@ Public Class ClsProfile
             Cmd.CommandType = CommandType.StoredProcedure
             Cmd.Connection = Con
             Cmd.CommandText = "Select_from_Profile"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Personal_ID", SqlDbType.BigInt).Value = Personal_ID
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
@@ -67,6 +70,7 @@ Public Class ClsProfile
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
+            Cmd.Parameters.Clear()
             ' The INNER JOINs drop any profile that lacks a matching district, region, company
             ' or person row. Name_Family is Fname, a space and Lname; under the default
             ' concatenation setting it is NULL if either part is NULL. The three Fun_In_List
@@ -157,12 +161,14 @@ Public Class ClsProfile
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
             Cmd.CommandText = "Insert into Profile_Tbl (Personal_ID,Nahiye_ID,Sherkat_ID) values (@Personal_ID,@Nahiye_ID,@Sherkat_ID)"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Personal_ID", SqlDbType.BigInt).Value = Personal_ID
             Cmd.Parameters.Add("@Nahiye_ID", SqlDbType.BigInt).Value = Nahiye_ID
             Cmd.Parameters.Add("@Sherkat_ID", SqlDbType.BigInt).Value = Sherkat_ID
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -178,6 +184,7 @@ Public Class ClsProfile
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
             Cmd.CommandText = "UPDATE Profile_Tbl SET Personal_ID=@Personal_ID,Nahiye_ID=@Nahiye_ID,Sherkat_ID=@Sherkat_ID WHERE Profile_ID=@Profile_ID"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Profile_ID", SqlDbType.BigInt).Value = Profile_ID
             Cmd.Parameters.Add("@Personal_ID", SqlDbType.BigInt).Value = Personal_ID
             Cmd.Parameters.Add("@Nahiye_ID", SqlDbType.BigInt).Value = Nahiye_ID
