@@ -71,6 +71,8 @@ Public Class ClsRole_Tbl
             Return Dt
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then Con.Close()
         End Try
     End Function
 
@@ -80,6 +82,7 @@ Public Class ClsRole_Tbl
     Public Function Fun_Role_Tbl_Select_ALL_where_Role_Grade_Smaller_Than_Current_RoleID() As DataTable
         Dim Dt As New DataTable
         Try
+            Cmd = New SqlCommand
             Con.Open()
             ' The stored procedure Select_Role_where_grade_ does the filtering. This class
             ' only supplies Role_id as @Role_ID.
