@@ -71,6 +71,7 @@ Public Class ClsSherkat_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -100,6 +101,7 @@ Public Class ClsSherkat_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -115,6 +117,7 @@ Public Class ClsSherkat_Tbl
             Cmd.Connection = Con
             ' The stored procedure does the filtering. Only @Nahiye_ID is supplied here.
             Cmd.CommandText = "Select_all_sherkat_filter_by_Nahiye"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Nahiye_ID", SqlDbType.BigInt).Value = Nahiye_ID
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
@@ -122,6 +125,7 @@ Public Class ClsSherkat_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -145,6 +149,7 @@ Public Class ClsSherkat_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -171,6 +176,7 @@ Public Class ClsSherkat_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -189,6 +195,7 @@ Public Class ClsSherkat_Tbl
             ' Returns the profiles tied to one company. A non-empty result means Profile_Tbl
             ' still references that Sherkat_ID.
             Cmd.CommandText = "Select * from Profile_Tbl where Sherkat_ID = @Sherkat_ID"
+            Cmd.Parameters.Clear()
             Cmd.Parameters.Add("@Sherkat_ID", SqlDbType.BigInt).Value = Sherkat_ID
             Adap.SelectCommand = Cmd
             Adap.SelectCommand.ExecuteNonQuery()
@@ -196,6 +203,7 @@ Public Class ClsSherkat_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -215,6 +223,7 @@ Public Class ClsSherkat_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
