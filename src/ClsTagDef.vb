@@ -96,6 +96,8 @@ Public Class ClsTagDef
             ' Callers receive only the error number as the message text, not the SQL error
             ' details.
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then Con.Close()
         End Try
     End Sub
     Public Sub Sub_Vista_Tag_Tbl_Update_With_PM()
@@ -120,11 +122,14 @@ Public Class ClsTagDef
 
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then Con.Close()
         End Try
     End Sub
     Public Function Fun_Vista_Tag_Tbl() As DataTable
         Dim dt As New DataTable
         Try
+            Cmd = New SqlCommand
             Con.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Con
@@ -138,6 +143,8 @@ Public Class ClsTagDef
             Return dt
         Catch ex As Exception
             Throw New Exception(Err.Number)
+        Finally
+            If Con.State = ConnectionState.Open Then Con.Close()
         End Try
     End Function
 
