@@ -3,6 +3,7 @@ Public Class Excel_File_Import
     Dim myDT As New DataTable
 
     Public index As Integer = 0
+    Private Added_Count As Integer = 0
 
     Public Mojri_Name As String
     Public Profile_ID As Integer
@@ -26,6 +27,7 @@ Public Class Excel_File_Import
             RadGridView1.DataSource = myDT
             Me.Cursor = Cursors.Default
         End If
+        Me.Cursor = Cursors.Default
     End Sub
 
 
@@ -85,13 +87,14 @@ Public Class Excel_File_Import
 
     Private Sub insert()
 
+        Added_Count = 0
         For i As Integer = 0 To myDT.Rows.Count - 1
             ' index is the form-level row cursor that inset_dasturat, insert_to_Archive,
             ' insert_fields and insert_images all read, so it must be set before each call.
             index = i
             inset_dasturat()
         Next
-        MsgBox("record add " & index)
+        MsgBox("record add " & Added_Count)
     End Sub
 
     ''' <summary>
@@ -130,6 +133,7 @@ Public Class Excel_File_Import
             sqlcmd.Parameters.Add("@Tavasote_mojriha_bargiri_shod", SqlDbType.Bit).Value = False
 
             sqlcmd.ExecuteNonQuery()
+            Added_Count += 1
             ' The archive row carries the new Dastour_ID, so it is written only after the stored
             ' procedure succeeds; an exception skips it.
             insert_to_Archive(Dastour_ID)
@@ -160,9 +164,10 @@ Public Class Excel_File_Import
             ' Columns 16 and 17 hold the start and end times of the work, as text.
             sqlcmd.Parameters.Add("@Saate_Ejra_Start", SqlDbType.NVarChar, 5).Value = myDT.Rows(index).Item(16).ToString
             sqlcmd.Parameters.Add("@Saate_Ejra_End", SqlDbType.NVarChar, 5).Value = myDT.Rows(index).Item(17).ToString
-            ' Takes only the last two characters of column 18 as a number: "01:45" gives 45, and a
-            ' non-numeric tail gives 0.
-            sqlcmd.Parameters.Add("@Zamane_sarf_Shode_be_Daghighe", SqlDbType.BigInt).Value = Val(Strings.Right(myDT.Rows(index).Item(18).ToString, 2))
+            ' Reads column 18 as hours before the ":" and the last two characters as minutes:
+            ' "01:45" gives 105, a value with no ":" gives its minutes alone, and a non-numeric
+            ' part gives 0.
+            sqlcmd.Parameters.Add("@Zamane_sarf_Shode_be_Daghighe", SqlDbType.BigInt).Value = Val(Strings.Left(myDT.Rows(index).Item(18).ToString, Math.Max(InStr(myDT.Rows(index).Item(18).ToString, ":") - 1, 0))) * 60 + Val(Strings.Right(myDT.Rows(index).Item(18).ToString, 2))
             sqlcmd.Parameters.Add("@Zamane_sarf_Shode_Koli", SqlDbType.NVarChar, 5).Value = myDT.Rows(index).Item(18).ToString
 
             sqlcmd.Parameters.Add("@Vaziyat", SqlDbType.Bit).Value = 1
@@ -201,10 +206,9 @@ Public Class Excel_File_Import
                 sqlcmd.Parameters.Add("@Faaliyat_Fields_ID", SqlDbType.BigInt).Value = i
                 sqlcmd.Parameters.Add("@Archive_ID", SqlDbType.UniqueIdentifier).Value = Archive_id
 
-                ' The cell text is compared as a number, so "1" gives True, any other number
-                ' False, and empty or non-numeric text throws; the Catch then shows the error and
-                ' skips the remaining fields of this row.
-                If myDT.Rows(index).Item(j).ToString = 1 Then
+                ' The cell text is compared as a number, so "1" gives True, and any other number,
+                ' empty or non-numeric text gives False.
+                If Val(myDT.Rows(index).Item(j).ToString) = 1 Then
                     sqlcmd.Parameters.Add("@Value", SqlDbType.Bit).Value = True
                 Else
                     sqlcmd.Parameters.Add("@Value", SqlDbType.Bit).Value = False
@@ -304,9 +308,11 @@ Public Class Excel_File_Import
                 ' because each insert commits on its own.
                 Pmcode = RadGridView1.Rows(index2).Cells(TxtPMcodeTItle.Text).Value.ToString
                 Vista_Tag = Get_Vista_Tag(Pmcode)
-                ' Get_Faaliyat_ID returns a string, and nothing when the code has no match, which
-                ' converts to 0 here.
-                Faaliyat_ID = Get_Faaliyat_ID(RadGridView1.Rows(index2).Cells(TxtFaaliyatTitle.Text).Value.ToString)
+                ' Get_Faaliyat_ID returns a string, and nothing when the code has no match, in
+                ' which case the row is skipped and not counted.
+                Dim Faaliyat_Text As String = Get_Faaliyat_ID(RadGridView1.Rows(index2).Cells(TxtFaaliyatTitle.Text).Value.ToString)
+                If String.IsNullOrEmpty(Faaliyat_Text) Then Continue For
+                Faaliyat_ID = Faaliyat_Text
                 Task_Date = RadGridView1.Rows(index2).Cells(TxtDateTitle.Text).Value.ToString
                 insert_into_Dastour_Tbl(Dastour_ID, Faaliyat_ID, FrmBazres.Current_Profile_ID, Profile_ID, sdateEjra, Gajet_ID, 1, Pmcode, Vista_Tag, True, 0, 1, False, 0, False, Task_Date)
                 i += 1
