@@ -75,7 +75,6 @@ Public Class FrmAdminAddFeild
                 End If
 
                 Insert()
-                Clear_Form()
             Else
 
                 If FrmBazres.My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.ساخت_فرم, ACL.Enum_Command.ویرایش) = False Then
@@ -116,6 +115,7 @@ Public Class FrmAdminAddFeild
             cmd.Parameters.Add("@Nomre", SqlDbType.BigInt).Value = Val(TxtNomre.Text)
             cmd.ExecuteNonQuery()
 
+            Clear_Form()
             Show_All_feilds()
             MsgBox("فیلد با موفقیت با بانک به اضافه شد")
 
