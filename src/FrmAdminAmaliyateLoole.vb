@@ -82,9 +82,10 @@ Public Class FrmAdminAmaliyateLoole
         If GridViewAmaliyateLoole_Tbl.CurrentRow Is Nothing Then Return
         ' The ID comes from the hidden AmaliyatLoole_ID column. Hiding it keeps it out of view but
         ' its value stays readable here.
+        If GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("AmaliyatLoole_ID").Value Is Nothing Then Return
         This_AmaliyateLoole_id = GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("AmaliyatLoole_ID").Value
-        TxtAmaliyateLoole_Title.Text = GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("AmaliyatLoole_Title").Value.ToString
-        TxtCode_Hamahangsazi.Text = GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("Code_Hamahangsazi").Value.ToString
+        TxtAmaliyateLoole_Title.Text = Convert.ToString(GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("AmaliyatLoole_Title").Value)
+        TxtCode_Hamahangsazi.Text = Convert.ToString(GridViewAmaliyateLoole_Tbl.CurrentRow.Cells("Code_Hamahangsazi").Value)
         BtnDelete.Enabled = True
         BtnAmaliyateLoole_TblInsert.Text = "به روز رسانی"
     End Sub
