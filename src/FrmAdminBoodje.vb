@@ -28,7 +28,13 @@ Public Class FrmAdminBoodje
     Private Sub Get_Navahi()
         ' With no region selected, the district list keeps whatever it held before.
         If Me.DrpManategh.SelectedValue <> Nothing Then
-            Me.DrpNavahi.DataSource = ObjAcl.Get_Current_Navahi_with_Mantaghe(Me.DrpManategh.SelectedValue)
+            Try
+                Me.DrpNavahi.DataSource = ObjAcl.Get_Current_Navahi_with_Mantaghe(Me.DrpManategh.SelectedValue)
+            Catch ex As Exception
+                Me.DrpNavahi.DataSource = Nothing
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
             Me.DrpNavahi.DisplayMember = "Nahiye_Title"
             Me.DrpNavahi.ValueMember = "Nahiye_ID"
             Me.DrpNavahi.SelectedIndex = 0
@@ -147,6 +153,9 @@ Public Class FrmAdminBoodje
     Private Sub GridViewBoodje_Tbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridViewBoodje_Tbl.Click
         ' IDs come from the hidden Boodje_ID and Faaliyat_ID grid columns, so those columns must
         ' stay in the grid even though they are invisible.
+        If GridViewBoodje_Tbl.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         This_Boodje_id = GridViewBoodje_Tbl.CurrentRow.Cells("Boodje_ID").Value
         Me.DrpFaaliyat.SelectedValue = GridViewBoodje_Tbl.CurrentRow.Cells("Faaliyat_ID").Value
         Me.TxtTarikhS.Text = GridViewBoodje_Tbl.CurrentRow.Cells("TarikhS").Value.ToString
