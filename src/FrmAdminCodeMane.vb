@@ -25,6 +25,9 @@ Public Class FrmAdminCodeMane
     Public Sub Clear_Page_Code_Mane_Tbl()
         TxtCode_Mane_Title.Text = ""
         TxtCode_Hamahangsazi.Text = ""
+        TxtVazn.Text = ""
+        TxtNomre.Text = ""
+        DropDownListBazdar.SelectedValue = 0
         This_Code_Mane_id = -1
         BtnCode_Mane_TblInsert.Text = "ثبت"
         BtnDelete.Enabled = False
@@ -106,9 +109,14 @@ Public Class FrmAdminCodeMane
         TxtCode_Hamahangsazi.Text = GridViewCode_Mane_Tbl.CurrentRow.Cells("Code_Hamahangsazi").Value.ToString
         TxtVazn.Text = GridViewCode_Mane_Tbl.CurrentRow.Cells("Vazn").Value.ToString
         TxtNomre.Text = GridViewCode_Mane_Tbl.CurrentRow.Cells("Nomre").Value.ToString
-        ' The stored Bazdar value is used as an index into the drop-down items, so it must be 0
-        ' (first item) or 1 (second item), matching the SelectedIndex saved on insert and update.
-        DropDownListBazdar.Items(GridViewCode_Mane_Tbl.CurrentRow.Cells("Bazdar").Value).Selected = True
+        ' The stored Bazdar value is used as an index into the drop-down items: 0 (first item) or
+        ' 1 (second item), matching the SelectedIndex saved on insert and update; -1 means none.
+        Dim BazdarIndex As Integer = CInt(GridViewCode_Mane_Tbl.CurrentRow.Cells("Bazdar").Value)
+        If BazdarIndex >= 0 Then
+            DropDownListBazdar.Items(BazdarIndex).Selected = True
+        Else
+            DropDownListBazdar.SelectedIndex = -1
+        End If
         BtnDelete.Enabled = True
         BtnCode_Mane_TblInsert.Text = "به روز رسانی"
     End Sub
