@@ -134,7 +134,11 @@ Public Class FrmAdminExportDastour
             End If
 
             da.SelectCommand = cmd
-            da.Fill(dt)
+            Try
+                da.Fill(dt)
+            Finally
+                cn.Close()
+            End Try
 
 
             Dim oCon As New System.Data.OleDb.OleDbConnection()
@@ -167,6 +171,7 @@ Public Class FrmAdminExportDastour
             command.Parameters.Add("@Tavasote_mojriha_bargiri_shod", System.Data.OleDb.OleDbType.Boolean)
             command.Parameters.Add("@ID_Sort", System.Data.OleDb.OleDbType.BigInt)
 
+            Try
             For i As Integer = 0 To dt.Rows.Count - 1
 
                 command.Connection = oCon
@@ -193,11 +198,13 @@ Public Class FrmAdminExportDastour
                 command.Parameters(16).Value = dt.Rows(i)("ID_Sort")
                 command.ExecuteNonQuery()
             Next
+            Finally
 
             ' Close before zipping so Jet releases the file. Otherwise the zip may hold a database
             ' that is still open, and CreateFromDirectory would also pick up any lock file in the
             ' folder.
             oCon.Close()
+            End Try
 
             Dim StartPath As String = Application.StartupPath & "\temp_export_import\Tablet\Export_tablet"
             Dim ZipPath As String = Application.StartupPath & "\temp_export_import\Tablet\vista.zip"
@@ -224,11 +231,13 @@ Public Class FrmAdminExportDastour
                 Dim mypassword As String = "YOUR_ENCRYPTION_PASSWORD"
                 Dim en As EncryptDecrypt.MyEncryptor = New EncryptDecrypt.MyEncryptor(mypassword)
                 ' The output name carries today's Persian date, e.g.
-                ' vistaDastourEblagh1396_01_05.Export. An error here is shown, then the work
-                ' folder is still removed and the success message still appears.
+                ' vistaDastourEblagh1396_01_05.Export. An error here is shown and the export
+                ' stops; the work folder stays on disk and the next run deletes it at the start.
                 en.Encrypt(Application.StartupPath & "\temp_export_import\Tablet\vista.Export", FolderBrowserDialog1.SelectedPath & "\vistaDastourEblagh" & Create_Date_Export() & ".Export")
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End Try
 
             Directory.Delete(Application.StartupPath & "\temp_export_import", True)
@@ -236,6 +245,7 @@ Public Class FrmAdminExportDastour
             MsgBox("خروجی سازی اطلاعات با موفقیت انجام شد", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "خروجی سازی")
             Process.Start("explorer.exe", FolderBrowserDialog1.SelectedPath)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MsgBox(ex.Message)
         End Try
     End Sub
