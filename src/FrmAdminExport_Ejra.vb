@@ -36,6 +36,7 @@ Public Class FrmAdminExport_Ejra
         Dim Cmd_Dastour As New SqlClient.SqlCommand()
         Dim Adp_Dastour As New SqlClient.SqlDataAdapter()
 
+        Try
         Cn_Dastour.Open()
         Cmd_Dastour.CommandType = CommandType.Text
         Cmd_Dastour.Connection = Cn_Dastour
@@ -56,6 +57,7 @@ Public Class FrmAdminExport_Ejra
         Dim Cn_Archive As New SqlClient.SqlConnection(ClsConnectionString.MyConnection)
         Dim Cn_Fields As New SqlClient.SqlConnection(ClsConnectionString.MyConnection)
         Dim Cn_File As New SqlClient.SqlConnection(ClsConnectionString.MyConnection)
+        Try
 
 
         Dim Tbl_Archive As New DataTable()
@@ -163,6 +165,14 @@ Public Class FrmAdminExport_Ejra
 
         Next
         MsgBox("خروجی ها تهیه شد", MsgBoxStyle.Information, "ثبت فیلد ها")
+        Finally
+            Cn_Archive.Dispose()
+            Cn_Fields.Dispose()
+            Cn_File.Dispose()
+        End Try
+        Finally
+            Cn_Dastour.Dispose()
+        End Try
 
 
     End Sub
@@ -274,7 +284,7 @@ Public Class FrmAdminExport_Ejra
                 If Arr_Image_Index(i) = "" Then Exit For
                 Dim Filename As String
                 Filename = Arr_Image_Index(i).ToString
-                If Arr_Image_Index(i).ToString = "C679E213-4776-4732-8D0C-05003FFC937D" Then
+                If Debugger.IsAttached AndAlso Arr_Image_Index(i).ToString = "C679E213-4776-4732-8D0C-05003FFC937D" Then
                     Debugger.Break()
                 End If
                 Dim PathFile As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
