@@ -97,9 +97,8 @@ Public Class FrmAdminFlowMeter
 			End If
 
 			ObjClsFlowMeter_Tbl.FlowMeter_Name = TxtFlowMeter_Name.Text
-			' The record is keyed by the code typed in the ID box, not by This_FlowMeter_id. CInt
-			' on non-numeric text throws, and the Catch below reports it.
-			ObjClsFlowMeter_Tbl.FlowMeter_ID = CInt(TxtFlowMeter_ID.Text)
+			' The record is keyed by This_FlowMeter_id, the meter selected in the grid.
+			ObjClsFlowMeter_Tbl.FlowMeter_ID = This_FlowMeter_id
 			ObjClsFlowMeter_Tbl.FlowMeter_PM = txtFlowMeter_PM.Text
 			ObjClsFlowMeter_Tbl.FlowMeter_Web = txtFlowMeter_Web.Text
 
