@@ -168,9 +168,9 @@ Public Class FrmAdminProfile
 
             ' Lists are matched by display title with FindString, not by ID. Changing the region
             ' or district reloads the lists below it.
-            DrpSherkat.SelectedIndex = DrpSherkat.FindString(GridViewPersonal_Tbl.CurrentRow.Cells("Sherkat_Title").Value.ToString)
             DrpManategh.SelectedIndex = DrpManategh.FindString(GridViewPersonal_Tbl.CurrentRow.Cells("Mantaghe_Title").Value.ToString)
             DrpNavahi.SelectedIndex = DrpNavahi.FindString(GridViewPersonal_Tbl.CurrentRow.Cells("Nahiye_Title").Value.ToString)
+            DrpSherkat.SelectedIndex = DrpSherkat.FindString(GridViewPersonal_Tbl.CurrentRow.Cells("Sherkat_Title").Value.ToString)
 
 
 
@@ -227,6 +227,7 @@ Public Class FrmAdminProfile
                 Exit Sub
             End If
             ObjProfile.Sub_Profile_Tbl_Delete_With_Profile_ID(This_Profile_ID)
+            Clear_form()
             Show_All_Profile()
             MsgBox("فعالیت جدید با موفقیت به حذف شد", MsgBoxStyle.Information, "فعالیت")
         Catch ex As Exception

@@ -366,6 +366,7 @@ Public Class AdminTests
                    Db.Query("INSERT INTO Mantaghe_Tbl (Mantaghe_ID, Mantaghe_Title) VALUES (4, @p0)", "منطقه چهار")
                    Db.Query("INSERT INTO Nahiye_Tbl (Nahiye_Title, Mantaghe_ID) VALUES (@p0, 4)", "ناحیه چهار")
                    Db.Query("INSERT INTO Sherkat_Tbl (Sherkat_Title, Nahiye_ID) SELECT @p0, Nahiye_ID FROM Nahiye_Tbl WHERE Mantaghe_ID=4", "شرکت چهار")
+                   Db.Query("INSERT INTO Sherkat_Tbl (Sherkat_Title, Nahiye_ID) SELECT @p0, Nahiye_ID FROM Nahiye_Tbl WHERE Mantaghe_ID=4", "شرکت پنج")
                    Login()
                    Open(Of FrmPersonal)(AddressOf Main.RadButtonElement19.PerformClick,
                        Sub(f)
@@ -400,9 +401,14 @@ Public Class AdminTests
                                    p.DrpManategh.SelectedIndex = p.DrpManategh.FindString("منطقه چهار")
                                    Assert.Equal("ناحیه چهار", p.DrpNavahi.Text)
                                    Assert.Equal("شرکت چهار", p.DrpSherkat.Text)
+                                   p.DrpSherkat.SelectedIndex = p.DrpSherkat.FindString("شرکت پنج")
                                    p.BtnSave.PerformClick()
                                    Assert.Equal(1, Count("SELECT * FROM Profile_Tbl WHERE Personal_ID=@p0 AND Nahiye_ID=@p1 AND Sherkat_ID=@p2", pid, p.DrpNavahi.SelectedValue, p.DrpSherkat.SelectedValue))
                                    Dim prof = Db.Query("SELECT Profile_ID FROM Profile_Tbl WHERE Personal_ID=@p0", pid).Rows(0)(0)
+                                   ' A row clicked while other lists show brings its own region, zone and company.
+                                   p.DrpManategh.SelectedIndex = p.DrpManategh.FindString("همه مناطق")
+                                   ClickRow(p.GridViewPersonal_Tbl, "Profile_ID", prof)
+                                   Assert.Equal("شرکت پنج", p.DrpSherkat.Text)
                                    ClickRow(p.GridViewPersonal_Tbl, "Profile_ID", prof)
                                    p.DrpManategh.SelectedIndex = p.DrpManategh.FindString("همه مناطق")
                                    Assert.Equal("ALL Area", p.DrpNavahi.Text)
