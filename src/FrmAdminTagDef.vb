@@ -151,7 +151,7 @@ Public Class FrmAdminTagDef
             MsgBox("کد پی ام واترد نشده است", MsgBoxStyle.Critical, "اشکال")
         Else
             Dim Int1 As Integer = 0
-            Int1 = GetSetting("Vista_proj_1", "MySettings", "UHFModelReader", "")
+            Int1 = Val(GetSetting("Vista_proj_1", "MySettings", "UHFModelReader", ""))
 
             If Int1 = 1 Then
 
@@ -231,6 +231,7 @@ Public Class FrmAdminTagDef
 
                 If lResult <> 0 Then
                     MsgBox("Not connected yet", MsgBoxStyle.Critical)
+                    lReturn = EasyPOD.DisconnectPOD(m_Pod)
                     Exit Sub
                 End If
 
@@ -249,7 +250,9 @@ Public Class FrmAdminTagDef
                 'CLose the device
                 Dim str1 As String = ""
                 str1 = ByteToHex(ID_Data)
-                TxtUHFRfid.Text = str1
+                If lResult = 0 AndAlso str1 <> New String("0"c, 16) Then
+                    TxtUHFRfid.Text = str1
+                End If
                 ' The device is closed at the end of each read, and ConnectPOD opens it again on
                 ' the next click.
                 lReturn = EasyPOD.DisconnectPOD(m_Pod)
