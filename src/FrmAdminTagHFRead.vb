@@ -92,11 +92,13 @@ Public Class FrmAdminTagHFRead
 
             mRet = rf_request(0, &H52, rflag)
             If mRet <> 0 Then
+                rf_ClosePort()
                 Exit Sub
             End If
 
             mRet = rf_anticoll(0, 4, mBufferJum(0), mlen)
             If mRet <> 0 Then
+                rf_ClosePort()
                 Exit Sub
             End If
 
@@ -169,6 +171,7 @@ Public Class FrmAdminTagHFRead
                 UHF_Reader.Public.PublicFunction.DisConnectRLM()
                 readerNum = UHF_Reader.Public.PublicFunction.SearchHids(comArray)
                 If readerNum = 0 Then
+                    Timer1.Enabled = False
                     MessageBox.Show("ریدر متصل نمی باشد")
                 Else
                     ' Only the last reader found is kept.
@@ -186,6 +189,7 @@ Public Class FrmAdminTagHFRead
             comport = comstr
             ' In Visual Basic, a string that was never assigned also compares equal to "".
             If comport = "" Then
+                Timer1.Enabled = False
                 MessageBox.Show("ریدر متصل نمی باشد")
                 Exit Sub
             End If
@@ -224,10 +228,11 @@ Public Class FrmAdminTagHFRead
     End Sub
 
     Private Sub FrmAdminTagHFRead_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If Timer1.Enabled = True Then
-            Timer1.Enabled = False
-            Timer2.Enabled = False
-
+        Timer1.Enabled = False
+        Timer2.Enabled = False
+        If UHF_Reader.Public.DemoPublic.LoopEnable = True Then
+            UHF_Reader.Public.DemoPublic.LoopEnable = False
+            UHF_Reader.Public.PublicFunction.DisConnectRLM()
         End If
 
 
