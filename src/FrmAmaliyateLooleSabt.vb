@@ -9,6 +9,7 @@ Public Class FrmAmaliyateLooleSabt
 
     Private objPersian As New PersianCalendar()
     Dim Today_Date As String
+    Private Insert_Failed As Boolean = False
 
     Private Sub BtnEntekhabeKarmand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEntekhabeKarmand.Click
 
@@ -114,6 +115,7 @@ Public Class FrmAmaliyateLooleSabt
         ' Each pipe row gets its own operation record, and every attached document is copied and
         ' linked again for each pipe. For example, 3 pipes and 2 documents give 3 operation rows,
         ' 6 file copies and 6 document rows. An empty pipe grid inserts nothing.
+        Dim Sabt_Count As Integer = 0
         For j As Integer = 0 To GridViewAmaliyateLoole_Tbl.Rows.Count - 1
             SAbtLoole_ID = Guid.NewGuid
             ' Cells are read by position and must match the designer's column order: OBJECTID,
@@ -123,13 +125,16 @@ Public Class FrmAmaliyateLooleSabt
             PM_Enteha = GridViewAmaliyateLoole_Tbl.Rows(j).Cells(2).Value
             L_ID = GridViewAmaliyateLoole_Tbl.Rows(j).Cells(3).Value
 
+            Insert_Failed = False
             insert_into_AmaliyatLooleSabt_Tbl(SAbtLoole_ID, Loole_ID, PM_Ebteda, PM_Enteha, Tarikh, AmaliyatLoole_ID, Tozihat, ProfileLoole_ID, L_ID)
+            If Insert_Failed Then Continue For
 
             Dim Mostanadat As Guid
             Dim Namefile As String
             Dim Tarikh_MostandatLoole As String
             Dim Extention As String
             Dim MostanadatPath As String
+            Dim Mostanad_Failed As Boolean = False
             For i As Integer = 0 To GridViewAmaliyateLoole_Mostanadat.Rows.Count - 1
                 Mostanadat = Guid.NewGuid
                 ' Document cells by position: 1 FileName, 2 FilePath, 3 FileDate, 4 Ext.
@@ -145,14 +150,20 @@ Public Class FrmAmaliyateLooleSabt
 
                 ' SAbtLoole_ID ties each document row to the operation record inserted for the
                 ' current pipe.
+                Insert_Failed = False
                 insert_into_AmaliyatLooleMostanad_Tbl(Mostanadat, SAbtLoole_ID, Namefile, Tarikh_MostandatLoole, Extention)
+                If Insert_Failed Then
+                    Kill(MostanadatPath & "\MostanadatLoole\" & Mostanadat.ToString & Extention)
+                    Mostanad_Failed = True
+                End If
             Next
+            If Not Mostanad_Failed Then Sabt_Count += 1
 
         Next
 
-        ' The count is the number of pipe grid rows. The insert methods report their own errors
-        ' and do not stop this loop.
-        MsgBox(" تعداد " & GridViewAmaliyateLoole_Tbl.Rows.Count.ToString & " عملیات لوله با موفقیت ثبت شد ", MsgBoxStyle.Information, "ثبت ملیات لوله")
+        ' The count is the number of pipe rows whose operation and documents were all saved.
+        ' The insert methods report their own errors.
+        MsgBox(" تعداد " & Sabt_Count.ToString & " عملیات لوله با موفقیت ثبت شد ", MsgBoxStyle.Information, "ثبت ملیات لوله")
     End Sub
 
     Sub insert_into_AmaliyatLooleSabt_Tbl(ByVal SAbtLoole_ID As Guid, ByVal Loole_ID As Double, ByVal PM_Ebteda As String, ByVal PM_Enteha As String, ByVal Tarikh As String, ByVal AmaliyatLoole_ID As Integer, ByVal Tozihat As String, ByVal Sader_Konande_Personal_ID As Integer, ByVal L_ID As String)
@@ -190,6 +201,7 @@ Public Class FrmAmaliyateLooleSabt
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            Insert_Failed = True
             MsgBox(ex.Message)
         Finally
             ' Closing in Finally releases the connection even when the insert fails.
@@ -222,6 +234,7 @@ Public Class FrmAmaliyateLooleSabt
 
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Insert_Failed = True
             MsgBox(ex.Message)
         Finally
             If sqlConn.State = ConnectionState.Open Then sqlConn.Close()
