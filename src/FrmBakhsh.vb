@@ -110,6 +110,9 @@ Public Class FrmBakhsh
     Private Sub GridDasturat_CellClick(sender As Object, e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles GridDasturat.CellClick
         ' Reads the hidden Bakhsh_ID column, so that column must stay in the grid even though it
         ' is not visible.
+        If GridDasturat.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         This_Bakhsh_ID = GridDasturat.CurrentRow.Cells.Item("Bakhsh_ID").Value
         TxtBakhsh.Text = GridDasturat.CurrentRow.Cells.Item("Bakhsh_Title").Value
         BtnDelete.Enabled = True
