@@ -38,6 +38,7 @@ Public Class FrmBarrsi_Sourt_Vaziyat
 
 
         Try
+            GridBazrea.DataSource = Nothing
             Cn.Open()
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Cn
@@ -57,7 +58,7 @@ Public Class FrmBarrsi_Sourt_Vaziyat
             Da.SelectCommand.ExecuteNonQuery()
             Da.Fill(Dt_Result)
 
-            ' An empty result leaves the grid's earlier rows in place.
+            ' An empty result leaves the grid empty.
             If Dt_Result.Rows.Count > 0 Then
                 GridBazrea.DataSource = Dt_Result
 
