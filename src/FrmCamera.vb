@@ -46,11 +46,12 @@ Public Class FrmCamera
             ' here and shows the message box.
             Device_id = GetSetting("Vista_proj_1", "MySettings", "Device_id", "")
 
-            objcsm.NewCamera(Device_id, 30, 640, 480)
+            objcsm.NewCamera(Device_id, 30, If(width = "", 640, CInt(width)), If(height = "", 480, CInt(height)))
             objcsm.TakePicture()
             objcsm.Start()
 
         Catch ex As Exception
+            Me.BtnSaveImage.Enabled = False
             MsgBox(" بروز مشکل هنگام نمایش اطلاعات دوربین،  ممکن است دوربین مورد نظر به سیستم متصل نشده باشد، و یا درایور آن در سیستم نصب نشده باشد   ", MsgBoxStyle.Exclamation, "پیام خطا")
         End Try
 
