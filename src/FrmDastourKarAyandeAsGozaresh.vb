@@ -71,6 +71,7 @@ Public Class FrmDastourKarAyandeAsGozaresh
         DrpGajet.DisplayMember = "Gajet_Title"
         DrpGajet.ValueMember = "Gajet_ID"
         DrpGajet.SelectedIndex = 0
+        Gajet_ID = DrpGajet.SelectedValue
 
     End Sub
 
@@ -116,8 +117,8 @@ Public Class FrmDastourKarAyandeAsGozaresh
                     'دستور کار مجری روزانه
                     FrmDaturKar_2.Mojri_Name = DrpManategh.Text & "/" & DrpNavahi.Text & "/" & DrpSherkat.Text & "/" & DrpPersonal.Text & "/" & DrpGajet.Text 'Be Konande mojri ezafe mishe.
                     FrmDaturKar_2.Profile_ID = DrpPersonal.SelectedValue 'profile_id ro agar az login grefti O K.....
-                    ' Gajet_ID is the field last set by the device list handler. It keeps its
-                    ' default of 1 if that handler never assigned it.
+                    ' Gajet_ID is the field set when the device list loads and again by the
+                    ' device list handler whenever the selection changes.
                     FrmDaturKar_2.Gajet_ID = Gajet_ID
                 ElseIf (Dastor_type = Enum_dastor_type.کلی) Then
                     'دستور کار مجری مدتدار
