@@ -11,6 +11,7 @@ Public Class FrmDastourKarModatdar
     Dim Bayad_Poshte_Sareham_Ejrashavad As Boolean = False
     Dim Ejaze_Ejafekardan_darad As Boolean = False
     Dim Vista_Tag_id As String = ""
+    Dim Dastour_Sabt_Shod As Boolean = False
 #Region "Load"
     Private Sub FrmDastourKarModatdar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' CurrentProvider is static, so this Persian text applies to every RadGridView in the
@@ -201,13 +202,14 @@ Public Class FrmDastourKarModatdar
             cmdAdd.Parameters.Add("@Noe_Dastour", SqlDbType.Int).Value = Noe_Dastour
             cmdAdd.Parameters.Add("@PM_Code", SqlDbType.NVarChar, 50).Value = PM_Code
             cmdAdd.Parameters.Add("@Vista_Tag", SqlDbType.NVarChar, 50).Value = Vista_Tag
-            cmdAdd.Parameters.Add("@Code_PM_SaderShode_Estandard_Mibashad", SqlDbType.Bit).Value = True
+            cmdAdd.Parameters.Add("@Code_PM_SaderShode_Estandard_Mibashad", SqlDbType.Bit).Value = Code_PM_SaderShode_Estandard_Mibashad
             cmdAdd.Parameters.Add("@Shomare_Record_File_Excel", SqlDbType.BigInt).Value = Shomare_Record_File_Excel
             cmdAdd.Parameters.Add("@Vaziyat", SqlDbType.Int).Value = Vaziyat
-            cmdAdd.Parameters.Add("@Mane_Darad", SqlDbType.Bit).Value = Code_Mane_ID
+            cmdAdd.Parameters.Add("@Mane_Darad", SqlDbType.Bit).Value = Mane_Darad
             cmdAdd.Parameters.Add("@Code_Mane_ID", SqlDbType.Int).Value = Code_Mane_ID
-            cmdAdd.Parameters.Add("@Tavasote_mojriha_bargiri_shod", SqlDbType.Bit).Value = False
+            cmdAdd.Parameters.Add("@Tavasote_mojriha_bargiri_shod", SqlDbType.Bit).Value = Tavasote_mojriha_bargiri_shod
             cmdAdd.ExecuteNonQuery()
+            Dastour_Sabt_Shod = True
             Select_My_Work()
             MsgBox("دستور کار جدید با موفقیت ثبت شد", MsgBoxStyle.Information, "دستور کا")
         Catch ex As Exception
@@ -253,6 +255,8 @@ Public Class FrmDastourKarModatdar
             If cn.State = ConnectionState.Open Then cn.Close()
             If dt.Rows.Count > 0 Then
                 Vista_Tag_id = dt.Rows(0)(0)
+            Else
+                Vista_Tag_id = ""
             End If
 
         Catch ex As Exception
@@ -278,8 +282,7 @@ Public Class FrmDastourKarModatdar
                 Exit Sub
             End If
             Faaliyat_id = DrpFaaliyat.SelectedValue
-            ' Vista_Tag_id is a form field and is not cleared. If no tag matches this PM code, the
-            ' tag from the previous add is used.
+            ' Vista_Tag_id is a form field. If no tag matches this PM code, it is set to empty.
             Get_Vista_Tag(TxtPMcode.Text)
             ' Molahezat_Tbl gets its row only when the grid is empty, meaning the first order of
             ' the day for this worker and date. The row must exist before the insert below,
@@ -291,10 +294,11 @@ Public Class FrmDastourKarModatdar
             ' Vaziyat starts at 1. Only rows with Vaziyat 2 get the accept image and the green
             ' row. The issuing user comes from FrmBazres.Current_Profile_ID, and the assigned
             ' worker comes from Profile_ID.
+            Dastour_Sabt_Shod = False
             insert_into_Dastour_Tbl(Dastor_ID, Faaliyat_id, FrmBazres.Current_Profile_ID, Profile_ID, Saat, Gajet_ID, 1, TxtPMcode.Text, Vista_Tag_id, True, 0, 1, False, 0, False)
             ' insert_into_Dastour_Tbl shows its own errors and does not rethrow, so the PM code is
-            ' cleared even when the insert failed.
-            TxtPMcode.Text = ""
+            ' cleared only when the insert succeeded.
+            If Dastour_Sabt_Shod Then TxtPMcode.Text = ""
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -394,6 +394,10 @@ Public Class OrderTests
                            f.TxtPMcode.Text = "PM1004"
                            f.BtnAdd_DastureAmal.PerformClick()
                            Assert.Equal(1, f.GridDasturat.Rows.Count)
+                           ' A code with no tag of its own gets none, not the last order's tag.
+                           f.TxtPMcode.Text = "PM9001"
+                           f.BtnAdd_DastureAmal.PerformClick()
+                           Assert.Equal(2, f.GridDasturat.Rows.Count)
                            f.Close()
                        End Sub)
                    m.RadButtonElement15.PerformClick()
@@ -405,5 +409,6 @@ Public Class OrderTests
         Assert.Equal(Executor, CLng(o("Profile_ID")))
         Assert.Equal(Tablet2, CLng(o("Gajet_ID")))
         Assert.Equal(Faaliyat, CLng(o("Faaliyat_ID")))
+        Assert.Equal("", Orders("PM9001").Rows(0)("Vista_Tag"))
     End Sub
 End Class
