@@ -24,6 +24,7 @@ Public Class FrmDastourManhoolMap
 
     Dim objPersian As New System.Globalization.PersianCalendar()
     Private Today_Date As String
+    Private Insert_Dastour_Failed As Boolean
 
     Private Sub FrmDastourManhoolMap_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Today's date is captured once, at load. The past-date check and the show-orders button
@@ -107,7 +108,9 @@ Public Class FrmDastourManhoolMap
     ''' Removes the selected manhole so that it is not issued on save.
     ''' </summary>
     Private Sub BtnDelete_Click(sender As System.Object, e As System.EventArgs) Handles BtnDelete.Click
-        Me.GridViewAmaliyateManhool_Tbl.CurrentRow.Delete()
+        If Me.GridViewAmaliyateManhool_Tbl.CurrentRow IsNot Nothing Then
+            Me.GridViewAmaliyateManhool_Tbl.CurrentRow.Delete()
+        End If
     End Sub
 
     ''' <summary>
@@ -145,6 +148,11 @@ Public Class FrmDastourManhoolMap
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return True
+        Finally
+            If ConObj.State = ConnectionState.Open Then
+                ConObj.Close()
+            End If
         End Try
 
     End Function
@@ -196,6 +204,9 @@ Public Class FrmDastourManhoolMap
                         ' Rows written before an error in a later row stay in the database.
                         insert_into_Dastour_Tbl(Archive_ID, Faaliyat_ID, FrmBazres.Current_Profile_ID, Me.ProfileManhool_ID, str_time, Me.GajetManhool_ID, 1, Code_PM, Vista_Tag,
                                                                                          True, 0, 1, False, 0, False, Task_Date)
+                        If Insert_Dastour_Failed Then
+                            GoTo ShowNext
+                        End If
                         ' For Join_Dastour_Tbl Table
                         If GridViewAmaliyateManhool_Tbl.Rows(i).Cells(2).Value.ToString <> "" Then
                             If Dastour_Dobare = 0 Then   'تکراری نباشد
@@ -209,8 +220,8 @@ Public Class FrmDastourManhoolMap
                             End If
 
                         End If
-                        ' Only rows that reach this point are counted; skipped duplicates jump
-                        ' past it.
+                        ' Only rows that reach this point are counted; skipped duplicates and
+                        ' failed inserts jump past it.
                         Count_Dastour = Count_Dastour + 1
 ShowNext:
 10:
@@ -348,6 +359,8 @@ ShowNext:
                           ByVal Vaziyat As Integer, ByVal Mane_Darad As Boolean, ByVal Code_Mane_ID As Integer, ByVal Tavasote_mojriha_bargiri_shod As Boolean,
                         ByVal Task_Date As String)
 
+        Insert_Dastour_Failed = False
+
         Dim ConObj As New SqlConnection(ClsConnectionString.MyConnection)
         Dim CommandObj As New SqlCommand
         Dim SqlDataAdapterObj As New SqlDataAdapter
@@ -381,6 +394,7 @@ ShowNext:
             Return
 
         Catch ex As Exception
+            Insert_Dastour_Failed = True
             MsgBox(ex.Message)
 
         Finally
