@@ -523,6 +523,7 @@ Partial Public Class FrmDasturKar_Koli
         cmd = New SqlCommand
         dtAdp = New SqlDataAdapter
         Cn.Open()
+        Try
         cmd.CommandType = CommandType.Text
         cmd.Connection = Cn
         Dim i As Integer
@@ -563,6 +564,7 @@ Partial Public Class FrmDasturKar_Koli
                 cmd_kahir.Parameters.Add("@Tarikhe_Sodour", SqlDbType.NVarChar).Value = tarikhhazf
                 dtAdp_kahir.SelectCommand = cmd_kahir
                 dtAdp_kahir.Fill(tbl_kahir)
+                If Cn_kahir.State = ConnectionState.Open Then Cn_kahir.Close()
 
                 If tbl_kahir.Rows.Count > 0 Then
                     MsgBox("این دستور امکان حذف ندارد", MsgBoxStyle.Critical, "خطا")
@@ -599,6 +601,9 @@ Partial Public Class FrmDasturKar_Koli
 
             End If
         Next
+        Finally
+            If Cn.State = ConnectionState.Open Then Cn.Close()
+        End Try
 
         ' Clearing the data source drops the deleted rows from the grid before the reload. The
         ' reload reuses the dates currently in the boxes.
