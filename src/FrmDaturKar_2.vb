@@ -373,7 +373,7 @@ Public Class FrmDaturKar_2
         Try
 
             ' A match only warns; answering Yes issues the same order again.
-            If is_Duplicate_task(DrpFaaliyat.SelectedValue, TxtPMcode.Text, Create_Date) Then
+            If is_Duplicate_task(DrpFaaliyat.SelectedValue, TxtPMcode.Text, Today_Date) Then
                 If MsgBox("امروز برای منهول مورد نظر چنین دستوری صادر شده است، آیا دوباره این دستور را صادر می نمایید؟", MsgBoxStyle.YesNo, "دستور کار") = MsgBoxResult.No Then
                     Exit Sub
                 End If
@@ -452,6 +452,10 @@ Public Class FrmDaturKar_2
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If cn.State = ConnectionState.Open Then
+                cn.Close()
+            End If
         End Try
     End Function
 
