@@ -91,7 +91,7 @@ Public Class FrmEntekhabLooleGozaresh
         pToolBarMenu.AddItem("esriControls.ControlsPageZoomPageToLastExtentForwardCommand")
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True)
         ' Index 0 puts these tools at the front of the toolbar.
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False)
+        axToolbarControl1.AddItem("esriControls.ControlsSelectFeaturesTool", 0, -1, False)
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0)
     End Sub
     ''' <summary>
@@ -221,7 +221,7 @@ Public Class FrmEntekhabLooleGozaresh
         For i = 0 To pMap.SelectionCount - 1
             Dim RFeature As IFeature = pEnumFeature.Next
 
-            If RFeature.Class.AliasName = "pipe" Then
+            If RFeature.Class.AliasName = "Pipe" Then
                 ObjSelectJoinPipe_Manhool.OBJECTID = RFeature.Value(RFeature.Fields.FindField("L_ID"))
                 dtb = ObjSelectJoinPipe_Manhool.Fun_JoinPipe_Manhool_Select_By_OBJECTID()
                 If dtb.Rows.Count > 0 Then
@@ -245,13 +245,14 @@ Public Class FrmEntekhabLooleGozaresh
     Public Sub OnMouseDown(ByVal X As Integer, ByVal Y As Integer)
 
         m_pHookHelper = New HookHelper
+        m_pHookHelper.Hook = axMapControl1.Object
 
 
         Dim pPoint As IPoint = m_pHookHelper.ActiveView.ScreenDisplay.DisplayTransformation.ToMapPoint(X, Y)
         Dim pGeometry As IGeometry, pMap As IMap
         Dim pPoint2 As IPoint = New ESRI.ArcGIS.Geometry.Point
-        pPoint2.X = X
-        pPoint2.Y = Y
+        pPoint2.X = pPoint.X
+        pPoint2.Y = pPoint.Y
         Dim pRubberBand As IRubberBand
         If (TypeOf m_pHookHelper.ActiveView Is IPageLayout) Then
             ' In layout view
