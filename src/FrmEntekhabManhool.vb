@@ -128,7 +128,7 @@ Public Class FrmEntekhabManhool
         popupMenu.AddItem("esriControls.ControlsPageZoomPageToLastExtentBackCommand", -1, -1, True, esriCommandStyles.esriCommandStyleIconAndText)
         popupMenu.AddItem("esriControls.ControlsPageZoomPageToLastExtentForwardCommand")
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True, 0, 1)
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False, 0, 1)
+        axToolbarControl1.AddItem("esriControls.ControlsSelectFeaturesTool", 0, -1, False, 0, 1)
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1, False, 0, 1)
 
     End Sub
@@ -310,6 +310,7 @@ Public Class FrmEntekhabManhool
     End Sub
     Public Sub OnMouseDown(ByVal X As Integer, ByVal Y As Integer)
         m_pHookHelper = New HookHelper
+        m_pHookHelper.Hook = axMapControl1.Object
 
         Dim pMap As IMap
         Dim pActiveView As IActiveView
@@ -322,6 +323,7 @@ Public Class FrmEntekhabManhool
         ' Convert screen coordinates to Map coordinates
         pMapPoint = m_pHookHelper.ActiveView.ScreenDisplay.DisplayTransformation.ToMapPoint(X, Y)
 
+        pPoint = New ESRI.ArcGIS.Geometry.Point
         pPoint.X = X
         pPoint.Y = Y
 
