@@ -280,6 +280,7 @@ Public Class FrmEntekhabManhoolAsMap
 
     Public Sub OnMouseDown(X As Integer, Y As Integer)
         m_pHookHelper = New HookHelperClass()
+        m_pHookHelper.Hook = axMapControl1.Object
         Dim pPoint As IPoint
         pPoint = m_pHookHelper.ActiveView.ScreenDisplay.DisplayTransformation.ToMapPoint(X, Y)
 
@@ -288,7 +289,7 @@ Public Class FrmEntekhabManhoolAsMap
         Dim pRubberEnv As IRubberBand
         Dim pArea As IArea
         Dim pMap As IMap
-        Dim Pi As IPoint
+        Dim Pi As IPoint = New PointClass()
         Pi.X = CDbl(X)
         Pi.Y = CDbl(Y)
 
@@ -415,7 +416,9 @@ Public Class FrmEntekhabManhoolAsMap
     End Sub
 
     Private Sub BtnDelete_Click(sender As Object, e As EventArgs) Handles BtnDelete.Click
-        GridViewSelectManhool_Tbl.CurrentRow.Delete()
+        If GridViewSelectManhool_Tbl.CurrentRow IsNot Nothing Then
+            GridViewSelectManhool_Tbl.CurrentRow.Delete()
+        End If
     End Sub
 
     Private Sub BtnAmaliyateManhoolSabt_Click(sender As Object, e As EventArgs) Handles BtnAmaliyateManhoolSabt.Click
@@ -432,8 +435,8 @@ Public Class FrmEntekhabManhoolAsMap
                 ' empty for the work-order grid.
                 Fields_AmaliyateManhool = {GridViewSelectManhool_Tbl.Rows(i).Cells(0).Value.ToString, GridViewSelectManhool_Tbl.Rows(i).Cells(1).Value.ToString, ""}
                 FrmDastourManhoolMap.GridViewAmaliyateManhool_Tbl.Rows.Add(Fields_AmaliyateManhool)
-                Me.Close()
             Next
+            Me.Close()
 
         End If
     End Sub
@@ -533,12 +536,9 @@ Public Class FrmEntekhabManhoolAsMap
             Adapter.SelectCommand.ExecuteNonQuery()
             Adapter.Fill(Table)
 
-            ' An empty result leaves the grid bound to the previous table. The summary row below
+            ' An empty result shows an empty grid. The summary row below
             ' is rebuilt either way.
-            If Table.Rows.Count > 0 Then
-                RadGridView2.DataSource = Table
-
-            End If
+            RadGridView2.DataSource = Table
 
 
             Dim rsi As New GridViewSummaryRowItem
