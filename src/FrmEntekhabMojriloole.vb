@@ -88,31 +88,52 @@ Public Class FrmEntekhabMojriloole
     End Sub
 
     Private Sub DrpManategh_SelectedIndexChanged(sender As Object, e As PositionChangedEventArgs) Handles DrpManategh.SelectedIndexChanged
-        On Error Resume Next
+        On Error GoTo LoadFailed
 
         ' Binding sets DataSource before DisplayMember, so for a moment items show their type
         ' name. Skipping that text stops the cascade from reloading with half-bound values.
-        If DrpManategh.SelectedItem.Text <> "System.Data.DataRowView" Then
+        If DrpManategh.SelectedItem IsNot Nothing AndAlso DrpManategh.SelectedItem.Text <> "System.Data.DataRowView" Then
             Call Get_Navahi()
         End If
+        Exit Sub
+
+LoadFailed:
+        Dim message As String = Err.Description
+        DrpNavahi.DataSource = Nothing
+        DrpSherkat.DataSource = Nothing
+        DrpPersonal.DataSource = Nothing
+        MsgBox(message)
 
     End Sub
 
     Private Sub DrpNavahi_SelectedIndexChanged(sender As Object, e As PositionChangedEventArgs) Handles DrpNavahi.SelectedIndexChanged
-        On Error Resume Next
+        On Error GoTo LoadFailed
 
-        If DrpNavahi.SelectedItem.Text <> "System.Data.DataRowView" Then
+        If DrpNavahi.SelectedItem IsNot Nothing AndAlso DrpNavahi.SelectedItem.Text <> "System.Data.DataRowView" Then
             Call Get_Sherkat()
         End If
+        Exit Sub
+
+LoadFailed:
+        Dim message As String = Err.Description
+        DrpSherkat.DataSource = Nothing
+        DrpPersonal.DataSource = Nothing
+        MsgBox(message)
 
     End Sub
 
     Private Sub DrpSherkat_SelectedIndexChanged(sender As Object, e As PositionChangedEventArgs) Handles DrpSherkat.SelectedIndexChanged
-        On Error Resume Next
+        On Error GoTo LoadFailed
 
-        If DrpSherkat.SelectedItem.Text <> "System.Data.DataRowView" Then
+        If DrpSherkat.SelectedItem IsNot Nothing AndAlso DrpSherkat.SelectedItem.Text <> "System.Data.DataRowView" Then
             Call Get_Personal()
         End If
+        Exit Sub
+
+LoadFailed:
+        Dim message As String = Err.Description
+        DrpPersonal.DataSource = Nothing
+        MsgBox(message)
 
 
     End Sub
@@ -123,7 +144,7 @@ Public Class FrmEntekhabMojriloole
         ' and tablet E give "A/B/C/D/E".
         FrmAmaliyateLooleSabt.MojriLoole_Name = DrpManategh.Text & "/" & DrpNavahi.Text & "/" & DrpSherkat.Text & "/" & DrpPersonal.Text & "/" & DrpGajet.Text
         FrmAmaliyateLooleSabt.ProfileLoole_ID = DrpPersonal.SelectedValue
-        FrmAmaliyateLooleSabt.GajetLoole_ID = Gajet_ID
+        FrmAmaliyateLooleSabt.GajetLoole_ID = DrpGajet.SelectedValue
         Me.DialogResult = DialogResult.OK
         Me.Close()
 
