@@ -87,7 +87,7 @@ Public Class FrmEntekhabeLoole
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", , , True)
 
         'Add the Select Feature tool to the toolbar.
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1)
+        axToolbarControl1.AddItem("esriControls.ControlsSelectFeaturesTool", 0, -1)
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1)
 
 
@@ -204,6 +204,7 @@ Public Class FrmEntekhabeLoole
         ' Select the features inside a tracked rectangle by setting the selection on the map
 
         m_pHookHelper = New HookHelperClass
+        m_pHookHelper.Hook = axMapControl1.Object
         Dim pPoint As IPoint = m_pHookHelper.ActiveView.ScreenDisplay.DisplayTransformation.ToMapPoint(X, Y)
 
         Dim pActiveView As IActiveView
@@ -212,7 +213,7 @@ Public Class FrmEntekhabeLoole
         Dim pGeometry As IGeometry = Nothing
         Dim pRubberBand As IRubberBand = Nothing
 
-        Dim pClickedPoint As IPoint = Nothing
+        Dim pClickedPoint As IPoint = New PointClass
 
         Dim pArea As IArea
         pClickedPoint.X = X : pClickedPoint.Y = Y
@@ -334,6 +335,7 @@ Public Class FrmEntekhabeLoole
     End Sub
 
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
+        If Not (TypeOf GridViewSelectPipe_Tbl.CurrentRow Is GridViewDataRowInfo) Then Exit Sub
         GridViewSelectPipe_Tbl.CurrentRow.Delete()
     End Sub
 
