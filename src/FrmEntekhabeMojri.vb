@@ -68,7 +68,12 @@ Public Class FrmEntekhabeMojri
         ' While DataSource is set but DisplayMember is not yet set, items show the row type name.
         ' Skipping that state keeps the next list from loading with an unset value. A missing
         ' SelectedItem raises an error, which On Error Resume Next ignores.
-        If DrpManategh.SelectedItem.Text <> "System.Data.DataRowView" Then Call Get_Navahi()
+        If DrpManategh.SelectedItem.Text <> "System.Data.DataRowView" Then
+            DrpNavahi.DataSource = Nothing
+            DrpSherkat.DataSource = Nothing
+            DrpPersonal.DataSource = Nothing
+            Call Get_Navahi()
+        End If
     End Sub
     Private Sub DrpNavahi_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As Telerik.WinControls.UI.Data.PositionChangedEventArgs) Handles DrpNavahi.SelectedIndexChanged
         On Error Resume Next
