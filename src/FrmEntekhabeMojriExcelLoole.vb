@@ -98,7 +98,7 @@ Public Class FrmEntekhabeMojriExcelLoole
         ' 5201".
         FrmMostanadatelooleExcel.MojriLoole_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
         FrmMostanadatelooleExcel.ProfileLoole_ID = DrpPersonal.SelectedValue
-        FrmMostanadatelooleExcel.GajetLoole_ID = Gajet_ID
+        FrmMostanadatelooleExcel.GajetLoole_ID = DrpGajet.SelectedValue
         ' The caller checks for OK to know a selection was made.
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
