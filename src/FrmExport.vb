@@ -56,6 +56,8 @@ Public Class FrmExport
                 encryption.Encrypt(Application.StartupPath & "\temp_export_import\vista.Export", FolderBrowserDialog1.SelectedPath & "\vista" & Create_Date_Export() & ".Export")
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Cursor = Windows.Forms.Cursors.Default
+                Exit Sub
             End Try
 
             ' The queue folder is emptied only after encryption, so the next export packs just
@@ -268,6 +270,8 @@ Public Class FrmExport
         ConnectionSyn.Open()
         CmdSyn.ExecuteNonQuery()
         ConnectionSyn.Close()
+        Conn.Close()
+        Conn.Dispose()
 
         dt.Dispose()
         DASyn.Dispose()
@@ -653,9 +657,9 @@ Public Class FrmExport
                 Cmd2.Parameters(9).Value = dt.Rows(i)("Vista_Tag").ToString
                 Cmd2.Parameters(10).Value = dt.Rows(i)("Code_PM_SaderShode_Estandard_Mibashad")
                 Cmd2.Parameters(11).Value = dt.Rows(i)("Shomare_Record_File_Excel")
-                ' Vaziyat is passed as text into an Int parameter and converted when the command
-                ' runs. Text that is not a number makes the insert fail.
-                Cmd2.Parameters(12).Value = dt.Rows(i)("Vaziyat").ToString
+                ' Vaziyat is passed as read into an Int parameter and converted when the command
+                ' runs. A NULL is sent as SQL NULL; text that is not a number makes the insert fail.
+                Cmd2.Parameters(12).Value = dt.Rows(i)("Vaziyat")
                 Cmd2.Parameters(13).Value = dt.Rows(i)("Mane_Darad")
                 Cmd2.Parameters(14).Value = dt.Rows(i)("Code_Mane_ID")
                 Cmd2.Parameters(15).Value = dt.Rows(i)("Tavasote_mojriha_bargiri_shod")
@@ -723,6 +727,8 @@ Public Class FrmExport
             End If
             DA.SelectCommand = Cmd
             DA.Fill(dt)
+            Conn.Close()
+            Conn.Dispose()
 
             Dim conn_mdb As New OleDb.OleDbConnection
             conn_mdb.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\temp_export_import\Tablet\Export_tablet\exportvista.mdb;Persist Security Info=True"
@@ -782,6 +788,8 @@ Public Class FrmExport
                 encryption.Encrypt(Application.StartupPath & "\temp_export_import\Tablet\vista.Export", FolderBrowserDialog1.SelectedPath & "\vistaTagExport" & Create_Date_Export() & ".Export")
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Cursor = Windows.Forms.Cursors.Default
+                Exit Sub
             End Try
 
 
