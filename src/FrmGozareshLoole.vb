@@ -45,6 +45,10 @@ Public Class FrmGozareshLoole
             ObjSelectJoinPipe_Manhool.PMcode_Ebteda = Me.TxtPMCodeEbteda.Text
             ObjSelectJoinPipe_Manhool.PMCode_Enteha = Me.TxtPMCodeEnteha.Text
             TBLPipe_Manhool = ObjSelectJoinPipe_Manhool.Fun_JoinPipe_Manhool_Select_By_CodePM()
+            If TBLPipe_Manhool Is Nothing OrElse TBLPipe_Manhool.Rows.Count = 0 Then
+                MsgBox("لوله ای با این کدها یافت نشد", MsgBoxStyle.Critical, "اشکال")
+                Exit Function
+            End If
             ' Only the first matching row is used. The public fields are overwritten with the
             ' stored codes, and IDloole feeds the report query.
             PMEbteda = TBLPipe_Manhool.Rows(0).Item("PMcode_Ebteda").ToString
@@ -85,8 +89,11 @@ Public Class FrmGozareshLoole
             End If
             Return Tbl
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
             ' Only the error number is passed on as the message.
-            Throw New Exception(Err.Number)
+            Throw New Exception(Err.Number, ex)
         End Try
     End Function
     Function Fun_AmaliyatLooleMostanad_Tbl_Select_By_SAbtLoole_ID(ByVal SAbtLoole_ID As Guid) As DataTable
@@ -108,6 +115,9 @@ Public Class FrmGozareshLoole
             End If
             Return Tbl
         Catch ex As Exception
+            If Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -115,7 +125,9 @@ Public Class FrmGozareshLoole
     Private Sub GridViewGozareshAmaliyateLoole_Tbl_CellClick(sender As Object, e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles GridViewGozareshAmaliyateLoole_Tbl.CellClick
         ' Cells(0) is the hidden SAbtLoole_ID column, and its value is passed on as a Guid, so
         ' that column must stay first and hold a Guid.
-        Me.GridViewAmaliyateLoole_Mostanadat.DataSource = Fun_AmaliyatLooleMostanad_Tbl_Select_By_SAbtLoole_ID(Me.GridViewGozareshAmaliyateLoole_Tbl.CurrentRow.Cells(0).Value)
+        If Me.GridViewGozareshAmaliyateLoole_Tbl.CurrentRow IsNot Nothing AndAlso TypeOf Me.GridViewGozareshAmaliyateLoole_Tbl.CurrentRow.Cells(0).Value Is Guid Then
+            Me.GridViewAmaliyateLoole_Mostanadat.DataSource = Fun_AmaliyatLooleMostanad_Tbl_Select_By_SAbtLoole_ID(Me.GridViewGozareshAmaliyateLoole_Tbl.CurrentRow.Cells(0).Value)
+        End If
     End Sub
 
     Private Sub GridViewAmaliyateLoole_Mostanadat_CellDoubleClick(sender As Object, e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles GridViewAmaliyateLoole_Mostanadat.CellDoubleClick
