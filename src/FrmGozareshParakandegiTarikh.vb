@@ -158,11 +158,8 @@ Public Class FrmGozareshParakandegiTarikh
 
             Da = New SqlDataAdapter(Com)
             Da.Fill(dt)
-            ' An empty result leaves the previous DataSource in place, so the grid keeps showing
-            ' the last successful result.
-            If dt.Rows.Count > 0 Then
-                RadGridView2.DataSource = dt
-            End If
+            ' The result is always bound, so an empty result empties the grid.
+            RadGridView2.DataSource = dt
 
             Dim summaryRowItem1 = New GridViewSummaryRowItem()
             ' Cleared before inserting so that repeated Show clicks do not stack several count
@@ -514,6 +511,7 @@ Public Class FrmGozareshParakandegiTarikh
         con.Open()
         com.CommandType = CommandType.Text
         com.Connection = con
+        If con.State = System.Data.ConnectionState.Open Then con.Close()
         Me.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To RadGridView2.Rows.Count - 1
             If RadGridView2.Rows(i).IsSelected = True Then
@@ -539,8 +537,7 @@ Public Class FrmGozareshParakandegiTarikh
             End If
         Next
 
-        ' Cleared before reloading. Because show_info keeps the old data when a query returns no
-        ' rows, this is what empties the grid in that case.
+        ' Cleared before reloading, so the grid stays empty if the reload fails.
         RadGridView2.DataSource = ""
         ' Uses the same YYYYMMDD conversion as the Show button, but without the length check, so
         ' the reload uses whatever the boxes hold now.
@@ -560,6 +557,7 @@ Public Class FrmGozareshParakandegiTarikh
         con.Open()
         com.CommandType = CommandType.Text
         com.Connection = con
+        If con.State = System.Data.ConnectionState.Open Then con.Close()
 
 
         ' An empty reason, including Cancel on the InputBox, updates no row. The grid is still
