@@ -599,6 +599,7 @@ Public Class FrmGozareshParakandegi_Zaman
         Cnn.Open()
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cnn
+        Cnn.Close()
         Me.Cursor = Cursors.WaitCursor
         For I As Integer = 0 To RadGridView2.Rows.Count - 1
             If RadGridView2.Rows(I).IsSelected = True Then
@@ -651,6 +652,7 @@ Public Class FrmGozareshParakandegi_Zaman
         Cnn.Open()
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cnn
+        Cnn.Close()
 
         Dim Tozih As String = InputBox("علت عدم تایید خود را وارد نمایید", "عدم تایید")
         ' Cancelling the input box also returns "", so no record is changed. The grid is still
