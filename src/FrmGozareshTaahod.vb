@@ -66,7 +66,8 @@ Public Class FrmGozareshTaahod
         Catch ex As Exception
             ' A failure here ends the handler before any of the three boxes is updated, so they
             ' keep the previous row's counts.
-            Throw New Exception(Err.Number)
+            Con_sqlconnection.Close()
+            Throw
         End Try
 
         TxtDastour.Text = Dt_DataTable.Rows(0)(0).ToString
@@ -98,7 +99,8 @@ Public Class FrmGozareshTaahod
                 Con_sqlconnection.Close()
             End If
         Catch ex As Exception
-            Throw New Exception(Err.Number)
+            Con_sqlconnection.Close()
+            Throw
         End Try
 
         txtKarshode.Text = Dt_DataTable2.Rows(0)(0).ToString
@@ -126,7 +128,8 @@ Public Class FrmGozareshTaahod
                 Con_sqlconnection.Close()
             End If
         Catch ex As Exception
-            Throw New Exception(Err.Number)
+            Con_sqlconnection.Close()
+            Throw
         End Try
 
         txtmane.Text = Dt_DataTable3.Rows(0)(0).ToString
