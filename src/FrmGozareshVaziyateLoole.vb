@@ -93,11 +93,8 @@ Public Class FrmGozareshVaziyateLoole
             da.SelectCommand = cmd
             da.SelectCommand.ExecuteNonQuery()
             da.Fill(data)
-            ' When nothing matches, the grid keeps showing the previous result rather than being
-            ' emptied.
-            If data.Rows.Count > 0 Then
-                RadGridView2.DataSource = data
-            End If
+            ' When nothing matches, the grid is bound to the empty result so it shows no rows.
+            RadGridView2.DataSource = data
 
 
         Catch ex As Exception
