@@ -285,10 +285,11 @@ Public Class FrmGozaresh_1
 
         Try
             ms = New System.IO.MemoryStream
+            PicBox1.Dispose()
             PicBox1 = New PictureBox
 
             Dim path As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
-            Dim fs As New System.IO.FileStream(path & "\Files\" & Filename & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
+            Using fs As New System.IO.FileStream(path & "\Files\" & Filename & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
             PicBox1.Image = Image.FromStream(fs)
 
             picbox.Image = Image_Size(PicBox1.Image)
@@ -301,8 +302,15 @@ Public Class FrmGozaresh_1
             ' keep reading from its stream.
             fs.Close()
             Return ms
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message())
+            Return New System.IO.MemoryStream
+        Finally
+            If picbox.Image IsNot Nothing Then picbox.Image.Dispose()
+            If PicBox1.Image IsNot Nothing Then PicBox1.Image.Dispose()
+            picbox.Dispose()
+            PicBox1.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -558,6 +566,7 @@ Public Class FrmGozaresh_1
             SqlCmd.Connection = SqlCon
 
             Dim fieldlist As String = Create_Fields(FaaliyatID)
+            If fieldlist Is Nothing Then Exit Sub
 
             ' RadGridView1 generates its columns from this result, so the aliases become the
             ' headers. The summary row refers to the first alias by name, and the double-click
@@ -630,7 +639,7 @@ Public Class FrmGozaresh_1
                 End If
             Next
 
-            resulutString = tempFieldsList
+            resulutString = tempFieldsList & ""
 
             Return resulutString
 
