@@ -44,10 +44,10 @@ Public Class FrmGps_Config
         SaveSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="Device_id", Setting:=DrpCamera.SelectedIndex)
 
         Dim reso(1) As String
-        ' The resolution box must hold width and height separated by "*"; without a "*", reso(1)
-        ' is out of range and the save stops before the message and the close, leaving the width
-        ' key already written.
-        reso = TxtResolation.Text.Split("*")
+        ' The resolution box must hold width and height separated by "*" or "x"; without either,
+        ' reso(1) is out of range and the save stops before the message and the close, leaving the
+        ' width key already written.
+        reso = TxtResolation.Text.Split("*"c, "x"c, "X"c)
         SaveSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="cameraResolation_w", Setting:=reso(0).ToString)
         SaveSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="cameraResolation_h", Setting:=reso(1).ToString)
 
@@ -77,16 +77,21 @@ Public Class FrmGps_Config
             Me.DrpCamera.Items.Add(capDevices(i).Name)
         Next
 
+        If Me.DrpCamera.Items.Count = 0 Then Exit Sub
+
         ' Setting the index raises SelectedIndexChanged, so loading the form already runs the
         ' camera test once.
-        Me.DrpCamera.SelectedIndex = 0
+        Dim savedId As Integer = 0
+        Integer.TryParse(GetSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="Device_id", Default:="0"), savedId)
+        If savedId < 0 OrElse savedId >= Me.DrpCamera.Items.Count Then savedId = 0
+        Me.DrpCamera.SelectedIndex = savedId
 
         Me.DrpResolation.Items.Clear()
         Dim reslution As Camera_NET.ResolutionList
 
 
-        ' Requires at least one video input device, since capDevices(0) is read directly.
-        reslution = Camera_NET.Camera.GetResolutionList(capDevices(0).Mon)
+        ' Reads the device selected above from capDevices.
+        reslution = Camera_NET.Camera.GetResolutionList(capDevices(savedId).Mon)
         For i As Integer = 0 To reslution.Count - 1
             Me.DrpResolation.Items.Add(reslution(i).ToString)
         Next
@@ -108,7 +113,7 @@ Public Class FrmGps_Config
             End If
             Me.DrpResolation.Items.Clear()
             Dim reslution As Camera_NET.ResolutionList
-            reslution = Camera_NET.Camera.GetResolutionList(capDevices(0).Mon)
+            reslution = Camera_NET.Camera.GetResolutionList(capDevices(Me.DrpCamera.SelectedIndex).Mon)
             For i As Integer = 0 To reslution.Count - 1
                 Me.DrpResolation.Items.Add(reslution(i).ToString)
             Next
