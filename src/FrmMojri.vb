@@ -499,6 +499,7 @@ Public Class FrmMojri
 
     Private Sub faghede_tag()
 
+        If GridDasturat.CurrentRow Is Nothing Then Exit Sub
 
         FrmSampashi_Shostesho.Form_Title = GridDasturat.CurrentRow.Cells("Faaliyate_Title").Value.ToString
         FrmSampashi_Shostesho.This_Faaliyat_ID = GridDasturat.CurrentRow.Cells("Faaliyat_ID").Value.ToString
@@ -594,7 +595,7 @@ Public Class FrmMojri
         Dim environment As ESRI.ArcGIS.Carto.ISelectionEnvironment = New ESRI.ArcGIS.Carto.SelectionEnvironmentClass()
         environment.CombinationMethod = ESRI.ArcGIS.Carto.esriSelectionResultEnum.esriSelectionResultNew
         pMap.SelectByShape(pinEnv, environment, False)
-        featureClass = (pMap)
+        featureClass = TryCast(pMap, ESRI.ArcGIS.Carto.IFeatureLayer)
 
         Dim pUID As ESRI.ArcGIS.esriSystem.UID
         pUID = New ESRI.ArcGIS.esriSystem.UIDClass
@@ -608,7 +609,12 @@ Public Class FrmMojri
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        SelectFeaturesScreenPoint(539390, 3958234, 10)
+        Dim mapPt As ESRI.ArcGIS.Geometry.IPoint = New ESRI.ArcGIS.Geometry.PointClass
+        mapPt.PutCoords(539390, 3958234)
+        Dim sx As Integer
+        Dim sy As Integer
+        axMapControl1.ActiveView.ScreenDisplay.DisplayTransformation.FromMapPoint(mapPt, sx, sy)
+        SelectFeaturesScreenPoint(sx, sy, 10)
 
     End Sub
 
@@ -698,8 +704,9 @@ Public Class FrmMojri
 
 
         m_pHookHelper = New ESRI.ArcGIS.Controls.HookHelper
+        m_pHookHelper.Hook = axMapControl1.Object
         Dim pMouseLoc As ESRI.ArcGIS.Geometry.IPoint = m_pHookHelper.ActiveView.ScreenDisplay.DisplayTransformation.ToMapPoint(X, Y)
-        Dim pPoint As ESRI.ArcGIS.Geometry.IPoint
+        Dim pPoint As ESRI.ArcGIS.Geometry.IPoint = New ESRI.ArcGIS.Geometry.PointClass
 
         pPoint.X = X
         pPoint.Y = Y
@@ -860,16 +867,16 @@ Public Class FrmMojri
         Try
 
 
-            ' The flag is flipped before Start is called, so if Start throws, the next click takes
-            ' the Stop branch.
+            ' The flag is set only after Start returns, so if Start throws, the next click tries
+            ' Start again.
             If Gps_state = False Then
 
 
-                Gps_state = True
                 ' The feed is given the map view before it starts. Gps_connect only configures the
                 ' connection and never starts it.
                 g_pFeedManager.Map = axMapControl1.ActiveView
                 g_pFeedManager.RealTimeFeed.Start()
+                Gps_state = True
                 BtnGps.Image = My.Resources.Browser
             Else
                 Gps_state = False
@@ -884,6 +891,11 @@ Public Class FrmMojri
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If Gps_state Then
+            g_pFeedManager.RealTimeFeed.Stop()
+            Gps_state = False
+            BtnGps.Image = My.Resources.gps_off
+        End If
         g_pFeedManager = New ESRI.ArcGIS.Carto.RealTimeFeedManagerClass
 
 
