@@ -44,7 +44,7 @@ Public Class FrmMostanadatLoole
 
     Private Sub RadButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButton2.Click
         Dim abc As String = TxtMostanad_Path.Text
-        Dim dotplace As Integer = InStr(abc, ".")
+        Dim dotplace As Integer = InStrRev(abc, ".")
         Dim av(3) As String
 
         av(0) = "text1"
@@ -54,9 +54,9 @@ Public Class FrmMostanadatLoole
         av(3) = "text2"
 
         Dim endofpath As String
-        ' Only the first dot counts. If more than four characters follow it (a dot in a folder
-        ' name, or no dot at all), the last four characters are taken instead. E.g.
-        ' "C:\v1.2\plan.pdf": first dot at 6, 16-6=10, so ".pdf".
+        ' Only the last dot counts. If more than four characters follow it (a dot in a folder
+        ' name only, or no dot at all), the last four characters are taken instead. E.g.
+        ' "C:\v1.2\plan.pdf": last dot at 13, 16-13=3, so ".pdf".
         If Len(TxtMostanad_Path.Text) - dotplace > 4 Then
             dotplace = Len(TxtMostanad_Path.Text) - 3
         End If
