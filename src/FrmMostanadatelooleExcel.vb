@@ -26,6 +26,9 @@ Public Class FrmMostanadatelooleExcel
     Public GajetLoole_ID As Integer
 
     Dim click_check As Boolean = False
+    Dim SabtLoole_Failed As Boolean = False
+    Dim Mostanad_Failed As Boolean = False
+    Dim WrcDetail_Failed As Boolean = False
 
 #End Region
 
@@ -73,8 +76,10 @@ Public Class FrmMostanadatelooleExcel
             Me.RadGridView1.Rows.Remove(Me.RadGridView1.Rows(0))
         Next
 
+        If Me.OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
         Cursor = Cursors.WaitCursor
-        Me.OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
             ExcelToDataTable()
         End If
@@ -159,7 +164,7 @@ Public Class FrmMostanadatelooleExcel
             Dim PMCode_Enteha As String = RadGridView1.Rows(i).Cells(1).Value
 
             Dim Tarikh As String = RadGridView1.Rows(i).Cells(2).Value
-            Dim Tozihat As String = RadGridView1.Rows(i).Cells(3).Value
+            Dim Tozihat As String = Convert.ToString(RadGridView1.Rows(i).Cells(3).Value)
             ' Val reads the leading number and returns 0 for empty or text input. Integer
             ' assignment then rounds, so "3.6" stores 4.
             Dim Operating_Rate As Integer = Val(RadGridView1.Rows(i).Cells(4).Value)
@@ -176,11 +181,16 @@ Public Class FrmMostanadatelooleExcel
                 ' number under the current culture.
                 Dim Loole_ID As Double = Dt_Loole.Rows(0)("OBJECTID").ToString
                 Dim Sader_Konande_Personal_ID As String = Dt_Loole.Rows(0)("L_ID").ToString
+                If Not File.Exists(Convert.ToString(RadGridView1.Rows(i).Cells(5).Value)) OrElse Not File.Exists(Convert.ToString(RadGridView1.Rows(i).Cells(6).Value)) Then
+                    MsgBox("فایل ویدئو یا گزارش یافت نشد", MsgBoxStyle.Critical, "یافت نشد")
+                    Continue For
+                End If
 
                 ' Arguments bind by position. ProfileLoole_ID fills the Sader_Konande_Personal_ID
                 ' parameter, and the local named Sader_Konande_Personal_ID (the L_ID column) fills
                 ' L_ID.
                 insert_into_AmaliyatLooleSabt_Tbl(SAbtLoole_ID, Loole_ID, PMCode_Ebteda, PMCode_Enteha, Tarikh, AmaliyatLoole_ID, Tozihat, ProfileLoole_ID, Sader_Konande_Personal_ID, Operating_Rate, Inventory_Rate, Videometry_length, PipeDiameter, PipeMaterial)
+                If SabtLoole_Failed Then Continue For
 
                 Dim Guid_Mostanad As Guid = Guid.NewGuid
                 Dim Namefile As String = "ویدئو متری"
@@ -191,10 +201,11 @@ Public Class FrmMostanadatelooleExcel
                 ' GetSetting reads the per-user VB settings store. If the key is missing, the
                 ' result is "", and the target becomes "\MostanadatLoole\" on the current drive.
                 Dim Path As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
-                ' Nothing here catches a failed copy. A missing source file ends the whole save,
-                ' and this row's record from the call above stays written.
+                ' Nothing here catches a failed copy. A missing video or report file is reported
+                ' before this row's record is written, and the row is skipped.
                 FileCopy(RadGridView1.Rows(i).Cells(5).Value, Path & "\MostanadatLoole\" & Guid_Mostanad.ToString & Extention)
                 insert_into_AmaliyatLooleMostanad_Tbl(Guid_Mostanad, SAbtLoole_ID, Namefile, PMfile, Extention)
+                If Mostanad_Failed Then File.Delete(Path & "\MostanadatLoole\" & Guid_Mostanad.ToString & Extention)
 
                 Guid_Mostanad = Guid.NewGuid
                 Namefile = "گزارش ویدئو متری"
@@ -204,6 +215,7 @@ Public Class FrmMostanadatelooleExcel
                 Extention = Strings.Right(RadGridView1.Rows(i).Cells(6).Value, 4)
                 FileCopy(RadGridView1.Rows(i).Cells(6).Value, Path & "\MostanadatLoole\" & Guid_Mostanad.ToString & Extention)
                 insert_into_AmaliyatLooleMostanad_Tbl(Guid_Mostanad, SAbtLoole_ID, Namefile, PMfile, Extention)
+                If Mostanad_Failed Then File.Delete(Path & "\MostanadatLoole\" & Guid_Mostanad.ToString & Extention)
 
                 ' Column 11 holds the path of the per-pipe defect workbook.
                 WrcDetail(SAbtLoole_ID, RadGridView1.Rows(i).Cells(11).Value)
@@ -308,10 +320,11 @@ Public Class FrmMostanadatelooleExcel
 
 
     ''' <summary>
-    ''' This inserts one inspection record through a stored procedure. Errors are only shown in a
-    ''' message box, so the caller goes on to copy files and add documents for this row anyway.
+    ''' This inserts one inspection record through a stored procedure. Errors are shown in a
+    ''' message box, and SabtLoole_Failed stays True so the caller skips this row.
     ''' </summary>
     Public Sub insert_into_AmaliyatLooleSabt_Tbl(ByVal SAbtLoole_ID As Guid, ByVal Loole_ID As Double, ByVal PM_Ebteda As String, ByVal PM_Enteha As String, ByVal Tarikh As String, ByVal AmaliyatLoole_ID As Integer, ByVal Tozihat As String, ByVal Sader_Konande_Personal_ID As Integer, ByVal L_ID As String, ByVal Operating_Rate As Integer, ByVal Inventory_Rate As Integer, ByVal VideoMetry_Length As Double, ByVal Pipe_Diameter As Double, ByVal Pipe_Material As String)
+        SabtLoole_Failed = True
         Dim conF As New Data.SqlClient.SqlConnection(ClsConnectionString.MyConnection())
         Dim commF As New SqlClient.SqlCommand
         Dim daF As New Data.SqlClient.SqlDataAdapter()
@@ -339,6 +352,7 @@ Public Class FrmMostanadatelooleExcel
             commF.Parameters.Add("@PipeDiameter", SqlDbType.Float).Value = Pipe_Diameter
             commF.Parameters.Add("@PipeMaterial", SqlDbType.NVarChar, 50).Value = Pipe_Material
             commF.ExecuteNonQuery()
+            SabtLoole_Failed = False
 
 
         Catch ex As Exception
@@ -352,6 +366,7 @@ Public Class FrmMostanadatelooleExcel
     End Sub
 
     Public Sub insert_into_AmaliyatLooleMostanad_Tbl(ByVal Mostanadat As Guid, ByVal SAbtLoole_ID As Guid, ByVal Namefile As String, ByVal Tarikh As String, ByVal Extention As String)
+        Mostanad_Failed = True
         Dim conF As New Data.SqlClient.SqlConnection(ClsConnectionString.MyConnection())
         Dim commF As New SqlClient.SqlCommand
         Dim daF As New Data.SqlClient.SqlDataAdapter()
@@ -370,6 +385,7 @@ Public Class FrmMostanadatelooleExcel
             commF.Parameters.Add("@Extention", SqlDbType.NVarChar, 10).Value = Extention
 
             commF.ExecuteNonQuery()
+            Mostanad_Failed = False
 
 
         Catch ex As Exception
@@ -439,6 +455,7 @@ Public Class FrmMostanadatelooleExcel
 
             Dim Path As String = GetSetting("Vista_proj_1", "MySettings", "PathFile", "")
             For i = 0 To myDT.Rows.Count - 1
+                Try
                 WrcDetailCode = Guid.NewGuid
                 VideoRef = Guid.NewGuid
                 ' Column 3 of the detail sheet is the image file path. Its last four characters
@@ -455,8 +472,8 @@ Public Class FrmMostanadatelooleExcel
                 If Not IsDBNull(myDT.Rows(i).Item(6)) Then day = myDT.Rows(i).Item(6) Else day = ""
                 If Not IsDBNull(myDT.Rows(i).Item(7)) Then Road = myDT.Rows(i).Item(7) Else Road = ""
                 ' The default is the string "0" so that the Double parameter it feeds can be
-                ' converted. Any non-numeric text throws, and the Catch below skips all remaining
-                ' detail rows.
+                ' converted. Any non-numeric text throws, and the Catch below skips that detail
+                ' row.
                 If Not IsDBNull(myDT.Rows(i).Item(8)) Then camber = myDT.Rows(i).Item(8) Else camber = 0
                 If Not IsDBNull(myDT.Rows(i).Item(9)) Then direction = myDT.Rows(i).Item(9) Else direction = 0
                 If Not IsDBNull(myDT.Rows(i).Item(10)) Then Details_FunctionDefect = myDT.Rows(i).Item(10) Else Details_FunctionDefect = ""
@@ -476,6 +493,10 @@ Public Class FrmMostanadatelooleExcel
                 ' file copied above. Projection goes to Distance, and camber and direction go to
                 ' the two score parameters.
                 insertWrcDetail(VideoRef, SAbtLoole_ID, PMcode_Ebteda, PM_Enteha, ReportGDS, WrcDetailCode, Projection, time_defect, day, Road, camber, direction, Details_FunctionDefect, FunctionDefect, UseType, Remark, Dimension2, Severitydefect, ClockFrom, ClockTo, Remarks)
+                If WrcDetail_Failed Then File.Delete(Path & "\MostanadatLoole\" & WrcDetailCode.ToString & Extention)
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "خواندن فایل اکسل")
+                End Try
             Next
 
         Catch ex As Exception
@@ -486,6 +507,7 @@ Public Class FrmMostanadatelooleExcel
     End Sub
 
     Public Sub insertWrcDetail(ByVal WrcDetailCode As Guid, ByVal SAbtLoole_ID As Guid, ByVal PM_Ebteda As String, ByVal PM_Enteha As String, ByVal VideoRef As String, ByVal ImageURL As Guid, ByVal Distance As Double, ByVal Contdefect As String, ByVal Code As String, ByVal Code_Fa As String, ByVal EmtiyazBahrebardari As Double, ByVal EmtiyazSazeyi As Double, ByVal Joint As String, ByVal Material As String, ByVal Band As String, ByVal Dimension1 As String, ByVal Dimension2 As String, ByVal Severitydefect As String, ByVal ClockFrom As String, ByVal ClockTo As String, ByVal Remarks As String)
+        WrcDetail_Failed = True
         Dim conF As New Data.SqlClient.SqlConnection(ClsConnectionString.MyConnection())
         Dim commF As New SqlClient.SqlCommand
         Dim daF As New Data.SqlClient.SqlDataAdapter()
@@ -526,6 +548,7 @@ Public Class FrmMostanadatelooleExcel
 
 
             commF.ExecuteNonQuery()
+            WrcDetail_Failed = False
 
 
         Catch ex As Exception
@@ -576,20 +599,20 @@ Public Class FrmMostanadatelooleExcel
 
             ' File.Exists returns False for an empty or null path instead of throwing, so blank
             ' cells are coloured too.
-            If System.IO.File.Exists(RadGridView1.Rows(i).Cells(5).Value) = True Then
+            If System.IO.File.Exists(Convert.ToString(RadGridView1.Rows(i).Cells(5).Value)) = True Then
             Else
                 RadGridView1.Rows(i).Cells(5).Style.CustomizeFill = True
                 RadGridView1.Rows(i).Cells(5).Style.GradientStyle = Telerik.WinControls.GradientStyles.Solid
                 RadGridView1.Rows(i).Cells(5).Style.BackColor = Color.Magenta
             End If
 
-            If System.IO.File.Exists(RadGridView1.Rows(i).Cells(11).Value) = True Then
+            If System.IO.File.Exists(Convert.ToString(RadGridView1.Rows(i).Cells(11).Value)) = True Then
             Else
                 RadGridView1.Rows(i).Cells(11).Style.CustomizeFill = True
                 RadGridView1.Rows(i).Cells(11).Style.GradientStyle = Telerik.WinControls.GradientStyles.Solid
                 RadGridView1.Rows(i).Cells(11).Style.BackColor = Color.Magenta
             End If
-            If System.IO.File.Exists(RadGridView1.Rows(i).Cells(6).Value) = True Then
+            If System.IO.File.Exists(Convert.ToString(RadGridView1.Rows(i).Cells(6).Value)) = True Then
             Else
                 RadGridView1.Rows(i).Cells(6).Style.CustomizeFill = True
                 RadGridView1.Rows(i).Cells(6).Style.GradientStyle = Telerik.WinControls.GradientStyles.Solid
