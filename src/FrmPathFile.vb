@@ -91,7 +91,11 @@ Public Class FrmPathFile
                 End If
                 MsgBox("انتقال با موفقیت انجام شد", MsgBoxStyle.Information, "پیام سیستم")
             Catch ex As Exception
-                Throw New Exception(Err.Number)
+                Throw
+            Finally
+                If Con.State = ConnectionState.Open Then
+                    Con.Close()
+                End If
             End Try
         Else
             MsgBox("رمز اشتباه وارد شده", MsgBoxStyle.Critical, "اشتباه")
