@@ -60,10 +60,8 @@ Public Class FrmPersonal
                     Return
                 End If
 
+                ' Insert catches its own errors and clears the form only after a successful insert.
                 Insert()
-                ' Insert catches its own errors, so the form is cleared even when validation or
-                ' the insert failed.
-                Clear_Form()
             Else
 
                 If Not FrmBazres.My_ACL.Allow_Me_to_do(ACL.Enum_FormsName.تعریف_کارمندان, ACL.Enum_Command.ویرایش) Then
@@ -99,6 +97,7 @@ Public Class FrmPersonal
                 My_Conn.Rahnamaye_ramze_obur = ""
 
                 My_Conn.Sub_Personal_Tbl_Insert()
+                Clear_Form()
                 Show_Personal()
                 MsgBox("پرسنل جدید با موفقیت با بانک به اضافه شد")
             End If
@@ -143,6 +142,7 @@ Public Class FrmPersonal
     Private Sub GridViewPersonal_Tbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridViewPersonal_Tbl.Click
         ' Personal_ID, Fname, Lname and Username come from hidden grid columns, whose Name values
         ' must match these keys.
+        If GridViewPersonal_Tbl.CurrentRow Is Nothing OrElse Not TypeOf GridViewPersonal_Tbl.CurrentRow Is Telerik.WinControls.UI.GridViewDataRowInfo Then Return
         This_Personal_ID = CInt(GridViewPersonal_Tbl.CurrentRow.Cells("Personal_ID").Value.ToString())
 
         BtnDelete.Enabled = True
