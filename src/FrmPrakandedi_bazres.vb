@@ -83,9 +83,9 @@ Public Class FrmPrakandedi_bazres
 
             da.Fill(dt_Result)
 
-            ' An empty result leaves the previous grid contents and map selection in place.
+            ' An empty result clears the grid, the count and the map selection.
+            RadGridView2.DataSource = dt_Result
             If dt_Result.Rows.Count > 0 Then
-                RadGridView2.DataSource = dt_Result
 
                 ' Selecting every row first makes multiselection count all records and highlight
                 ' all their points.
@@ -93,6 +93,11 @@ Public Class FrmPrakandedi_bazres
                     RadGridView2.Rows(m).IsSelected = True
                 Next
                 multiselection()
+            Else
+                CountSelection.Text = "0"
+                axMapControl1.Map.ClearSelection()
+                DirectCast(axMapControl1.Map, IGraphicsContainer).DeleteAllElements()
+                DirectCast(axMapControl1.Map, IActiveView).Refresh()
             End If
 
             Dim summaryRowItem1 As New GridViewSummaryRowItem()
