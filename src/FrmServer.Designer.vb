@@ -109,7 +109,7 @@ Partial Class FrmServer
         Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(135, 20)
         Me.txtPassword.TabIndex = 2
-        Me.txtPassword.Text = "sql"
+        Me.txtPassword.Text = ""
         '
         'txtUsername
         '
