@@ -14,7 +14,7 @@ Public Class FrmSync
     Private Sub RadButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' User Instance=True connects to a separate per-user SQL Server Express instance, so the
         ' attach happens there.
-        Dim myconstring As String = "Data Source=.\SQLEXPRESS;AttachDbFilename=F:\0_Vista Project\Vista 1394_05_18\Vista 1394_05_01\Vista 1394_04_30 firefight code\FireFight Ver3 Client\bin\Debug\Bank\vista_db2.mdf;Integrated Security=True;User Instance=True"
+        Dim myconstring As String = "Data Source=.\SQLEXPRESS;Initial Catalog=master;Integrated Security=True;User Instance=True"
         Dim myConnection As New SqlClient.SqlConnection(myconstring)
         Dim myCommand As New SqlClient.SqlCommand("", myConnection)
         Dim sMyDatabaseName As String = "vista_db2"
@@ -26,10 +26,13 @@ Public Class FrmSync
         ' sp_attach_db takes the database name first, then the data file, then the log file, so
         ' the quoted arguments must keep this order.
         myCommand.CommandText = "EXEC sp_attach_db '" & sMyDatabaseName & "', " & " '" & sDatabaseFilename & "', " & "'" & sDatabaseLogFilename & "' "
-        myConnection.Open()
-        myCommand.ExecuteNonQuery()
-        myCommand.Dispose()
-        myConnection.Dispose()
+        Try
+            myConnection.Open()
+            myCommand.ExecuteNonQuery()
+        Finally
+            myCommand.Dispose()
+            myConnection.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
