@@ -166,6 +166,7 @@ Public Class FrmTagNasb
         ' this click, not those from earlier clicks.
         oleCmd.CommandText = "Delete * from SelectedFeture"
         oleAdp.SelectCommand = oleCmd
+        Try
         oleCnt.Open()
         oleCmd.ExecuteNonQuery()
         oleCnt.Close()
@@ -195,6 +196,13 @@ Public Class FrmTagNasb
         oleAdp.Dispose()
         oleCmd.Dispose()
         oleCnt.Dispose()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            If oleCnt.State = ConnectionState.Open Then _
+            oleCnt.Close()
+        End Try
         QueryTxt = "SelectedFlag = 1"
         If QueryTxt <> "" Then
             Find_Location(QueryTxt)
