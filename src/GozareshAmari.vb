@@ -126,6 +126,7 @@ Public Class GozareshAmari
             myCommand.CommandTimeout = 300
             Dim s As String = Create_Fields(Faaliyat_ID)
             Dim s1 As String = Create_Fields1(Faaliyat_ID)
+            If s = "" OrElse s1 = "" Then Exit Sub
             ' Region 120 gets the unfiltered query covering every region. Any other region is
             ' filtered by region when the district title is "ALL Area", and by district otherwise.
             If CInt(FrmBazres.Current_Manategh_ID) <> 120 Then
@@ -186,7 +187,7 @@ Public Class GozareshAmari
 
                 ' Percentage of the district's own visits, rounded to 2 places. For example, 15
                 ' out of 60 visits gives 25.
-                Chart1.Series(0).Points.Add(Math.Round((RadGridView2.Rows(i).Cells(e.ColumnIndex).Value * 100) / RadGridView2.Rows(i).Cells(2).Value, 2))
+                Chart1.Series(0).Points.Add(Math.Round((CellNumber(RadGridView2.Rows(i).Cells(e.ColumnIndex).Value) * 100) / RadGridView2.Rows(i).Cells(2).Value, 2))
                 ' Labels read "region/district", in the same row order as the grid.
                 Chart1.Series(0).Points(i).AxisLabel = RadGridView2.Rows(i).Cells(0).Value & "/" & RadGridView2.Rows(i).Cells(1).Value
 
@@ -224,7 +225,7 @@ Public Class GozareshAmari
 
                 ' Value × 100 / total visits, rounded to 3 places. For example, 30 against a total
                 ' of 200 visits gives 15.
-                Chart2.Series(i).Points.Add(Math.Round((RadGridView2.Rows(i).Cells(e.ColumnIndex).Value * 100) / jam, 3))
+                Chart2.Series(i).Points.Add(Math.Round((CellNumber(RadGridView2.Rows(i).Cells(e.ColumnIndex).Value) * 100) / jam, 3))
 
             Next
 
@@ -252,7 +253,7 @@ Public Class GozareshAmari
             End With
             For i = 0 To RadGridView2.Rows.Count - 1
 
-                Chart3.Series(0).Points.Add(Math.Round((RadGridView2.Rows(i).Cells(e.ColumnIndex).Value * 100) / jam, 3))
+                Chart3.Series(0).Points.Add(Math.Round((CellNumber(RadGridView2.Rows(i).Cells(e.ColumnIndex).Value) * 100) / jam, 3))
                 ' Points(i) is the point just added, since the series starts empty on each click.
                 Chart3.Series(0).Points(i).AxisLabel = RadGridView2.Rows(i).Cells(0).Value & "/" & RadGridView2.Rows(i).Cells(1).Value
 
@@ -265,5 +266,9 @@ Public Class GozareshAmari
         End If
     End Sub
 
+    Private Function CellNumber(ByVal v As Object) As Double
+        If IsDBNull(v) Then Return 0
+        Return CDbl(v)
+    End Function
 
 End Class
