@@ -253,7 +253,7 @@ Public Class MyPrintDocument
       sf.Alignment = StringAlignment.Near
 
       ' Print the left upper text in the top left corner
-      args.Graphics.DrawString(Me.LeftUpperText, LeftUpperFont, Brushes.Black, New Rectangle(HeaderArea.X, HeaderArea.Y, HeaderArea.Width / 3, HeaderArea.Height / 3), sf)
+      args.Graphics.DrawString(Me.LeftUpperText, LeftUpperFont, Brushes.Black, New Rectangle(HeaderArea.X + (HeaderArea.Width / 3) - Me.ToolLeftUpperText - 10, HeaderArea.Y, HeaderArea.Width / 3, HeaderArea.Height / 3), sf)
 
 
 
@@ -274,7 +274,7 @@ Public Class MyPrintDocument
 
       ' Print the right upper text at the right edge
       args.Graphics.DrawString(Me.RightUpperText, RightUpperFont, Brushes.Black, _
-                               New Rectangle(HeaderArea.X + (HeaderArea.Width) - Me.ToolRightUpperText - 10, HeaderArea.Y + HeaderArea.Height / 2, _
+                               New Rectangle(HeaderArea.X + (HeaderArea.Width) - Me.ToolRightUpperText - 10, HeaderArea.Y, _
                                HeaderArea.Width / 3, HeaderArea.Height / 3), sf)
 
 
@@ -296,7 +296,10 @@ Public Class MyPrintDocument
          HeaderArea.Width / 3, HeaderArea.Height / 3), sf)
 
       ' Draw frame
-      args.Graphics.DrawRectangle(New Pen(Brushes.Black), HeaderArea.Location.X, HeaderArea.Location.Y, HeaderArea.Width, (HeaderArea.Height - 10))
+      Using framePen As New Pen(Brushes.Black)
+         args.Graphics.DrawRectangle(framePen, HeaderArea.Location.X, HeaderArea.Location.Y, HeaderArea.Width, (HeaderArea.Height - 10))
+      End Using
+      sf.Dispose()
 
 
    End Sub
@@ -503,9 +506,9 @@ Public Class MyPrintDocument
    Protected Overrides Sub PrintFooter(ByVal argsFoot As System.Drawing.Printing.PrintPageEventArgs)
 
       MyBase.PrintFooter(argsFoot)
-      ' The top is MarginBounds.Height - 120, without adding the top margin. With Height 900, the
-      ' footer spans y 780 to 900 whatever the top margin is.
-      Dim FooterArea As New Rectangle(New Point(argsFoot.MarginBounds.Left, argsFoot.MarginBounds.Height - 120), New Size(argsFoot.MarginBounds.Width, 120))
+      ' The top is MarginBounds.Bottom - 120, so the footer ends at the bottom margin whatever the
+      ' top margin is.
+      Dim FooterArea As New Rectangle(New Point(argsFoot.MarginBounds.Left, argsFoot.MarginBounds.Bottom - 120), New Size(argsFoot.MarginBounds.Width, 120))
 
       ' The default StringFormat gives near alignment, the same as the header.
       Dim sf As New StringFormat()
@@ -552,14 +555,17 @@ Public Class MyPrintDocument
 
       ' The divider sits halfway down the 110-unit box, at y + 55, so it splits the upper row
       ' (from 20) from the lower row (from 80).
-      argsFoot.Graphics.DrawLine(New Pen(Brushes.Black), New Point(FooterArea.Location.X, FooterArea.Location.Y + ((FooterArea.Height - 10) / 2)), New Point(FooterArea.Location.X + FooterArea.Width, FooterArea.Location.Y + ((FooterArea.Height - 10) / 2)))
+      Using linePen As New Pen(Brushes.Black)
+      argsFoot.Graphics.DrawLine(linePen, New Point(FooterArea.Location.X, FooterArea.Location.Y + ((FooterArea.Height - 10) / 2)), New Point(FooterArea.Location.X + FooterArea.Width, FooterArea.Location.Y + ((FooterArea.Height - 10) / 2)))
       ' The column lines at one third and two thirds of the width match the anchors used for the
       ' left and middle cells. They stop at the 110-unit box bottom, not the full 120.
-      argsFoot.Graphics.DrawLine(New Pen(Brushes.Black), New Point(FooterArea.Location.X + ((FooterArea.Width / 3)), FooterArea.Location.Y), New Point(FooterArea.Location.X + ((FooterArea.Width / 3)), FooterArea.Location.Y + (FooterArea.Height - 10)))
+      argsFoot.Graphics.DrawLine(linePen, New Point(FooterArea.Location.X + ((FooterArea.Width / 3)), FooterArea.Location.Y), New Point(FooterArea.Location.X + ((FooterArea.Width / 3)), FooterArea.Location.Y + (FooterArea.Height - 10)))
 
-      argsFoot.Graphics.DrawLine(New Pen(Brushes.Black), New Point(FooterArea.Location.X + ((FooterArea.Width * 2) / 3), FooterArea.Location.Y), New Point(FooterArea.Location.X + ((FooterArea.Width * 2) / 3), FooterArea.Location.Y + (FooterArea.Height - 10)))
+      argsFoot.Graphics.DrawLine(linePen, New Point(FooterArea.Location.X + ((FooterArea.Width * 2) / 3), FooterArea.Location.Y), New Point(FooterArea.Location.X + ((FooterArea.Width * 2) / 3), FooterArea.Location.Y + (FooterArea.Height - 10)))
       ' The box height is 10 less than the footer area, the same as the header frame.
-      argsFoot.Graphics.DrawRectangle(New Pen(Brushes.Black), FooterArea.Location.X, FooterArea.Location.Y, FooterArea.Width, (FooterArea.Height - 10))
+      argsFoot.Graphics.DrawRectangle(linePen, FooterArea.Location.X, FooterArea.Location.Y, FooterArea.Width, (FooterArea.Height - 10))
+      End Using
+      sf.Dispose()
 
    End Sub
 
