@@ -102,9 +102,10 @@ Public Class PMUpdate
                     Dim uid = Guid.NewGuid
 
                     ' An empty Excel cell arrives as DBNull, whose ToString is an empty string,
-                    ' and that is passed on as a code.
+                    ' and such rows are skipped.
                     PM_Ghadim = RadGridView1.Rows(i).Cells(Txtghadim.Text).Value.ToString
                     PM_Jadid = RadGridView1.Rows(i).Cells(TxtJadid.Text).Value.ToString
+                    If PM_Ghadim = "" Or PM_Jadid = "" Then Continue For
 
                     update_PM(PM_Ghadim, PM_Jadid)
                     ' This counts calls to update_PM, including ones where a statement failed, not
