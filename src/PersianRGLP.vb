@@ -249,8 +249,8 @@ Public Class PersianRGLP
                 Return "کوچکتر یا مساوی ارزش یک"
             Case "is between [Value1] and [Value2]"
                 Return "بین ارزش یک و ارزش دو باشد"
-            Case "is not between [Value1] and [Value1]"
-                Return "بین ارزش یک و ارزش یک نباشد"
+            Case "is not between [Value1] and [Value2]"
+                Return "بین ارزش یک و ارزش دو نباشد"
 
                 ' Miscellaneous
             Case "ColumnChooserFormCaption"
