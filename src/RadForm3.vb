@@ -36,8 +36,8 @@ Public Class RadForm3
                 Vista_Tag = Get_Vista_Tag(PM_Code)
                 Update_vista_tag(Dastour_ID, Vista_Tag)
             Next
-            ' This is reached even when a single row failed, because both helpers catch and report
-            ' their own errors.
+            ' This is reached only when every row succeeded, because both helpers pass their errors
+            ' on to the handler below.
             MsgBox("به روزرسانی رکورد ها با موفقیت انجام شد")
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -72,7 +72,7 @@ Public Class RadForm3
                 Return ""
             End If
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
@@ -96,7 +96,7 @@ Public Class RadForm3
                 Conn.Close()
             End If
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         Finally
             If Conn.State = ConnectionState.Open Then
                 Conn.Close()
