@@ -183,9 +183,10 @@ Public Class Radformtest
                 Try
                     tra.Rollback()
                 Catch ex2 As Exception
-                    MsgBox("بروز مشکل هنگام ثبت اولیه", MsgBoxStyle.YesNoCancel, "فیلد ها")
+                    MsgBox("بروز مشکل هنگام ثبت اولیه", MsgBoxStyle.Critical, "فیلد ها")
+                    Return
                 End Try
-                MsgBox("بروز مشکل هنگام ثبت اولیه", MsgBoxStyle.YesNoCancel, "فیلد ها")
+                MsgBox("بروز مشکل هنگام ثبت اولیه", MsgBoxStyle.Critical, "فیلد ها")
             End Try
         End Using
     End Sub
