@@ -105,8 +105,12 @@ Public Class frmInputGrade
             End If
             ' Fill opens and closes the connection itself, so it is opened only around the write.
             connect_VideoMetri.Open()
-            command_VideoMetri_Detail.ExecuteNonQuery()
-            connect_VideoMetri.Close()
+            Try
+                command_VideoMetri_Detail.ExecuteNonQuery()
+            Finally
+                connect_VideoMetri.Close()
+                connect_VideoMetri.Dispose()
+            End Try
             table_VideoMetri_Detail.Dispose()
             adaptor_VideoMetri_Detail.Dispose()
             command_VideoMetri_Detail.Dispose()
@@ -139,8 +143,12 @@ Public Class frmInputGrade
 
             End If
             connect_VideoMetri_Detail.Open()
-            command_VideoMetri.ExecuteNonQuery()
-            connect_VideoMetri_Detail.Close()
+            Try
+                command_VideoMetri.ExecuteNonQuery()
+            Finally
+                connect_VideoMetri_Detail.Close()
+                connect_VideoMetri_Detail.Dispose()
+            End Try
             table_VideoMetri.Dispose()
             adaptor_VideoMetri.Dispose()
             command_VideoMetri.Dispose()
