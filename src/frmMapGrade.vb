@@ -54,6 +54,8 @@ Public Class frmMapGrade
         oledbcon.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ShapePath & "\Man1GIS-ok - videometri\VideoMetri.mdb"
         oledbcmd.Connection = oledbcon
         oledbcon.Open()
+        oledbcon.Close()
+        oledbcon.Dispose()
 
         Dim sqldt_sites As New DataTable
 
@@ -75,12 +77,15 @@ Public Class frmMapGrade
         ' Jet SQL accepts "Delete *". Every row is removed but the table itself stays.
         oledbcmd.CommandText = "Delete * FROM VideoMetri"
         oledbcon.Open()
-        oledbcmd.ExecuteNonQuery()
-        oledbcon.Close()
-        sqldt1.Dispose()
-        oledbDa.Dispose()
-        oledbcmd.Dispose()
-        oledbcon.Dispose()
+        Try
+            oledbcmd.ExecuteNonQuery()
+        Finally
+            oledbcon.Close()
+            sqldt1.Dispose()
+            oledbDa.Dispose()
+            oledbcmd.Dispose()
+            oledbcon.Dispose()
+        End Try
     End Sub
 #End Region
 
@@ -163,7 +168,7 @@ Public Class frmMapGrade
 
         Me.axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True)
         'انتخاب
-        Me.axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False)
+        Me.axToolbarControl1.AddItem("esriControls.controlsSelectFeaturesTool", 0, -1, False)
         Me.axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1, False)
 
     End Sub
