@@ -128,7 +128,7 @@ Public Class FrmAdminTagDef
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True, 0, esriCommandStyles.esriCommandStyleIconOnly)
         ' Index 0 inserts at the front, so after these two calls the clear-selection command comes
         ' first and the select tool second.
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
+        axToolbarControl1.AddItem("esriControls.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
 
 

@@ -126,7 +126,7 @@ Public Class FrmEntekhabManhoolAsMap
         pageMenu.AddItem("esriControls.ControlsPageZoomPageToLastExtentForwardCommand", -1, -1, False, esriCommandStyles.esriCommandStyleIconAndText)
 
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True, 0, esriCommandStyles.esriCommandStyleIconOnly)
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly) '0 is for toolbar
+        axToolbarControl1.AddItem("esriControls.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly) '0 is for toolbar
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
     End Sub
 

@@ -147,7 +147,7 @@ Public Class FrmFlowMeter
         menu.AddItem("esriControls.ControlsPageZoomPageToLastExtentBackCommand", -1, -1, True, CType(2, esriCommandStyles))
         menu.AddItem("esriControls.ControlsPageZoomPageToLastExtentForwardCommand", -1, -1, False, CType(2, esriCommandStyles))
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True)
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
+        axToolbarControl1.AddItem("esriControls.controlsSelectFeaturesTool", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
         axToolbarControl1.AddItem("esriControls.controlsClearSelectionCommand", 0, -1, False, 0, esriCommandStyles.esriCommandStyleIconOnly)
     End Sub
     Sub Find_Location(ByVal LayerNumber As Integer, ByVal condition_txt As String)

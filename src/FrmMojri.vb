@@ -162,7 +162,7 @@ Public Class FrmMojri
         axToolbarControl1.AddItem("esriControls.ControlsmapHyperlinkTool", -1, -1, True, 0, _
                                     ESRI.ArcGIS.SystemUI.esriCommandStyles.esriCommandStyleIconOnly)
 
-        axToolbarControl1.AddItem("esriControlTools.controlsSelectFeaturesTool", 0, -1, False, 0, _
+        axToolbarControl1.AddItem("esriControls.controlsSelectFeaturesTool", 0, -1, False, 0, _
                                     ESRI.ArcGIS.SystemUI.esriCommandStyles.esriCommandStyleIconOnly)
 
 
