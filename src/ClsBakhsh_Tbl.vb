@@ -81,6 +81,7 @@ Public Class ClsBakhsh_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -107,6 +108,7 @@ Public Class ClsBakhsh_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -131,6 +133,7 @@ Public Class ClsBakhsh_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -172,6 +175,7 @@ Public Class ClsBakhsh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -192,6 +196,7 @@ Public Class ClsBakhsh_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub

@@ -93,6 +93,7 @@ Public Class ClsBoodje
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -156,6 +157,7 @@ Public Class ClsBoodje
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -172,6 +174,7 @@ Public Class ClsBoodje
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -193,6 +196,7 @@ Public Class ClsBoodje
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function

@@ -83,6 +83,7 @@ Public Class ClsCodeMane_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -108,6 +109,7 @@ Public Class ClsCodeMane_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -136,6 +138,7 @@ Public Class ClsCodeMane_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -156,6 +159,7 @@ Public Class ClsCodeMane_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -180,6 +184,7 @@ Public Class ClsCodeMane_Tbl
             End If
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function

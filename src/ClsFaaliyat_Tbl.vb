@@ -101,6 +101,7 @@ Public Class ClsFaaliyat_Tbl
             End If
             Return (DTable_Fun_Faaliyat_Tbl_Select_ID)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -126,6 +127,7 @@ Public Class ClsFaaliyat_Tbl
             End If
             Return (DT)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -151,6 +153,7 @@ Public Class ClsFaaliyat_Tbl
             End If
             Return (DTable_Fun_Faaliyat_Fields_Tbl_Select_ID)
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -197,6 +200,7 @@ Public Class ClsFaaliyat_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -217,6 +221,7 @@ Public Class ClsFaaliyat_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -236,6 +241,7 @@ Public Class ClsFaaliyat_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub

@@ -92,6 +92,7 @@ Public Class ClsNahiye_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
 
@@ -141,6 +142,7 @@ Public Class ClsNahiye_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -165,6 +167,7 @@ Public Class ClsNahiye_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function

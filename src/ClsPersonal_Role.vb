@@ -29,6 +29,7 @@ Public Class ClsPersonal_Role
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -77,6 +78,7 @@ Public Class ClsPersonal_Role
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub

@@ -197,6 +197,7 @@ Public Class ClsPersonal_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -221,6 +222,7 @@ Public Class ClsPersonal_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -246,6 +248,7 @@ Public Class ClsPersonal_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -270,6 +273,7 @@ Public Class ClsPersonal_Tbl
             End If
             Return dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -303,6 +307,7 @@ Public Class ClsPersonal_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -328,6 +333,7 @@ Public Class ClsPersonal_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -350,6 +356,7 @@ Public Class ClsPersonal_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -371,6 +378,7 @@ Public Class ClsPersonal_Tbl
                 Con.Close()
             End If
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub

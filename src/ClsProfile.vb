@@ -56,6 +56,7 @@ Public Class ClsProfile
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -192,6 +193,7 @@ Public Class ClsProfile
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -213,6 +215,7 @@ Public Class ClsProfile
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -238,6 +241,7 @@ Public Class ClsProfile
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function

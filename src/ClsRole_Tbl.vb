@@ -96,6 +96,7 @@ Public Class ClsRole_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -118,6 +119,7 @@ Public Class ClsRole_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
@@ -140,6 +142,7 @@ Public Class ClsRole_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -161,6 +164,7 @@ Public Class ClsRole_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -180,6 +184,7 @@ Public Class ClsRole_Tbl
             Cmd.ExecuteNonQuery()
             If Con.State = ConnectionState.Open Then Con.Close()
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Sub
@@ -206,6 +211,7 @@ Public Class ClsRole_Tbl
             If Con.State = ConnectionState.Open Then Con.Close()
             Return Dt
         Catch ex As Exception
+            Con.Close()
             Throw New Exception(Err.Number)
         End Try
     End Function
