@@ -159,10 +159,7 @@ Public Class FrmBarrsi_Sourt_Vaziyat
             Da.SelectCommand.ExecuteNonQuery()
             Da.Fill(Dt_Result)
 
-            If Dt_Result.Rows.Count > 0 Then
-                GridBazrea.DataSource = Dt_Result
-
-            End If
+            GridBazrea.DataSource = Dt_Result
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -199,10 +196,7 @@ Public Class FrmBarrsi_Sourt_Vaziyat
             Da.SelectCommand.ExecuteNonQuery()
             Da.Fill(Dt_Result)
 
-            If Dt_Result.Rows.Count > 0 Then
-                GridKarmand.DataSource = Dt_Result
-
-            End If
+            GridKarmand.DataSource = Dt_Result
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -170,17 +170,21 @@ Public Class FrmGozareshCodeMane
             Dim Adapter = New SqlDataAdapter(Mycommand)
 
             Adapter.Fill(dt)
-            ' With no rows, the grid keeps whatever it showed before. Otherwise every row is
-            ' selected so that multiselection marks all of them on the map.
+            ' With no rows, the grid, the count and the map selection are cleared. Otherwise every
+            ' row is selected so that multiselection marks all of them on the map.
+            RadGridView2.DataSource = dt
             If dt.Rows.Count > 0 Then
 
-                RadGridView2.DataSource = dt
                 For i As Integer = 0 To RadGridView2.Rows.Count - 1
                     RadGridView2.Rows(i).IsSelected = True
 
                 Next
                 multiselection()
-
+            Else
+                CountSelection.Text = "0"
+                axMapControl1.Map.ClearSelection()
+                DirectCast(axMapControl1.Map, IGraphicsContainer).DeleteAllElements()
+                DirectCast(axMapControl1.Map, IActiveView).Refresh()
             End If
             ' "کد آرشیو" must match the alias given to Archive_id in the SELECT, or the count
             ' summary has no column to attach to.

@@ -229,11 +229,8 @@ Public Class FrmGozareshParakandegi_Zaman
             End If
             Dim da As New SqlDataAdapter(Cmd)
             da.Fill(DT)
-            ' With no rows the DataSource is not replaced, so the grid keeps whatever it showed
-            ' before.
-            If DT.Rows.Count > 0 Then
-                RadGridView2.DataSource = DT
-            End If
+            ' With no rows the grid is bound to the empty result and shows none.
+            RadGridView2.DataSource = DT
 
 
             Dim summaryItem As New GridViewSummaryRowItem

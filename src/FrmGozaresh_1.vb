@@ -120,10 +120,8 @@ Public Class FrmGozaresh_1
                 Get__Archive_List__for_each_Dastour(DT.Rows(i)("Dastour_ID").ToString)
             Next
 
-            ' With no work orders the grid keeps its current binding.
-            If DT_Main.Rows.Count > 0 Then
-                GridImageList.DataSource = DT_Main
-            End If
+            ' With no work orders the grid is bound to the empty table.
+            GridImageList.DataSource = DT_Main
 
         Catch ex As Exception
             MsgBox(ex.Message())

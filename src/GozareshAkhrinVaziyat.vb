@@ -56,11 +56,8 @@ Public Class GozareshAkhrinVaziyat
 
             Dim Adpter As New SqlDataAdapter(command)
             Adpter.Fill(table)
-            ' On an empty result the grid keeps whatever it was bound to before, which on first
-            ' load is nothing.
-            If table.Rows.Count > 0 Then
-                RadGridView2.DataSource = table
-            End If
+            ' An empty result is bound too, so the grid shows no rows.
+            RadGridView2.DataSource = table
 
             Dim mv As New Telerik.WinControls.UI.GridViewSummaryRowItem
 

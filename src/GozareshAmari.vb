@@ -146,10 +146,8 @@ Public Class GozareshAmari
             End If
             da = New SqlDataAdapter(myCommand)
             da.Fill(dt)
-            ' With no rows the grid is not rebound and keeps whatever it showed before.
-            If dt.Rows.Count > 0 Then
-                RadGridView2.DataSource = dt
-            End If
+            ' With no rows the grid is bound to the empty result and shows none.
+            RadGridView2.DataSource = dt
 
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -90,11 +90,8 @@ Public Class GozareshEmtiyaz
             End If
             Dim ad As New SqlDataAdapter(cmd)
             ad.Fill(dt)
-            ' With no rows the DataSource is left alone, so the grid keeps whatever it showed
-            ' before.
-            If dt.Rows.Count > 0 Then
-                RadGridView2.DataSource = dt
-            End If
+            ' With no rows the grid is bound to the empty result and shows none.
+            RadGridView2.DataSource = dt
 
             Dim summaryRowTop As New GridViewSummaryRowItem()
 
