@@ -3,7 +3,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' Report windows (issue 11, part 1): obstacle codes, pipe history, distribution by date and by
+''' Report windows: obstacle codes, pipe history, distribution by date and by
 ''' time, commitments, pipe status, manhole record, operations. Each test enters two activities
 ''' with fields, their orders and executions, opens the report as the ribbon does, shows it for a
 ''' scope and reads its grid.
