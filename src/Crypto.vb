@@ -1,5 +1,5 @@
 ''' <summary>
-''' Settings holder for decrypting the program's hidden licence files (FrmBazres.2.vb,
+''' Settings holder for decrypting the program's hidden licence files (FrmBazres.Handlers.vb,
 ''' Button9_Click). Key, EncryptionAlgorithm, Encoding and Content keep what is set. The files
 ''' are not decoded here: DecryptString leaves Content as it is, puts a CryptographicException saying
 ''' so in CryptoException and returns False.
