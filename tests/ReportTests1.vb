@@ -267,6 +267,11 @@ Public Class ReportTests1
                        Click(f.ContextMenuStrip1, f.AdamTayidNazerToolStripMenuItem)
                        Assert.Equal({"تایید ناظر", "عدم تایید ناظر"}, Cells(f.RadGridView2, "نظر ناظر"))
                        Assert.Equal({"", "رسوب زیاد"}, Cells(f.RadGridView2, "توضیحات ناظر"))
+                       ' A range with no records empties the grid.
+                       f.MaskedTextBox1.Text = "1401/01/01"
+                       f.MaskedTextBox2.Text = "1401/01/30"
+                       f.BtnShow.PerformClick()
+                       Assert.Empty(Cells(f.RadGridView2, "کد pm"))
                    Finally
                        db.Query("UPDATE Archive_Tbl SET Nazer = NULL, TozihNazer = NULL, PersonalIDNazer = NULL")
                    End Try
