@@ -11,13 +11,8 @@ Public Class ClsConnectionString
             If (dbtype.ToLower = "ویندوز") Then
                 Return "Data Source=.\sqlexpress;AttachDbFilename=" & Application.StartupPath & "\Bank\vista_db2.mdf;Integrated Security=True;User Instance=True"
             Else
-                ' Only login "sa", in any case, uses the saved server details; any other username
-                ' gets the fixed fallback.
-                If (dbusername.ToLower = "sa") Then
-                    Return "Data Source=" & servername & ";Initial Catalog=" & dbname & ";User ID=" & dbusername & ";Password=" & dbpass & ";"
-                Else
-                    Return "Data Source=192.168.0.3;Initial Catalog=edariman6;User ID=sa;Password=<password>"
-                End If
+                ' Any SQL login uses the saved server details.
+                Return "Data Source=" & servername & ";Initial Catalog=" & dbname & ";User ID=" & dbusername & ";Password=" & dbpass & ";"
             End If
         Catch ex As Exception
             ' A null setting fails at ToLower and ends here; the original exception is not

@@ -546,6 +546,15 @@ Public Class AdminTests
                            f.btnOk.PerformClick()
                        End Sub)
                    Assert.Equal("127.0.0.1," & Db.Port, New MiveRa.Settings().ServerName)
+                   ' Another SQL login than sa connects to the saved server with itself.
+                   Dim s As New MiveRa.Settings With {.DatabaseUsername = "mivera"}
+                   s.Save()
+                   Try
+                       Assert.Equal("Data Source=127.0.0.1," & Db.Port & ";Initial Catalog=vista_db2;User ID=mivera;Password=sql;", MiveRa.ClsConnectionString.MyConnection())
+                   Finally
+                       s.DatabaseUsername = "sa"
+                       s.Save()
+                   End Try
                    Login()
                    Open(Of FrmPathFile)(AddressOf Main.RadButtonElement35.PerformClick,
                        Sub(f)
