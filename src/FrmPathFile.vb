@@ -32,7 +32,8 @@ Public Class FrmPathFile
 
     Private Sub RadButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadButton1.Click
         Dim Ramz As String = InputBox("رمز انتقال را وارد نمایید", "ورود رمز")
-        If Ramz = "44234423" Then
+        ' The transfer password is the TransferPassword key of the program's config file.
+        If Ramz.Equals(System.Configuration.ConfigurationManager.AppSettings("TransferPassword")) Then
             Dim Dt As New Data.DataTable
             Try
                 If MaskedTextBox1.Text.Length <> 10 Then
