@@ -34,6 +34,7 @@ Public Class FrmSampashi_Shostesho_show_info
     Public FormType As Enum_formType = Enum_formType.سم_پاشی
     Public Karmand_Archive_ID As Guid
     Dim Bazres_Archive_ID As Guid
+    Dim Insert_Failed As Boolean = False
     Public Bazres_Dastour_ID As Guid
     ''' <summary>
     ''' This is the x offset of the next thumbnail. It is reset to 0 before each rebuild.
@@ -599,9 +600,11 @@ Public Class FrmSampashi_Shostesho_show_info
             _Con.Open()
             _Cmd.CommandType = CommandType.Text
             _Cmd.Connection = _Con
-            ' Insert_into_Archive opens its own connection and shows its own errors, then returns
-            ' normally. The loops below run either way.
+            ' Insert_into_Archive opens its own connection and shows its own errors. If it fails
+            ' nothing more is saved and the form stays open.
+            Insert_Failed = False
             Insert_into_Archive()
+            If Insert_Failed Then Exit Sub
             For i As Integer = 0 To DT_KarmandValues.Rows.Count - 1
                 _Cmd.Parameters.Clear()
 
@@ -640,6 +643,8 @@ Public Class FrmSampashi_Shostesho_show_info
                 _Cmd.Parameters.Add("@Archive_ID", SqlDbType.UniqueIdentifier).Value = Bazres_Archive_ID
 
                 _Cmd.ExecuteNonQuery()
+                ' A stored photo leaves Temp, so the next record does not take it again.
+                FIinfo.Delete()
             Next
             ' The form closes only when every insert has finished. On an exception the message is
             ' shown and the form stays open.
@@ -694,6 +699,7 @@ Public Class FrmSampashi_Shostesho_show_info
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Insert_Failed = True
         Finally
             If _Con.State = ConnectionState.Open Then
                 _Con.Close()
