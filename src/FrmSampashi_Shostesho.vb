@@ -23,6 +23,11 @@ Public Class FrmSampashi_Shostesho
     ''' This stays 0 until BtnSave_Click finishes. FormClosing refuses to close while it is 0.
     ''' </summary>
     Private SabtForm As Integer = 0
+    ''' <summary>
+    ''' Set by a failed step of the save in the central database or of the photos, so the form stays
+    ''' open for another try.
+    ''' </summary>
+    Private Save_Failed As Boolean = False
     Private Archive_ID As Guid
     Private Cel_Count As Integer = 1
     Dim Today_Date As String
@@ -429,7 +434,7 @@ Public Class FrmSampashi_Shostesho
             mySqlCommand.Parameters.Add("@Saate_Ejra_End", SqlDbType.NVarChar, 5).Value = ""
             mySqlCommand.Parameters.Add("@Zamane_sarf_Shode_be_Daghighe", SqlDbType.BigInt).Value = 0
             mySqlCommand.Parameters.Add("@Zamane_sarf_Shode_Koli", SqlDbType.NVarChar, 5).Value = ""
-            mySqlCommand.Parameters.Add("@Vaziyat", SqlDbType.Bit).Value = 2
+            mySqlCommand.Parameters.Add("@Vaziyat", SqlDbType.Int).Value = 2
             If Mane_Darad = 1 Then
                 mySqlCommand.Parameters.Add("@Mane_Darad", SqlDbType.Bit).Value = Mane_Darad
                 mySqlCommand.Parameters.Add("@Code_Mane_ID", SqlDbType.BigInt).Value = Code_Mane_ID
@@ -596,12 +601,16 @@ Public Class FrmSampashi_Shostesho
         End If
         ' The finish time is written to both databases before the field values and images are
         ' saved.
+        Save_Failed = False
         Update_Archive_FineshTime()
         Update_Archive_FineshTime_Export()
         Save_field_Value(Enum_Mode.update)
+        ' The steps catch and show their own errors. The photo rows are stored only after the
+        ' steps before them succeeded, and a failed step keeps the form open; the tablet copy's
+        ' (Jet) errors are only shown.
+        If Save_Failed Then Exit Sub
         Save_Images()
-        ' The steps above catch and show their own errors, so the flag is still set and the form
-        ' still closes after a failed step.
+        If Save_Failed Then Exit Sub
         SabtForm = 1
         Me.Close()
     End Sub
@@ -664,6 +673,7 @@ Public Class FrmSampashi_Shostesho
 
         Catch ex As Exception
             MsgBox("بروز مشکل هنگام ثبت اطلاعات جعبه متن" & Tedade_Akse_Morede_niyaz & "ثبت اطلاعات")
+            Save_Failed = True
         End Try
     End Sub
 
@@ -794,6 +804,7 @@ Public Class FrmSampashi_Shostesho
             mySqlCommand.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message)
+            Save_Failed = True
             Exit Sub
         Finally
             If Mycon.State = ConnectionState.Open Then
@@ -820,7 +831,9 @@ Public Class FrmSampashi_Shostesho
         Dim files() As System.IO.FileInfo = DirInfo.GetFiles
 
         Try
-
+            ' Cleared once every photo is copied and stored; a later step of the export package
+            ' only shows its error, since the stored rows could not be inserted again.
+            Save_Failed = True
             Mycon.Open()
 
 
@@ -859,6 +872,7 @@ Public Class FrmSampashi_Shostesho
                 mySqlCommand.ExecuteNonQuery()
 
             Next
+            Save_Failed = False
 
             ' The tablet copy (Jet) is written after the central database. A missing Jet provider
             ' is reported here; the photos stay saved centrally and the package is still made.
