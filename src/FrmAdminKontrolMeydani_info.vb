@@ -13,6 +13,7 @@ Public Class FrmAdminKontrolMeydani_info
     Public Form_Title As String = ""
     Public PM_Code As String
     Private Nazer_Archive_ID As Guid
+    Private Insert_Failed As Boolean = False
     ''' <summary>
     ''' The first section group starts just below GroupImages, which ends at y 51 + 189 = 240.
     ''' </summary>
@@ -86,11 +87,13 @@ Public Class FrmAdminKontrolMeydani_info
 
     ''' <summary>
     ''' The archive row is written first because the field and image rows that follow carry its
-    ''' Nazer_Archive_ID. The form closes whether or not each step succeeded, since every step shows
-    ''' its own errors and returns.
+    ''' Nazer_Archive_ID. If it fails the save stops and the form stays open; after it the form closes
+    ''' whether or not each step succeeded, since every step shows its own errors and returns.
     ''' </summary>
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        Insert_Failed = False
         Insert_into_Archive()
+        If Insert_Failed Then Exit Sub
         Save_field_Value()
         Save_Images()
         Me.Close()
@@ -275,13 +278,14 @@ Public Class FrmAdminKontrolMeydani_info
             cmd.Parameters.Add("@Saate_Ejra_End", SqlDbType.NVarChar, 5).Value = t.ToString(des)
             cmd.Parameters.Add("@Zamane_sarf_Shode_be_Daghighe", SqlDbType.BigInt).Value = Val(ClsDif_min.Tafazol_be_Daghighe(Open_page_Datea, Open_page_time))
             cmd.Parameters.Add("@Zamane_sarf_Shode_Koli", SqlDbType.NVarChar, 5).Value = ClsDif_min.Tafazol_koli(Open_page_Datea, Open_page_time)
-            cmd.Parameters.Add("@Vaziyat", SqlDbType.Bit).Value = 2
+            cmd.Parameters.Add("@Vaziyat", SqlDbType.Int).Value = 2
             cmd.Parameters.Add("@Mane_Darad", SqlDbType.Bit).Value = 0
             cmd.Parameters.Add("@Code_Mane_ID", SqlDbType.BigInt).Value = 1
             cmd.Parameters.Add("@Type", SqlDbType.Bit).Value = 1
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message)
+            Insert_Failed = True
         Finally
             If con.State = ConnectionState.Open Then
                 con.Close()
@@ -484,7 +488,7 @@ Public Class FrmAdminKontrolMeydani_info
                 p.BorderStyle = BorderStyle.FixedSingle
                 Panel1.Controls.Add(p)
                 indpic = indpic + 200 + 5
-                AddHandler p.Click, AddressOf Me.pic_Click
+                AddHandler p.Click, AddressOf Me.picnazer_Click
 
             Next
         Catch ex As Exception

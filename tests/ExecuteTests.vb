@@ -205,10 +205,11 @@ Public Class ExecuteTests
         Assert.True(viewed, String.Join("|", Ui.Messages))
         Assert.Contains(Saved, Ui.Messages)
         Assert.Equal(2, CInt(db.Query("SELECT Vaziyat FROM Dastour_Tbl WHERE Dastour_ID = @p0", dastour).Rows(0)(0)))
-        Dim archive = db.Query("SELECT Archive_ID, Tarikhe_Ejra_End, Type FROM Archive_Tbl WHERE Dastour_ID = @p0", dastour)
+        Dim archive = db.Query("SELECT Archive_ID, Tarikhe_Ejra_End, Type, Vaziyat FROM Archive_Tbl WHERE Dastour_ID = @p0", dastour)
         Assert.Equal(1, archive.Rows.Count)
         Assert.Equal(MiveRa.ClsDif_min.Create_Date(), archive.Rows(0)("Tarikhe_Ejra_End").ToString())
         Assert.False(CBool(archive.Rows(0)("Type")))
+        Assert.Equal(2, CInt(archive.Rows(0)("Vaziyat")))
         Dim a = CType(archive.Rows(0)("Archive_ID"), Guid)
         Dim answers = db.Query("SELECT f.Field, v.Value FROM Field_Value_Tbl v JOIN Faaliyat_Fields_Tbl f ON f.Faaliyat_Fields_ID = v.Faaliyat_Fields_ID WHERE v.Archive_ID = @p0 ORDER BY f.Faaliyat_Fields_ID", a)
         Assert.Equal({"تمیز شد=1", "سالم=0", "شکسته=1", "عمق=120"}, answers.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString() & "=" & r(1).ToString()).ToArray())
@@ -310,9 +311,10 @@ Public Class ExecuteTests
         Assert.Equal(2, sections)
         Assert.Equal("80", depth)
         Assert.Equal(1, photos)
-        Dim nazer = db.Query("SELECT a.Archive_ID, v.Value FROM Archive_Tbl a INNER JOIN Field_Value_Tbl v ON v.Archive_ID = a.Archive_ID WHERE a.Dastour_ID = @p0 AND a.Type = 1 AND v.Faaliyat_Fields_ID = @p1", ids(0), Field("عمق"))
+        Dim nazer = db.Query("SELECT a.Archive_ID, a.Vaziyat, v.Value FROM Archive_Tbl a INNER JOIN Field_Value_Tbl v ON v.Archive_ID = a.Archive_ID WHERE a.Dastour_ID = @p0 AND a.Type = 1 AND v.Faaliyat_Fields_ID = @p1", ids(0), Field("عمق"))
         Assert.Equal(1, nazer.Rows.Count)
         Assert.Equal("95", nazer.Rows(0)("Value").ToString())
+        Assert.Equal(2, CInt(nazer.Rows(0)("Vaziyat")))
         Dim photo = db.Query("SELECT File_Sampashi_Shostesho_ID FROM File_Sampashi_Shostesho_TBL WHERE Archive_ID = @p0", nazer.Rows(0)("Archive_ID"))
         Assert.Equal(1, photo.Rows.Count)
         Assert.True(File.Exists(Path.Combine(Files, "Files", photo.Rows(0)(0).ToString() & ".jpg")))
@@ -399,5 +401,33 @@ Public Class ExecuteShowInfoTests
         Assert.Equal({"رسوب=1", "سالم=0", "شکسته=1", "نشت=0"}, shown.ToArray())
         Assert.Equal(1, photos)
         Assert.True(large)
+    End Sub
+
+    ''' <summary>The inspector saves a record with a photo, then another record without one: the
+    ''' second does not take the first one's photo again.</summary>
+    <Fact>
+    Public Sub Inspector_record_saves_only_its_own_photos()
+        For Each f In Directory.GetFiles(Path.Combine(Application.StartupPath, "Temp"))
+            File.Delete(f)
+        Next
+        Dim dastours = {Guid.NewGuid(), Guid.NewGuid()}
+        Ui.Run(Sub()
+                   Ui.Reset()
+                   For Each d In dastours
+                       Dim first = d = dastours(0)
+                       If first Then Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c) c.BtnSaveImage.PerformClick())
+                       Ui.OnDialog(Of MiveRa.FrmSampashi_Shostesho_show_info)(Sub(f)
+                                                                                  If first Then f.BtnShowCamera.PerformClick()
+                                                                                  f.BtnSave.PerformClick()
+                                                                                  f.Close()
+                                                                              End Sub)
+                       Using v As New MiveRa.FrmSampashi_Shostesho_show_info With {.UserType = MiveRa.FrmSampashi_Shostesho_show_info.Enum_user.بازرس, .Karmand_Archive_ID = Guid.NewGuid(), .Bazres_Dastour_ID = d}
+                           v.ShowDialog()
+                       End Using
+                   Next
+               End Sub)
+        Dim photos = dastours.Select(Function(d) CInt(db.Query("SELECT COUNT(*) FROM File_Sampashi_Shostesho_TBL p INNER JOIN Archive_Tbl a ON a.Archive_ID = p.Archive_ID WHERE a.Dastour_ID = @p0", d).Rows(0)(0))).ToArray()
+        Assert.Equal({1, 0}, photos)
+        Assert.Equal(2, Ui.Messages.Where(Function(m) m = "اصلاعات با موفیت ثبت شدند").Count())
     End Sub
 End Class
