@@ -42,9 +42,8 @@ Public Class FrmCamera
             Dim Device_id As Integer
             width = GetSetting("Vista_proj_1", "MySettings", "cameraResolation_w", "")
             height = GetSetting("Vista_proj_1", "MySettings", "cameraResolation_h", "")
-            ' With no stored Device_id the empty default cannot convert to Integer, so Load stops
-            ' here and shows the message box.
-            Device_id = GetSetting("Vista_proj_1", "MySettings", "Device_id", "")
+            ' With no stored Device_id the first camera (0) is opened.
+            Device_id = GetSetting("Vista_proj_1", "MySettings", "Device_id", "0")
 
             objcsm.NewCamera(Device_id, 30, If(width = "", 640, CInt(width)), If(height = "", 480, CInt(height)))
             objcsm.TakePicture()

@@ -105,8 +105,6 @@ Public Class FrmGps_Config
 
     Private Sub DrpCamera_SelectedIndexChanged(sender As Object, e As Telerik.WinControls.UI.Data.PositionChangedEventArgs) Handles DrpCamera.SelectedIndexChanged
         Try
-            ' The test opens the camera from the saved settings, not from the item just picked in
-            ' the list.
             If Test_Camera() = False Then
                 MsgBox(" بروز مشکل هنگام نمایش اطلاعات دوربین،  ممکن است دوربین مورد نظر به سیستم متصل نشده باشد، و یا درایور آن در سیستم نصب نشده باشد   ", MsgBoxStyle.Exclamation, "پیام خطا")
                 Exit Sub
@@ -124,7 +122,7 @@ Public Class FrmGps_Config
 
     End Sub
     ''' <summary>
-    ''' Returns True only if the stored device starts at 30 fps with the stored width and height.
+    ''' Returns True only if the chosen device starts at 30 fps with the stored width and height.
     ''' </summary>
     Private Function Test_Camera() As Boolean
         Dim cp As New Capture
@@ -132,10 +130,9 @@ Public Class FrmGps_Config
 
             Dim W As String = GetSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="cameraResolation_w", Default:="")
             Dim H As String = GetSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="cameraResolation_h", Default:="")
-            ' An empty or non-numeric stored Device_id fails the conversion to Integer, so the
-            ' test returns False instead of opening a device.
-            Dim device_ As Integer = GetSetting(AppName:="Vista_proj_1", Section:="MySettings", Key:="Device_id", Default:="")
-            cp.NewCamera(device_, 30, W, H)
+            ' The camera chosen in the list is tested, at 640x480 while no resolution is stored.
+            Dim device_ As Integer = Me.DrpCamera.SelectedIndex
+            cp.NewCamera(device_, 30, If(W = "", 640, CInt(W)), If(H = "", 480, CInt(H)))
             cp.Start()
             cp.Dispose()
             Test_Camera = True

@@ -16,8 +16,8 @@ Public Class FrmGps_1
     Private pGpsDisplay As IGpsDisplayProperties
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Each click replaces the feed manager. The start buttons and Button3 use it, so
-        ' Connection must be clicked first.
+        ' Each click replaces the feed manager. The start buttons and Button3 use it and connect
+        ' first when Connection was not clicked.
         g_pFeedManager = New RealTimeFeedManager
 
         g_pFeedManager.RealTimeFeed = g_pFeedManager.GpsFeed
@@ -75,6 +75,7 @@ Public Class FrmGps_1
     ''' is drawn on this control.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, Button6.Click
+        If g_pFeedManager Is Nothing Then Button1_Click(sender, e)
         g_pFeedManager.Map = axMapControl1.ActiveView
         g_pFeedManager.RealTimeFeed.Start()
 
@@ -93,6 +94,7 @@ Public Class FrmGps_1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If g_pFeedManager Is Nothing Then Button1_Click(sender, e)
         Label3.Text = "x: " & g_pFeedManager.RealTimeFeed.CurrentPosition.latitude.ToString() & ", y:" & g_pFeedManager.RealTimeFeed.CurrentPosition.longitude.ToString()
 
         ' TxtLat1 holds the x value (longitude) and TxtLon the y value (latitude), which matches

@@ -238,7 +238,7 @@ Public Class MapDeviceTests
                    Ui.Reset()
                    Dim g = MiveRa.My.MyProject.Forms.FrmGps_1
                    g.Show()
-                   g.Button1.PerformClick()
+                   ' Start without Connection clicked first connects too.
                    g.Button2.PerformClick()
                    Ui.WaitFor(Function() g.g_pFeedManager.RealTimeFeed.CurrentPosition.latitude <> 0)
                    g.Button3.PerformClick()
@@ -257,6 +257,8 @@ Public Class MapDeviceTests
 
     <Fact>
     Public Sub Settings_window_saves_and_reloads_gps_rfid_and_camera()
+        ' The stored camera is no longer attached: the list shows the first, and that one is tested.
+        SaveSetting("Vista_proj_1", "MySettings", "Device_id", "5")
         Ui.Run(Sub()
                    Ui.Reset()
                    Login()
@@ -291,6 +293,7 @@ Public Class MapDeviceTests
                    Assert.Equal("0", GetSetting("Vista_proj_1", "MySettings", "Device_id", ""))
                    Assert.Contains("800x600", f2.DrpResolation.Items.Select(Function(i) i.Text))
                    f2.Close()
+                   Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("دوربین"))
                End Sub)
     End Sub
 
@@ -413,7 +416,11 @@ Public Class MapDeviceTests
         For Each f In Directory.GetFiles(temp)
             File.Delete(f)
         Next
-        SaveSetting("Vista_proj_1", "MySettings", "Device_id", "0")
+        ' No camera chosen yet: the first one opens.
+        Try
+            DeleteSetting("Vista_proj_1", "MySettings", "Device_id")
+        Catch
+        End Try
         Ui.Run(Sub()
                    Ui.Reset()
                    Ui.OnDialog(Of MiveRa.FrmCamera)(Sub(c)
@@ -441,6 +448,15 @@ Public Class MapDeviceTests
                                                                                 End Sub)
                            Dim thumb = caller.Controls.Find("Panel3", True)(0).Controls(0)
                            Press(thumb)
+                           Assert.Equal(New Size(640, 530), shown)
+                       Else
+                           ' The field check's own photo opens in the viewer that can delete it.
+                           Dim shown As Size
+                           Ui.OnDialog(Of MiveRa.FrmShow_SelectedImage)(Sub(v)
+                                                                            shown = v.PictureBox1.BackgroundImage.Size
+                                                                            v.Close()
+                                                                        End Sub)
+                           Press(caller.Controls.Find("Panel1", True)(0).Controls(0))
                            Assert.Equal(New Size(640, 530), shown)
                        End If
                        caller.Close()
