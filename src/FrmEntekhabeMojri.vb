@@ -95,18 +95,16 @@ Public Class FrmEntekhabeMojri
                 If Dastor_type = Enum_dastor_type.روزانه Then
                     FrmDaturKar_2.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     FrmDaturKar_2.Profile_ID = DrpPersonal.SelectedValue
-                    ' Gajet_ID is kept by the DrpGajet handler and stays 1 until the user changes
-                    ' the tablet.
-                    FrmDaturKar_2.Gajet_ID = Gajet_ID
+                    FrmDaturKar_2.Gajet_ID = DrpGajet.SelectedValue
                 ElseIf Dastor_type = Enum_dastor_type.کلی Then
                     FrmDastourKarModatdar.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     FrmDastourKarModatdar.Profile_ID = DrpPersonal.SelectedValue
-                    FrmDastourKarModatdar.Gajet_ID = Gajet_ID
+                    FrmDastourKarModatdar.Gajet_ID = DrpGajet.SelectedValue
                     ' Only the long-term screen gets the date, passed as the masked text.
                     FrmDastourKarModatdar.TarikhDastour = MaskedTextBox1.Text
                     Excel_File_Import.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     Excel_File_Import.Profile_ID = DrpPersonal.SelectedValue
-                    Excel_File_Import.Gajet_ID = Gajet_ID
+                    Excel_File_Import.Gajet_ID = DrpGajet.SelectedValue
                 End If
                 ' The OK result tells the caller that a valid selection was handed on.
                 DialogResult = Windows.Forms.DialogResult.OK

@@ -213,6 +213,37 @@ Public Class OrderTests
         Assert.True(CBool(mol.Rows(0)("Bayad_Poshte_Sareham_Ejrashavad")))
     End Sub
 
+    ''' <summary>The tablet the picker shows first, left as it is, is the order's tablet (here the
+    ''' second tablet, while the first is gone).</summary>
+    <Fact>
+    Public Sub Tablet_left_as_shown_first_is_the_orders_tablet()
+        Db.Query("delete from Gajet_Tbl where Gajet_ID=1")
+        Try
+            Ui.Run(Sub()
+                       Ui.Reset()
+                       Dim m = Main()
+                       MiveRa.My.MyProject.Forms.FrmEntekhabeMojri = Nothing
+                       Handle(Of MiveRa.FrmDaturKar_2)(
+                           Sub(f)
+                               Handle(Of MiveRa.FrmEntekhabeMojri)(Sub(p)
+                                                                       Pick(p.DrpPersonal, Executor)
+                                                                       p.RadButton1.PerformClick()
+                                                                   End Sub)
+                               f.BtnEntekhabeKarmand.PerformClick()
+                               Pick(f.DrpFaaliyat, Faaliyat)
+                               f.TxtPMcode.Text = "PM1005"
+                               f.BtnAdd_DastureAmal.PerformClick()
+                               f.Close()
+                           End Sub)
+                       m.RadButtonElement5.PerformClick()
+                   End Sub)
+        Finally
+            Db.Query("insert into Gajet_Tbl (Gajet_ID, Gajet_Title) values (1, N'تبلت 1')")
+        End Try
+        Check()
+        Assert.Equal(Tablet2, CLng(Orders("PM1005").Rows(0)("Gajet_ID")))
+    End Sub
+
     <Fact>
     Public Sub Future_order_is_issued_for_the_chosen_day_and_a_past_day_is_refused()
         Ui.Run(Sub()
