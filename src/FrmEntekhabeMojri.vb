@@ -62,6 +62,7 @@ Public Class FrmEntekhabeMojri
         DrpGajet.DisplayMember = "Gajet_Title"
         DrpGajet.ValueMember = "Gajet_ID"
         DrpGajet.SelectedIndex = 0
+        Gajet_ID = DrpGajet.SelectedValue
     End Sub
     Private Sub DrpManategh_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As Telerik.WinControls.UI.Data.PositionChangedEventArgs) Handles DrpManategh.SelectedIndexChanged
         On Error Resume Next
@@ -95,16 +96,17 @@ Public Class FrmEntekhabeMojri
                 If Dastor_type = Enum_dastor_type.روزانه Then
                     FrmDaturKar_2.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     FrmDaturKar_2.Profile_ID = DrpPersonal.SelectedValue
-                    FrmDaturKar_2.Gajet_ID = DrpGajet.SelectedValue
+                    ' Gajet_ID is set when the tablet list loads and kept by the DrpGajet handler.
+                    FrmDaturKar_2.Gajet_ID = Gajet_ID
                 ElseIf Dastor_type = Enum_dastor_type.کلی Then
                     FrmDastourKarModatdar.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     FrmDastourKarModatdar.Profile_ID = DrpPersonal.SelectedValue
-                    FrmDastourKarModatdar.Gajet_ID = DrpGajet.SelectedValue
+                    FrmDastourKarModatdar.Gajet_ID = Gajet_ID
                     ' Only the long-term screen gets the date, passed as the masked text.
                     FrmDastourKarModatdar.TarikhDastour = MaskedTextBox1.Text
                     Excel_File_Import.Mojri_Name = DrpManategh.Text + "/" + DrpNavahi.Text + "/" + DrpSherkat.Text + "/" + DrpPersonal.Text + "/" + DrpGajet.Text
                     Excel_File_Import.Profile_ID = DrpPersonal.SelectedValue
-                    Excel_File_Import.Gajet_ID = DrpGajet.SelectedValue
+                    Excel_File_Import.Gajet_ID = Gajet_ID
                 End If
                 ' The OK result tells the caller that a valid selection was handed on.
                 DialogResult = Windows.Forms.DialogResult.OK
