@@ -34,7 +34,6 @@ Public Class FrmSampashi_Shostesho_show_info
     Public FormType As Enum_formType = Enum_formType.سم_پاشی
     Public Karmand_Archive_ID As Guid
     Dim Bazres_Archive_ID As Guid
-    Dim Insert_Failed As Boolean = False
     Public Bazres_Dastour_ID As Guid
     ''' <summary>
     ''' This is the x offset of the next thumbnail. It is reset to 0 before each rebuild.
@@ -600,11 +599,9 @@ Public Class FrmSampashi_Shostesho_show_info
             _Con.Open()
             _Cmd.CommandType = CommandType.Text
             _Cmd.Connection = _Con
-            ' Insert_into_Archive opens its own connection and shows its own errors. If it fails
-            ' nothing more is saved and the form stays open.
-            Insert_Failed = False
+            ' Insert_into_Archive opens its own connection and passes its error on, so if it fails
+            ' nothing more is saved and the Catch below shows the message.
             Insert_into_Archive()
-            If Insert_Failed Then Exit Sub
             For i As Integer = 0 To DT_KarmandValues.Rows.Count - 1
                 _Cmd.Parameters.Clear()
 
@@ -698,8 +695,7 @@ Public Class FrmSampashi_Shostesho_show_info
             _Cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Insert_Failed = True
+            Throw
         Finally
             If _Con.State = ConnectionState.Open Then
                 _Con.Close()
